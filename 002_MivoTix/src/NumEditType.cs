@@ -1,0 +1,17 @@
+using System;
+
+namespace MivoTix
+{
+	/// <summary>
+	/// Zur Verfügung stehende Datentypen für die Anzeige und Editierung
+	/// </summary>
+	public enum NumEditType
+	{
+		Double,
+		Integer,
+		/// <summary>
+		/// Text turns off number parsing, range clamping and formatting in TextBox.
+		/// </summary>
+		Text
+	}
+}
