@@ -15,12 +15,19 @@ namespace MivoTix
 
 		public enum Styles 
 		{
-			Solid
+			Solid,
+			Aktuell = Solid,
+			Linear = Solid,
+			Horizontal_Oben = Solid,
+			Standard = Solid
 		}
 		public enum Ausrichtung
 		{
 			Horizontal,
-			Vertical
+			Vertical,
+			Vertikal = Vertical,
+			Horizontal_rechts = Horizontal,
+			Balken = Horizontal
 		}
 		
 		#region Verlaufsklasse
@@ -1681,6 +1688,28 @@ namespace MivoTix
 			SolidBrush MarkBrush=new SolidBrush(Color.FromArgb(m_BarAlpha,MarkerColor));
 			dc.FillPolygon(MarkBrush,Dreieck);
 
+		}
+		/// <summary>
+		/// berechnet das Marker-Dreieck im Markerstreifen, die Spitze zeigt auf den Balken
+		/// </summary>
+		private Point[] BerechneMarker(Ausrichtung richtung,int width,int markerWidthPercent,int markerPos,int offset)
+		{
+			int strip,half;
+			if(richtung==Ausrichtung.Vertical)
+			{
+				// vertical: the strip is the right edge of the control, the tip points left
+				strip=(base.Width*markerWidthPercent)/100;
+				half=strip/2;
+				return new Point[]{new Point(base.Width-strip,markerPos+offset),
+					new Point(base.Width-1,markerPos+offset-half),
+					new Point(base.Width-1,markerPos+offset+half)};
+			}
+			// horizontal: the strip lies below the bar and ends at width, the tip points up
+			strip=(base.Height*markerWidthPercent)/100;
+			half=strip/2;
+			return new Point[]{new Point(markerPos+offset,width-strip),
+				new Point(markerPos+offset-half,width-1),
+				new Point(markerPos+offset+half,width-1)};
 		}
 		/// <summary>
 		/// und berichnet sie wieder (in einer Hilfsklasse packen)

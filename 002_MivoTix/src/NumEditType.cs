@@ -12,6 +12,17 @@ namespace MivoTix
 		/// <summary>
 		/// Text turns off number parsing, range clamping and formatting in TextBox.
 		/// </summary>
-		Text
+		Text,
+		DezimalPositiv = Integer,
+		Int = Integer,
+		Decimal = Integer,
+		IntegerInput = Integer,
+		Nummeric = Integer,
+		Zahl_Normal = Integer,
+		Float = Double,
+		String = Text,
+		TimeInput = Text,
+		alpha = Text,
+		Zahl_Ganz = Text
 	}
 }

@@ -28,6 +28,9 @@ namespace MivoTix.Utilities
 		/// <summary>
 		/// Hibernate.
 		/// </summary>
-		Hibernate = -2
+		Hibernate = -2,
+		Restart = Reboot,
+		Standby = Suspend,
+		Sleep = Hibernate
 	}
 }
