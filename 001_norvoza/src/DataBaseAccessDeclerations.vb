@@ -30,6 +30,15 @@ Public Class DataBaseAccessDeclerations
 
 #End Region
 
+#Region "Multiswitch commands"
+
+  Public Enum MultiswitchDValueCommands As Byte
+    ReadKeyDataAck = myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.BUTTON_ACK
+    SetMultiswitchDataRegister = myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT
+  End Enum
+
+#End Region
+
 #Region "Connection Type"
 
   Public Const USB_Connected As String = "USB"

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Imports System.Timers
 Imports System.IO
 Imports myTranslationClasses
-Imports DataBaseAccessDeclerations
+Imports norvoza.DataBaseAccessDeclerations
 
 Imports JRO
 
@@ -1448,7 +1448,7 @@ Public Class DatabaseAccess
         ' flow 12000 gives 120. The time is the clock time of the call.
         Dim LogData As New myAquaero4LogData
         Dim i As Integer
-        LogData.a()
+        LogData.NewData()
         With LogData
             .Zeit = Date.Now
             .DeviceId = DeviceId
@@ -1521,7 +1521,7 @@ Public Class DatabaseAccess
                 ' A fresh record is created for every row, so no values carry over between
                 ' rows.
                 LogData(j) = New myAquaero4LogData
-                LogData(j).a()
+                LogData(j).NewData()
 
                 Row = Data.Rows(j)
                 With LogData(j)

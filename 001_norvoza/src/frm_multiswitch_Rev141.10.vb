@@ -194,7 +194,7 @@ Partial Public Class frm_multiswitch_Rev141
 
             ' Every step is sent with the SetMultiswitchDataRegister command; the acknowledge at
             ' the start uses ReadKeyDataAck instead.
-            outString = Data.CreateStringFromStructure(MultiswitchDValueCommands.SetMultiswitchDataRegister)
+            outString = Data.CreateStringFromStructure(DataBaseAccessDeclerations.MultiswitchDValueCommands.SetMultiswitchDataRegister)
             If Not HIDControl.ControlBusy Then
                 HIDControl.WriteToDevice(HIDDeviceNumber, outString)
             End If

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Array
 Imports norvoza.HexConvert
-Imports norvoza.myTranslationClasses.multiswitch_Rev141
+Imports myTranslationClasses.multiswitch_Rev141
 Imports System.Security.Cryptography
 
 Partial Public Class frm_multiswitch_Rev141

@@ -5,6 +5,7 @@ Imports ADODB
 Imports myTranslationClasses
 Imports norvoza.DataBaseAccessDeclerations
 Imports norvoza.frm_multiswitch_Rev141
+Imports multiswitch_Rev141 = myTranslationClasses.multiswitch_Rev141
 
 
 Partial Public Class frm_multiswitch_Rev141

@@ -5,6 +5,7 @@ Imports MyUSB
 Imports myTranslationClasses
 Imports TD.SandDock
 Imports System.Runtime.InteropServices
+Imports MivoTix.Wave
 
 Partial Public Class frm_tubemeter_Rev1
     Inherits System.Windows.Forms.Form

@@ -7,6 +7,7 @@ Imports TD.SandDock
 Imports TD.SandBar
 Imports System.ComponentModel
 Imports System.Threading
+Imports norvoza.DataBaseAccessDeclerations
 #End Region
 
 Partial Public Class frm_tubemeter_Rev1

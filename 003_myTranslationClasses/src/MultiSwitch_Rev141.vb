@@ -35,6 +35,13 @@ Public Class multiswitch_Rev141
         OUTPUT = &H67           'ACK, Data to MultiSwitch
         I2C_READ = &H68         'ACK; Data to MultiSwitch
         I2C_WRITE = &H69        'ACK, Data to MultiSwitch
+        Pwm_Status = OUTPUT
+        ReadWrite = OUTPUT
+        BaseConfig = OUTPUT
+        ReadWriteShort = BUTTON_ACK
+        FinishTransfer = SAVEEEPROM
+        ProductionData = FLASH
+        FlashCorectFirmware = RESET
     End Enum
 
     <Flags()> Public Enum I2CStatusRegister As Byte

@@ -165,6 +165,9 @@ Public Class tubemeter_Rev1
         DATA = &H1
         FLASH = 100
         RESET = 101
+        CompleateRegister = DATA
+        FlashBoot = FLASH
+        FlashEnd = RESET
     End Enum
 
     ''' <summary>
