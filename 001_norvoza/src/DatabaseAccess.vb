@@ -1482,7 +1482,7 @@ Public Class DatabaseAccess
             .TubmeterLevel = aquaeroData.tubemeter_level_avg
             .TubemeterWave = aquaeroData.tubemeter_wavelevel
             .Powersensor(1) = aquaeroData.Powersensor_Power(1)
-            .Powersensor(2) = aquaeroData.Powersensor_Power(1)
+            .Powersensor(2) = aquaeroData.Powersensor_Power(2)
             .RelaisStatus = aquaeroData.Relay_Status
             .AlarmStatus = aquaeroData.Alarm_Status
         End With

@@ -68,7 +68,7 @@ Public Class frm_Main
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         ' The user database is compacted before any connection to it is opened in the next line.
-        DataBase.compactAccessDB(myDatabaseFilename, "")
+        DataBase.compactAccessDB(Application.StartupPath & "\database\" & myDatabaseFilename, "")
         DataBase.ConnectToDatabase(Application.StartupPath & "\database\" & myDatabaseFilename, "")
         DataBaseIntern.ConnectToDatabase(Application.StartupPath & "\database\" & myInternDatabaseFilename, DataBasePassword)
         HelpFile = Application.StartupPath & "\help\" & "norvozahelp.chm"
@@ -596,6 +596,7 @@ Public Class frm_Main
                     iMDIwindow.WindowArrayId = i
                     MdiWindowLinks(i) = iMDIwindow
                     MdiDeleteWindowState(i) = iMDIwindow
+                    AddHandler iMDIwindow.FlashenBeendet, AddressOf mnu_FindUsbDevice_Activate
                     ' Changing Width and restoring it raises Resize twice on the main form, which
                     ' lays the MDI area out again with the new child in it.
                     Width = Width + 1
@@ -628,6 +629,7 @@ Public Class frm_Main
                     iMDIwindow.WindowArrayId = i
                     MdiWindowLinks(i) = iMDIwindow
                     MdiDeleteWindowState(i) = iMDIwindow
+                    AddHandler iMDIwindow.FlashenBeendet, AddressOf mnu_FindUsbDevice_Activate
                     Width = Width + 1
                     Width = Width - 1
 
@@ -657,6 +659,7 @@ Public Class frm_Main
                     iMDIwindow.WindowArrayId = i
                     MdiWindowLinks(i) = iMDIwindow
                     MdiDeleteWindowState(i) = iMDIwindow
+                    AddHandler iMDIwindow.FlashenBeendet, AddressOf mnu_FindUsbDevice_Activate
                     Width = Width + 1
                     Width = Width - 1
 
@@ -686,6 +689,7 @@ Public Class frm_Main
                     iMDIwindow.WindowArrayId = i
                     MdiWindowLinks(i) = iMDIwindow
                     MdiDeleteWindowState(i) = iMDIwindow
+                    AddHandler iMDIwindow.FlashenBeendet, AddressOf mnu_FindUsbDevice_Activate
                     Width = Width + 1
                     Width = Width - 1
 

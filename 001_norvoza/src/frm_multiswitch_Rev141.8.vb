@@ -195,7 +195,7 @@ Partial Public Class frm_multiswitch_Rev141
     Data.Flash_Data &= "7"
     Data.Flash_Data &= "#"
 
-    If frm_Main.HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData)) = False Then
+    If Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData)) = False Then
       MessageBox.Show("Flash Fehler beim schreiben !")
     End If
 
@@ -227,9 +227,9 @@ Partial Public Class frm_multiswitch_Rev141
         DataBlockReadBack(Offset) = DLN_Firmware((Data.Flash_Adress + Offset))
       Next Offset
 
-      If frm_Main.HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData)) = False Then
+      If Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData)) = False Then
         MessageBox.Show("Write error!")
-        frm_Main.HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData))
+        Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData))
       End If
 
     Next FileOffset
@@ -239,7 +239,7 @@ Partial Public Class frm_multiswitch_Rev141
     FlashPic.Dispose()
 
     Threading.Thread.Sleep(100)
-    frm_Main.HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.FlashCorectFirmware))
+    Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.FlashCorectFirmware))
 
     Me.ReadTimer.Enabled = False
     Me.LogTimer.Enabled = False

@@ -454,7 +454,7 @@ Partial Public Class frm_tubemeter_Rev1
         trace_EndTimeSelect.Text = DummyTime.ToString("HH:mm:ss")
     End Sub
 
-    Private Sub trace_StartTimeSelect_TextEditEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub trace_StartTimeSelect_TextEditEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles trace_StartTimeSelect.TextEditEnd
         Dim DummyTime As Date
         Try
             DummyTime = Date.Parse("16.2.1992 " & trace_StartTimeSelect.Text)
@@ -472,7 +472,7 @@ Partial Public Class frm_tubemeter_Rev1
         ReadTimer.Interval = trace_ReadInterval.ValueInt * 1000
         Cd_Devicedata.DeviceReadTimer = trace_ReadInterval.ValueInt
         If Cd_Devicedata.DeviceConnection <> "no connection" Then
-            Call frm_Main.DataBase.UpdateDeviceInformation(Cd_Devicedata)
+            Call frm_Main.DataBaseIntern.UpdateDeviceInformation(Cd_Devicedata)
         End If
 
     End Sub
