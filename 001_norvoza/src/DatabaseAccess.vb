@@ -28,7 +28,7 @@ Public Class DatabaseAccess
     '*****************************************************************************************************
     '*****************************************************************************************************
     '*****************************************************************************************************
-    Dim myConnection As System.Data.OleDb.OleDbConnection
+    Dim myConnection As OleDb.OleDbConnection
     ''' <summary>
     ''' Must run before any other method, because every query uses the connection kept here.
     ''' GetConnection runs before the Try, so an invalid path throws to the caller. Only a
@@ -93,7 +93,7 @@ Public Class DatabaseAccess
     ''' file format, Locking Mode 1 asks for row-level locking, and Share Deny None lets other
     ''' processes open the file at the same time.
     ''' </summary>
-    Private Function GetConnection(ByVal AccessDatabaseName As FileInfo, ByVal myDatabasePassword As String) As OleDbConnection
+    Private Function GetConnection(ByVal AccessDatabaseName As FileInfo, ByVal myDatabasePassword As String) As OleDb.OleDbConnection
         Dim connectionStrings As String = "Jet OLEDB:Global Partial Bulk Ops=2;"
         connectionStrings += "Jet OLEDB:Registry Path=;"
         connectionStrings += "Jet OLEDB:Database Locking Mode=1;"
@@ -111,7 +111,7 @@ Public Class DatabaseAccess
         connectionStrings += "Jet OLEDB:Compact Without Replica Repair=False;"
         connectionStrings += "User ID=Admin;"
         connectionStrings += "Jet OLEDB:Encrypt Database=False"
-        Return New OleDbConnection _
+        Return New OleDb.OleDbConnection _
             (connectionStrings)
     End Function
     ''' <summary>
