@@ -1,0 +1,29 @@
+Partial Class frm_turboplex_Rev1
+    Inherits System.Windows.Forms.Form
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    ' The label grid is built in Load, one caption and one value label per row.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        '
+        'frm_turboplex_Rev1
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.AutoScroll = True
+        Me.ClientSize = New System.Drawing.Size(432, 216)
+        Me.Name = "frm_turboplex_Rev1"
+        Me.Text = "turboplex Revision 1"
+        Me.ResumeLayout(False)
+    End Sub
+
+End Class
