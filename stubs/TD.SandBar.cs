@@ -199,5 +199,12 @@ namespace TD.SandBar
         {
             FlatStyle = FlatStyle.Flat;
         }
+
+        // A stored index past the items (a key's saved macro when the list is empty) selects nothing.
+        public new int SelectedIndex
+        {
+            get { return base.SelectedIndex; }
+            set { base.SelectedIndex = value < Items.Count ? value : -1; }
+        }
     }
 }
