@@ -15,7 +15,9 @@ Module StartUp
         AddHandler Application.ThreadException, AddressOf OnThreadException
 
         ' The splash runs its own ShowDialog loop on this thread, so it keeps painting while
-        ' frm_Main is constructed.
+        ' frm_Main is constructed. It is built here first: two threads building forms at once
+        ' crash Mono's GDI+.
+        MyFormStartLogo = New frm_StartLogo
         _Thread = New Threading.Thread(AddressOf DisplayStartLogo)
         _Thread.Start()
 
@@ -29,7 +31,6 @@ Module StartUp
 
 #Region "DisplaySTartLogo"
     Public Sub DisplayStartLogo()
-        MyFormStartLogo = New frm_StartLogo
         MyFormStartLogo.ShowDialog()
     End Sub
 #End Region
