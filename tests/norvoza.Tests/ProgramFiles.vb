@@ -1,10 +1,14 @@
 Imports System.IO
 
+' The windows share one message loop and the program's Shared state: the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Lays out beside the running executable (Application.StartupPath, here the test host's folder)
 ''' the files the program reads: fresh databases from the schema scripts, the language icon and the
 ''' skin, script and firmware folders. The sample devices are copied to a new folder named by
-''' MYUSB_DEVICES, so their .out files show what the program wrote.
+''' MYUSB_DEVICES, so their .out files show what the program wrote. The main window's Shared
+''' state is reset, so each test can start the program again.
 ''' </summary>
 Public Module ProgramFiles
     Public ReadOnly Root As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(New Uri(GetType(ProgramFiles).Assembly.CodeBase).LocalPath), "../../../../.."))
@@ -28,6 +32,9 @@ Public Module ProgramFiles
             File.Copy(dev, Path.Combine(devices, Path.GetFileName(dev)))
         Next
         Environment.SetEnvironmentVariable("MYUSB_DEVICES", devices)
+        ' A closed main window took its Shared USB control with it.
+        norvoza.frm_Main.HIDControl = New MyUSB.HidControl
+        norvoza.frm_Main.MdiDeleteWindowState.Clear()
         Return devices
     End Function
 
