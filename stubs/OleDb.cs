@@ -4,6 +4,8 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.IO;
+using System.Linq;
+using System.Text;
 using System.Text.RegularExpressions;
 using Mono.Data.Sqlite;
 
@@ -103,6 +105,7 @@ namespace OleDb
         {
             var read = new DataTable();
             var count = OleDbException.Run(() => Prepared(true).Fill(read));
+            OleDbException.Run(() => { ReadTextsWhole(read); return 0; });
             foreach (DataColumn column in read.Columns)
                 if (!dataTable.Columns.Contains(column.ColumnName))
                     dataTable.Columns.Add(column.ColumnName, JetType(column.DataType));
@@ -114,6 +117,29 @@ namespace OleDb
                 row.AcceptChanges();
             }
             return count;
+        }
+
+        // SQLite hands text back only up to its first NUL char (Jet gives it all; a device report kept as text
+        // holds many), so the text columns are read again as bytes.
+        void ReadTextsWhole(DataTable read)
+        {
+            var texts = read.Columns.Cast<DataColumn>().Where(c => c.DataType == typeof(string)).ToList();
+            if (texts.Count == 0 || read.Rows.Count == 0) return;
+            var command = SelectCommand.ToSqlite();
+            command.CommandText = "SELECT " + string.Join(", ", texts.Select(c => "CAST([" + c.ColumnName + "] AS BLOB)")) + " FROM (" + command.CommandText + ")";
+            var closed = command.Connection.State != ConnectionState.Open;
+            if (closed) command.Connection.Open();
+            try
+            {
+                using (var reader = command.ExecuteReader())
+                    for (int row = 0; reader.Read(); row++)
+                        for (int k = 0; k < texts.Count; k++)
+                            if (!reader.IsDBNull(k)) read.Rows[row][texts[k]] = Encoding.UTF8.GetString((byte[])reader.GetValue(k));
+            }
+            finally
+            {
+                if (closed) command.Connection.Close();
+            }
         }
 
         public DataTable[] FillSchema(DataTable dataTable, SchemaType schemaType)
