@@ -221,6 +221,8 @@ Public Class frm_Main
         ' with the same array.
         For i = 0 To HIDControl.DeviceArray.Count - 1
             myDevice = HIDControl.DeviceArray(i)
+            ' A device not yet in the database starts from an empty record, not from the previous device's.
+            DeviceData = New DataBaseAccessDeclerations.myDeviceDataStruct
             ' Devices with any other vendor ID are skipped without being read.
             If myDevice.DeviceVID = 3184 Then
                 If myDevice.DevicePID = MyUSB.ACPID.aquaeroRev4 Then
@@ -604,7 +606,7 @@ Public Class frm_Main
 
                 Else
                     ' focus window
-                    ActiveWindow.Focus()
+                    ActiveWindow.Activate()
                 End If
 
             End If
@@ -635,7 +637,7 @@ Public Class frm_Main
 
                 Else
                     ' focus window
-                    ActiveWindow.Focus()
+                    ActiveWindow.Activate()
                 End If
             End If
 
@@ -665,7 +667,7 @@ Public Class frm_Main
 
                 Else
                     ' focus window
-                    ActiveWindow.Focus()
+                    ActiveWindow.Activate()
                 End If
             End If
 
@@ -695,7 +697,7 @@ Public Class frm_Main
 
                 Else
                     ' focus window
-                    ActiveWindow.Focus()
+                    ActiveWindow.Activate()
                 End If
             End If
 
