@@ -18,10 +18,11 @@ Partial Class frm_turboplex_Rev1
         '
         'frm_turboplex_Rev1
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.AutoScroll = True
         Me.ClientSize = New System.Drawing.Size(432, 216)
         Me.Name = "frm_turboplex_Rev1"
+        ' The main window sets the stored bounds before Show: neither the MDI area places it nor font scaling resizes it.
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "turboplex Revision 1"
         Me.ResumeLayout(False)
     End Sub
