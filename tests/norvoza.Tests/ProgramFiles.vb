@@ -19,8 +19,7 @@ Public Module ProgramFiles
         For Each name As String In {"norvoza", "norvozadata"}
             Dim target As String = Path.Combine(startup, "database", name & ".mdb")
             File.Delete(target)
-            Dim sqlite As Process = Process.Start(New ProcessStartInfo("sqlite3", "-bail -init """ & Path.Combine(Root, "001_norvoza/src/database", name & ".sql") & """ """ & target & """ .quit") With {.UseShellExecute = False, .RedirectStandardInput = True})
-            sqlite.WaitForExit()
+            Sql(name, File.ReadAllText(Path.Combine(Root, "001_norvoza/src/database", name & ".sql")))
         Next
         For Each folder As String In {"skin", "script", "firmwareupdates", "picture"}
             Directory.CreateDirectory(Path.Combine(startup, folder))
@@ -32,11 +31,42 @@ Public Module ProgramFiles
             File.Copy(dev, Path.Combine(devices, Path.GetFileName(dev)))
         Next
         Environment.SetEnvironmentVariable("MYUSB_DEVICES", devices)
+        Restart()
+        Return devices
+    End Function
+
+    ''' <summary>Resets the main window's Shared state, so the program can start again on the same files.</summary>
+    Public Sub Restart()
         ' A closed main window took its Shared USB control with it.
         norvoza.frm_Main.HIDControl = New MyUSB.HidControl
         norvoza.frm_Main.MdiDeleteWindowState.Clear()
-        Return devices
+    End Sub
+
+    ''' <summary>Runs SQL statements with the sqlite3 command on the program's database NAME.mdb.</summary>
+    Public Sub Sql(ByVal name As String, ByVal statements As String)
+        Dim script As String = Path.GetTempFileName()
+        File.WriteAllText(script, statements)
+        Process.Start(New ProcessStartInfo("sqlite3", "-bail -init """ & script & """ """ & Path.Combine(Application.StartupPath, "database", name & ".mdb") & """ .quit") With {.UseShellExecute = False, .RedirectStandardInput = True}).WaitForExit()
+        File.Delete(script)
+    End Sub
+
+    ''' <summary>Clicks a menu or bar item of the TD.SandBar stand-in, so it raises Activate as for the user.</summary>
+    Public Sub Click(ByVal item As TD.SandBar.ToolbarItemBase)
+        CType(GetType(TD.SandBar.ToolbarItemBase).GetField("Item", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(item), ToolStripItem).PerformClick()
+    End Sub
+
+    ''' <summary>A private control, field or WithEvents member of a window, by name.</summary>
+    Public Function Member(Of T)(ByVal owner As Object, ByVal name As String) As T
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Dim p As Reflection.PropertyInfo = owner.GetType().GetProperty(name, flags)
+        If p IsNot Nothing Then Return CType(p.GetValue(owner), T)
+        Return CType(owner.GetType().GetField(name, flags).GetValue(owner), T)
     End Function
+
+    ''' <summary>Calls a private handler of a window, as the control wired to it would.</summary>
+    Public Sub Handle(ByVal owner As Object, ByVal name As String, Optional ByVal e As EventArgs = Nothing)
+        owner.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(owner, {owner, If(e, EventArgs.Empty)})
+    End Sub
 
     ''' <summary>Runs the message loop until the condition holds or the time is up.</summary>
     Public Function PumpUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
