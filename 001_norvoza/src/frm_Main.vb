@@ -446,7 +446,7 @@ Public Class frm_Main
                     .BeginGroup = True
                     .Text = iDeviceList(i).ProductName
                     If iDeviceList(i).DeviceConnection = "Network" Then
-                        myTubometerItem.Text = myTubometerItem.Text & "Net: " & iDeviceList(i).NetworkAccessName
+                        myTubometerItem.Text = myTubometerItem.Text & " Net: " & iDeviceList(i).NetworkAccessName
                     End If
                 End With
                 ' BeginGroup separates each device button from the previous one on the bar.
@@ -483,7 +483,7 @@ Public Class frm_Main
                     .BeginGroup = True
                     .Text = iDeviceList(i).ProductName
                     If iDeviceList(i).DeviceConnection = "Network" Then
-                        mymultiswitchItem.Text = mymultiswitchItem.Text & "Net: " & iDeviceList(i).NetworkAccessName
+                        mymultiswitchItem.Text = mymultiswitchItem.Text & " Net: " & iDeviceList(i).NetworkAccessName
                     End If
                 End With
                 WindowBar.Items.AddRange(New TD.SandBar.ToolbarItemBase() {mymultiswitchItem})
