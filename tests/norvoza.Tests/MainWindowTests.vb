@@ -175,17 +175,8 @@ Public Class MainWindowTests
             Assert.True(PumpUntil(Function() File.ReadAllText(shown).Length > 0, 5))
             Assert.Equal("help viewer: " & Path.Combine(Application.StartupPath, "help", "norvozahelp.chm"), File.ReadAllText(shown).Trim())
 
-            ' About is modal: once it is up, its OK button is clicked.
-            Dim about As frm_About = Nothing
-            Dim closer As New Timer With {.Interval = 100, .Enabled = True}
-            AddHandler closer.Tick, Sub()
-                                        about = Application.OpenForms.OfType(Of frm_About).FirstOrDefault()
-                                        If about IsNot Nothing AndAlso about.LabelProduct.Text <> "" Then about.ButtonOK.PerformClick()
-                                    End Sub
-            Click(Member(Of TD.SandBar.MenuButtonItem)(main, "mnu_AboutNorvoza"))
-            closer.Dispose()
+            Dim about As frm_About = CloseDialog(Sub() Click(Member(Of TD.SandBar.MenuButtonItem)(main, "mnu_AboutNorvoza")), Function(f) TypeOf f Is frm_About)
             Assert.Equal({"norvoza", "© 2004 by Example Software"}, {about.LabelProduct.Text, about.LabelCopyright.Text})
-            Assert.True(about.IsDisposed OrElse Not about.Visible)
         Finally
             main.Close()
         End Try

@@ -37,6 +37,8 @@ Public Module ProgramFiles
 
     ''' <summary>Resets the main window's Shared state, so the program can start again on the same files.</summary>
     Public Sub Restart()
+        ' Events the network classes raise come on this thread, as under Application.Run (not on xunit's context).
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         ' A closed main window took its Shared USB control with it.
         norvoza.frm_Main.HIDControl = New MyUSB.HidControl
         norvoza.frm_Main.MdiDeleteWindowState.Clear()
@@ -67,6 +69,19 @@ Public Module ProgramFiles
     Public Sub Handle(ByVal owner As Object, ByVal name As String, Optional ByVal e As EventArgs = Nothing)
         owner.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(owner, {owner, If(e, EventArgs.Empty)})
     End Sub
+
+    ''' <summary>Runs an action that opens a modal dialog, closes the dialog once it is up and returns it.</summary>
+    Public Function CloseDialog(ByVal opens As Action, ByVal isDialog As Func(Of Form, Boolean)) As Form
+        Dim dialog As Form = Nothing
+        Dim closer As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler closer.Tick, Sub()
+                                    dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(isDialog)
+                                    If dialog IsNot Nothing Then closer.Stop() : dialog.Close()
+                                End Sub
+        opens()
+        closer.Dispose()
+        Return dialog
+    End Function
 
     ''' <summary>Runs the message loop until the condition holds or the time is up.</summary>
     Public Function PumpUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
