@@ -221,6 +221,8 @@ Public Class frm_Main
         ' with the same array.
         For i = 0 To HIDControl.DeviceArray.Count - 1
             myDevice = HIDControl.DeviceArray(i)
+            ' A device not yet in the database starts from an empty record, not from the previous device's.
+            DeviceData = New DataBaseAccessDeclerations.myDeviceDataStruct
             ' Devices with any other vendor ID are skipped without being read.
             If myDevice.DeviceVID = 3184 Then
                 If myDevice.DevicePID = MyUSB.ACPID.aquaeroRev4 Then
@@ -444,7 +446,7 @@ Public Class frm_Main
                     .BeginGroup = True
                     .Text = iDeviceList(i).ProductName
                     If iDeviceList(i).DeviceConnection = "Network" Then
-                        myTubometerItem.Text = myTubometerItem.Text & "Net: " & iDeviceList(i).NetworkAccessName
+                        myTubometerItem.Text = myTubometerItem.Text & " Net: " & iDeviceList(i).NetworkAccessName
                     End If
                 End With
                 ' BeginGroup separates each device button from the previous one on the bar.
@@ -481,7 +483,7 @@ Public Class frm_Main
                     .BeginGroup = True
                     .Text = iDeviceList(i).ProductName
                     If iDeviceList(i).DeviceConnection = "Network" Then
-                        mymultiswitchItem.Text = mymultiswitchItem.Text & "Net: " & iDeviceList(i).NetworkAccessName
+                        mymultiswitchItem.Text = mymultiswitchItem.Text & " Net: " & iDeviceList(i).NetworkAccessName
                     End If
                 End With
                 WindowBar.Items.AddRange(New TD.SandBar.ToolbarItemBase() {mymultiswitchItem})
@@ -604,7 +606,7 @@ Public Class frm_Main
 
                 Else
                     ' focus window
-                    ActiveWindow.Focus()
+                    ActiveWindow.Activate()
                 End If
 
             End If
@@ -635,7 +637,7 @@ Public Class frm_Main
 
                 Else
                     ' focus window
-                    ActiveWindow.Focus()
+                    ActiveWindow.Activate()
                 End If
             End If
 
@@ -665,7 +667,7 @@ Public Class frm_Main
 
                 Else
                     ' focus window
-                    ActiveWindow.Focus()
+                    ActiveWindow.Activate()
                 End If
             End If
 
@@ -695,7 +697,7 @@ Public Class frm_Main
 
                 Else
                     ' focus window
-                    ActiveWindow.Focus()
+                    ActiveWindow.Activate()
                 End If
             End If
 
