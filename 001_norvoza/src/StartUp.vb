@@ -12,6 +12,8 @@ Module StartUp
         Dim CurrentCulture As Globalization.CultureInfo = System.Globalization.CultureInfo.CurrentCulture
         CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture("de-DE")
         Application.CurrentCulture = CurrentCulture
+        ' Mono's Application.CurrentCulture setter leaves the thread's culture as it was.
+        Threading.Thread.CurrentThread.CurrentCulture = CurrentCulture
         AddHandler Application.ThreadException, AddressOf OnThreadException
 
         ' The splash runs its own ShowDialog loop on this thread, so it keeps painting while
