@@ -314,13 +314,12 @@ Public Const Bit0 As Double = 1
 
     'returns a string of a defined length
     Public Shared Function GetString(ByVal RawData As String, ByRef PositionCounter As Integer, ByVal Length As Integer) As String
-        ' Returns Length characters and advances; a field starting with Chr(0) comes back as
-        ' one space. Length 0 makes Asc throw on the empty string.
+        ' Returns Length characters and advances, Chr(0) included, so a register read here is
+        ' written back unchanged by AddString.
         Dim myString As String
         If (PositionCounter + Length <= RawData.Length) Then
             'Return String of defined length
             myString = RawData.Substring(PositionCounter, Length)
-            If Asc(myString) = 0 Then myString = " "
             PositionCounter = PositionCounter + Length
             Return myString
         End If
