@@ -131,6 +131,9 @@ namespace MivoTix
       get{return m_ValueInt;}
       set
       {
+        // Ignored while editing if locking is enabled, as Value is.
+        if (m_LockEnable )
+          if (m_Lock) return;
         m_ValueInt = value;
         // Divides by the factor, so 25 with factor 10 gives 2.5. There is no Min/Max clamping
         // here, and a zero factor yields infinity or NaN.
