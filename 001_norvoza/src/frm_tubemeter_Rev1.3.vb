@@ -723,10 +723,10 @@ Partial Public Class frm_tubemeter_Rev1
             End If
 
             If AlarmPlayFlag = False And QuittierenFlag = False Then
-                ' SND_ASYNC returns at once and SND_LOOP repeats the file. SND_NODEFAULT plays
-                ' nothing if the file is missing, and SND_FILENAME treats the first argument as a
-                ' path.
-                Sound.PlayWaveSound(alarm_SoundPath.Text, 0, SND_ASYNC Or SND_LOOP Or SND_NODEFAULT Or SND_FILENAME)
+                ' SND_ASYNC returns at once and plays the file once; looping is the replay above.
+                ' SND_NODEFAULT plays nothing if the file is missing, and SND_FILENAME treats the
+                ' first argument as a path.
+                Sound.PlayWaveSound(alarm_SoundPath.Text, 0, SND_ASYNC Or SND_NODEFAULT Or SND_FILENAME)
                 AlarmPlayFlag = True
             End If
         End If

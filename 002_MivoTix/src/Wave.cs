@@ -93,7 +93,7 @@ namespace MivoTix
     /// flag gibt den Modus wie soll gesamapelt werden als File oder SystemModus.
     /// </param>
     [DllImport("winmm.dll")]
-    private static extern bool PlaySound (string filename, long hmodule,long dwFlags);
+    private static extern bool PlaySound (string filename, IntPtr hmodule,uint dwFlags);
 
 
     /// <summary>
@@ -231,7 +231,7 @@ namespace MivoTix
         // Busy only while PlaySound runs: briefly with SND_ASYNC, for the whole playback with
         // synchronous flags.
         ThreadBusyState=true;
-        PlaySound( filename,hmodule,dwFlags);
+        PlaySound( filename,new IntPtr(hmodule),(uint)dwFlags);
         ThreadBusyState=false;
       }
     }
