@@ -159,6 +159,9 @@ Partial Public Class frm_tubemeter_Rev1
 
         ReadTimer.Enabled = False
         LogTimer.Enabled = False
+        NotAusTimer.Enabled = False
+        SoftTimer.Enabled = False
+        XmlWriteTimer.Enabled = False
         Cd_HIDControl.USBShutdown()
 
     End Sub
