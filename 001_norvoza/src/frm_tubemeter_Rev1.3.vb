@@ -279,6 +279,9 @@ Partial Public Class frm_tubemeter_Rev1
         If dc_trace.Visible = True Then
             trace_Update(Cd_TubemeterData)
         End If
+        If dc_Xml.Visible = True Then
+            xml_UpdatePage()
+        End If
         alarm_refreshPage(Cd_TubemeterData)
     End Sub
 #End Region
