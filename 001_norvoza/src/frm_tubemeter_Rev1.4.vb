@@ -173,6 +173,9 @@ Partial Public Class frm_tubemeter_Rev1
         'Einstellungen an Gerät senden
         '------------------------------------------------------------------------------------------------------------------------------
         ' Konfiguration bearbeiten
+        ' The whole register is written, so it starts from what the USB device holds now.
+        Dim ReadOk As Boolean
+        If Cd_HIDConnected Then Cd_TubemeterData.CreateStructureFromString(Cd_HIDControl.DirectReadFromDevice(Cd_HIDDeviceIndex, ReadOk))
         Dim Config As Byte = Cd_TubemeterData.Config
         SetBit(Config, 4, tubemeter_LedBlink.Checked)
         Cd_TubemeterData.Config = Config
