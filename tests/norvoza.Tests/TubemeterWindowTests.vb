@@ -1,0 +1,320 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Xml.Linq
+Imports norvoza
+Imports norvoza.DataBaseAccessDeclerations
+
+''' <summary>
+''' The tubemeter window with the sample device (stubs/devices/tubemeter.dev): level 65 %, average
+''' 64 %, 34 mm, wave 3 %, raw 512, Config LEVEL_VIEW_MM, OS 1.05, firmware 1.02, hardware 1.00,
+''' serial 2002, flash counter 1, made 03/2008.
+''' </summary>
+Public Class TubemeterWindowTests
+    Implements IDisposable
+
+    Private ReadOnly Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+    Private Devices As String
+    Private Main As frm_Main
+    Private W As frm_tubemeter_Rev1
+
+    ''' <summary>Starts the program as StartUp.Main does and waits until the window shows a report.</summary>
+    Private Sub Start(Optional ByVal prepare As Boolean = True)
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.CreateSpecificCulture("de-DE")
+        If prepare Then Devices = ProgramFiles.Prepare()
+        Main = New frm_Main
+        Main.Show()
+        Assert.True(PumpUntil(Function() Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
+        W = Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Single()
+        Assert.True(PumpUntil(Function() C(Of MivoTix.Label)("tubemeter_BarLevelPercentValueAvg").Text = "64 %"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Main IsNot Nothing Then Main.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = Culture
+    End Sub
+
+    Private Function C(Of T As Control)(ByVal name As String, Optional ByVal form As Form = Nothing) As T
+        Return DirectCast((If(form, W)).Controls.Find(name, True).Single(), T)
+    End Function
+
+    Private Function Field(ByVal name As String, Optional ByVal owner As Object = Nothing) As Object
+        owner = If(owner, W)
+        Return owner.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
+    End Function
+
+    ''' <summary>Brings a tab forward, as clicking it does.</summary>
+    Private Sub Tab(ByVal name As String)
+        C(Of TD.SandDock.DockControl)(name).Activate()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types text into a box (its keys lock it), takes the given seconds, then presses Enter.</summary>
+    Private Sub Type(ByVal name As String, ByVal text As String, Optional ByVal seconds As Integer = 0)
+        Dim box As MivoTix.TextBox = C(Of MivoTix.TextBox)(name)
+        Dim press = Sub(key As Char) GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(key)})
+        box.Text = text
+        press(text.Last())
+        PumpUntil(Function() False, seconds)
+        press(ChrW(13))
+    End Sub
+
+    Private Sub Click(ByVal name As String)
+        C(Of Button)(name).PerformClick()
+    End Sub
+
+    Private Function LastFrame() As String
+        Return File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Last()
+    End Function
+
+    ''' <summary>A DATA frame: type 1, RWBuffer, Config, RWData as the sample device holds them.</summary>
+    Private Shared Function DataFrame(ByVal config As Byte) As String
+        Return "01 " & String.Join(" ", Enumerable.Repeat("00", 16)) & " " & config.ToString("X2") & " " & String.Join(" ", Enumerable.Repeat("00", 9))
+    End Function
+
+    Private Function LogRows() As myTubemeterRev1LogData()
+        Dim rows() As myTubemeterRev1LogData = Nothing
+        frm_Main.DataBase.TubemeterGetLogdataBySerial(W.DeviceData.DeviceID, Date.Now.AddYears(-1), Date.Now.AddYears(1), rows)
+        Return If(rows, {})
+    End Function
+
+    ''' <summary>A log row of the sample device's values at the given time, written as TubemeterAddLogdata writes one.</summary>
+    Private Sub AddLogRow(ByVal time As Date)
+        Dim table As New DataTable
+        Dim adapter As New OleDb.OleDbDataAdapter(New OleDb.OleDbCommand With {.CommandText = "SELECT * FROM [tbltubemeter_Rev1_Logdata]",
+            .Connection = New OleDb.OleDbConnection("Data Source=" & Path.Combine(Application.StartupPath, "database", "norvoza.mdb"))})
+        adapter.FillSchema(table, SchemaType.Source)
+        Dim builder As New OleDb.OleDbCommandBuilder(adapter) With {.QuotePrefix = "[", .QuoteSuffix = "]"}
+        table.Rows.Add(Nothing, time, W.DeviceData.DeviceID, 65, 64, 34, 3, 512)
+        adapter.Update(table)
+    End Sub
+
+    <Fact>
+    Public Sub LevelBarsAndDeviceInformationShowTheReport()
+        Start()
+        Assert.Equal({64, 34, 3}, {C(Of MivoTix.BarGraph)("tubemeter_BarLevelPercentAvg").Value, C(Of MivoTix.BarGraph)("tubemeter_BarLevelmm").Value, C(Of MivoTix.BarGraph)("tubemeter_BarMove").Value})
+        Assert.Equal({"64 %", "34 mm", "3 %"}, {"tubemeter_BarLevelPercentValueAvg", "tubemeter_BarLevelmmValue", "tubemeter_BarMoveLabel"}.Select(Function(n) C(Of MivoTix.Label)(n).Text))
+        Assert.Equal({"1,02", "1,05", "1,00", "02002", "0001", "03 / 2008"},
+                     {"disp_TmFirmware", "disp_TmOs", "disp_TmHardware", "disp_TmSerial", "disp_TmFlash", "disp_TmDate"}.Select(Function(n) C(Of MivoTix.Label)(n).Text))
+    End Sub
+
+    <Fact>
+    Public Sub LedBlinkWritesTheDeviceRegisterWithTheLedBit()
+        Start()
+        ' On opening, the saved LED setting (on by default) goes out with the register the device holds.
+        Assert.Equal(DataFrame(&H6), File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).First())
+        ' The sample device keeps reporting its LED off.
+        Assert.True(PumpUntil(Function() Not C(Of MivoTix.BitButton)("tubemeter_LedBlink").Checked))
+        Click("tubemeter_LedBlink")
+        Assert.Equal(DataFrame(&H6), LastFrame())
+        Click("tubemeter_LedBlink")
+        Assert.Equal(DataFrame(&H2), LastFrame())
+    End Sub
+
+    <Fact>
+    Public Sub LoggingStoresTheReportEachLogIntervalWhileSwitchedOn()
+        Start()
+        Tab("dc_trace")
+        ' Reports arrive while the user types; they leave the box alone.
+        Type("trace_LogInterval", "1", 2)
+        Type("trace_ReadInterval", "2")
+        Click("trace_LogEnable")
+        Dim records() As myDeviceDataStruct = Nothing
+        frm_Main.DataBaseIntern.GetDevicesToShow(records)
+        Dim record As myDeviceDataStruct = records.Single(Function(r) r.DeviceID = W.DeviceData.DeviceID)
+        Assert.Equal({2, 1}, {record.DeviceReadTimer, record.DeviceLoggingTimer})
+        Assert.True(record.DeviceLogging)
+
+        Dim started As Date = Date.Now
+        Assert.True(PumpUntil(Function() LogRows().Length >= 2, 4))
+        Assert.True(Date.Now - started < TimeSpan.FromSeconds(2.9))
+        Dim row As myTubemeterRev1LogData = LogRows().First()
+        Assert.Equal({65, 64, 34, 3, 512}, {row.Level, row.LevelAvg, row.LevelMm, row.LevelWave, row.RawLevel})
+
+        Click("trace_LogEnable")
+        Dim count As Integer = LogRows().Length
+        PumpUntil(Function() False, 2)
+        Assert.Equal(count, LogRows().Length)
+    End Sub
+
+    <Fact>
+    Public Sub TraceChartShowsTheLoggedRowsOfTheChosenRange()
+        Start()
+        AddLogRow(Date.Now.AddDays(-1))
+        AddLogRow(Date.Now.AddSeconds(-30))
+        AddLogRow(Date.Now.AddSeconds(-20))
+        Tab("dc_trace")
+        C(Of DateTimePicker)("trace_StartDateSelect").Value = Date.Now.AddMinutes(-1)
+        Type("trace_StartTimeSelect", Date.Now.AddMinutes(-1).ToString("H:mm"))
+        Assert.Matches("^\d\d:\d\d:00$", C(Of MivoTix.TextBox)("trace_StartTimeSelect").Text)
+        Click("trace_NowEnable")
+        Assert.True(PumpUntil(Function() C(Of MivoTix.TextBox)("trace_EndTimeSelect").Text <> "00:00:00"))
+        Click("trace_Refresh")
+        Assert.Equal("Gefundene Datensätze: 2", C(Of MivoTix.Label)("trace_FoundDataSets").Text)
+        Dim series = C(Of C1.Win.C1Chart.C1Chart)("trace_Chart1").ChartGroups.Group0.ChartData.SeriesList
+        Dim values = Function(a As Object) DirectCast(a.GetType().GetField("Values", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(a), Double())
+        Assert.Equal({64.0, 64.0, 65.0, 65.0, 3.0, 3.0}, {0, 1, 2}.SelectMany(Function(i) values(series(i).Y)))
+        Assert.Equal(2, values(series(0).X).Length)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheRowsOlderThanTheChosenDays()
+        Start()
+        AddLogRow(Date.Now.AddDays(-10))
+        AddLogRow(Date.Now.AddDays(-3))
+        AddLogRow(Date.Now)
+        Tab("dc_trace")
+        Type("trace_DeleteTime", "5")
+        Click("trace_Delete")
+        Assert.Equal(2, LogRows().Length)
+        Assert.True(LogRows().All(Function(r) r.Zeit > Date.Now.AddDays(-5)))
+    End Sub
+
+    <Fact>
+    Public Sub LevelAlarmMarksTheBarSoundsAndCountsDownToTheShutdownCall()
+        Start()
+        ' PlaySound runs on a thread of its own and winmm.dll is missing here: its exception would end
+        ' the test host. With the player marked busy, Wave drops the request at its call.
+        Dim player As Object = Field("PlayWave", Field("Sound"))
+        player.GetType().GetField("ThreadBusyState").SetValue(player, True)
+        Tab("dc_Alarm")
+        Click("alarm_SoundActivate")
+        Type("alarm_AlarmLevel", "70")
+        Dim bar As MivoTix.BarGraph = C(Of MivoTix.BarGraph)("alarm_LevelBar")
+        Assert.True(PumpUntil(Function() CBool(Field("AlarmPlayFlag")), 3))
+        Assert.Equal({64, 70}, {bar.Value, bar.Marker3.MarkerPos})
+        Assert.Equal("64 %", C(Of MivoTix.Label)("alarm_LevelValue").Text)
+        Click("alarm_SoundAck")
+        Assert.True(CBool(Field("QuittierenFlag")))
+        Type("alarm_AlarmLevel", "30")
+        Assert.True(PumpUntil(Function() Not CBool(Field("QuittierenFlag")) AndAlso Not CBool(Field("AlarmFlag")), 3))
+        Assert.Equal(0, Field("CntPcOff"))
+
+        ' The countdown ends in ExitWindows, whose Windows API is missing here; the timer lets the
+        ' exception through (Mono ends the program with it).
+        Type("alarm_PcDownTime", "1")
+        Click("alarm_ChkPcOff")
+        Type("alarm_AlarmLevel", "70")
+        Dim shutdown As Exception = Record.Exception(Sub() PumpUntil(Function() False, 5))
+        Assert.True(TypeOf shutdown Is DllNotFoundException OrElse TypeOf shutdown Is EntryPointNotFoundException, shutdown?.ToString())
+        Assert.Contains("WindowsController.ExitWindows", shutdown.StackTrace)
+        ' Suspended, the countdown stays at 0.
+        Click("alarm_AckDown")
+        Assert.Null(Record.Exception(Sub() PumpUntil(Function() False, 3)))
+    End Sub
+
+    <Fact>
+    Public Sub XmlSnapshotIsWrittenEachExportInterval()
+        Start()
+        Dim file As String = Path.Combine(Devices, "snapshot.xml")
+        Tab("dc_Xml")
+        C(Of MivoTix.TextBox)("xml_ExportFilePath").Text = file
+        Type("xml_ExportTime", "1")
+        Click("xml_ExportEnable")
+        Assert.True(PumpUntil(Function() IO.File.Exists(file), 2))
+        IO.File.Delete(file)
+        Assert.True(PumpUntil(Function() IO.File.Exists(file), 2))
+        Dim data As XElement = XElement.Load(file).Element("tubemeterLogData")
+        Assert.Equal({"65", "64", "34", "3", "512"}, {"Level", "Average_x0020_Level", "Level_x0020_in_x0020_mm", "Wave_x0020_level", "Rawdata"}.Select(Function(n) data.Element(n).Value))
+        ' A closed window writes no more.
+        W.Close()
+        IO.File.Delete(file)
+        Assert.False(PumpUntil(Function() IO.File.Exists(file), 2))
+    End Sub
+
+    <Fact>
+    Public Sub XmlExportWritesTheLoggedRowsOfTheXmlRange()
+        Start()
+        AddLogRow(Date.Today.AddDays(-2))
+        AddLogRow(Date.Today.AddDays(-1).AddHours(12))
+        AddLogRow(Date.Now.AddSeconds(-10))
+        Dim file As String = Path.Combine(Devices, "range.xml")
+        Tab("dc_Xml")
+        C(Of DateTimePicker)("xml_StartDateSelect").Value = Date.Today.AddDays(-1)
+        Type("xml_StartTimeSelect", "6:00")
+        Click("xml_NowEnable")
+        Assert.True(PumpUntil(Function() C(Of MivoTix.TextBox)("xml_EndTimeSelect").Text <> "00:00:00"))
+        C(Of MivoTix.TextBox)("xml_SelectExportFilePath").Text = file
+        Click("xml_Export")
+        Assert.Equal("Gefundene Datensätze: 2", C(Of MivoTix.Label)("xml_FoundDataSets").Text)
+        Assert.Equal(2, XElement.Load(file).Elements().Count())
+    End Sub
+
+    <Fact>
+    Public Sub SettingsAndLayoutAreRestoredAfterCloseAndTheDefaultLayoutOnRequest()
+        Start()
+        Tab("dc_Alarm")
+        ' The shutdown choice shows which one is set ("nichts machen" by default).
+        Assert.NotEqual(C(Of Button)("alarm_ChkStandby").BackColor, C(Of Button)("alarm_ChkDoNothing").BackColor)
+        Type("alarm_AlarmLevel", "45")
+        Type("alarm_PcDownTime", "20")
+        Click("alarm_ChkStandby")
+        C(Of MivoTix.TextBox)("alarm_SoundPath").Text = "/tmp/alarm.wav"
+        Tab("dc_Xml")
+        W.Location = New Drawing.Point(40, 30)
+        W.Close()
+        ' The window's button opens it again.
+        Dim button As ToolStripItem = DirectCast(Main.Controls.OfType(Of TD.SandBar.ToolBar)().Single(), ToolStrip).Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "tubemeter Revision 1")
+        button.PerformClick()
+        Assert.True(PumpUntil(Function() Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
+        W = Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Single()
+        Assert.True(PumpUntil(Function() W.DocumentContainer.SelectedTab Is C(Of Control)("dc_Xml").Parent))
+        Assert.Equal(New Drawing.Point(40, 30), W.Location)
+        Assert.Equal({45, 20}, {C(Of MivoTix.TextBox)("alarm_AlarmLevel").ValueInt, C(Of MivoTix.TextBox)("alarm_PcDownTime").ValueInt})
+        Assert.Equal("/tmp/alarm.wav", C(Of MivoTix.TextBox)("alarm_SoundPath").Text)
+        Assert.Equal({False, True}, {C(Of MivoTix.BitButton)("alarm_ChkDoNothing").Checked, C(Of MivoTix.BitButton)("alarm_ChkStandby").Checked})
+
+        ' Menu tubemeter (merged into the main menu), "Fenstereinstellungen zurücksetzen".
+        Dim menu As ToolStripMenuItem = DirectCast(Main.Controls.OfType(Of TD.SandBar.MenuBar)().Single(), MenuStrip).Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "&tubemeter")
+        menu.DropDownItems(1).PerformClick()
+        Assert.Same(C(Of Control)("dc_tubemeter").Parent, W.DocumentContainer.SelectedTab)
+    End Sub
+
+    <Fact>
+    Public Sub FlashStopsAtAFileWithoutAValidSignatureBeforeAnyFrame()
+        Start()
+        ' No routine of the program writes an .afd4 file, so only an unsigned one can be offered.
+        Dim file As String = Path.Combine(Application.StartupPath, "firmwareupdates", "unsigned.afd4")
+        IO.File.WriteAllBytes(file, New Byte(&H10010 + &H70 - 1) {})
+        Dim frames As Integer = IO.File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Length
+        Dim flash As MethodInfo = GetType(frm_tubemeter_Rev1).GetMethod("Flash", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.False(CBool(flash.Invoke(W, {file, 0, Field("Cd_TubemeterData")})))
+        Assert.Equal(frames, IO.File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Length)
+    End Sub
+
+    <Fact>
+    Public Sub ServesTheUsbDeviceToANetworkClientWindow()
+        Devices = ProgramFiles.Prepare()
+        ' The USB record shares the device on 127.0.0.1:48101; the network record points there.
+        Dim intern As New DatabaseAccess
+        intern.ConnectToDatabase(Path.Combine(Application.StartupPath, "database", "norvozadata.mdb"), "")
+        Dim record As New myDeviceDataStruct With {.ProductName = "tubemeter Revision 1", .DeviceSerial = "2002", .DeviceName = "tubemeter Revision 1",
+            .DeviceConnection = "USB", .DeviceConnectionString = "", .DeviceType = 1, .DeviceReadTimer = 1, .DeviceLoggingTimer = 5,
+            .NetworkSendPort = 48102, .NetworkRecivePort = 48101, .NetworkAccess = True, .NetworkAccessName = "Tank", .NetworkWriteAccess = True,
+            .NetworkReadPassword = "", .NetworkWritePasswort = ""}
+        intern.AddDeviceInformation(record)
+        record.DeviceSerial = "1"
+        record.DeviceType = 2
+        record.DeviceConnectionString = "127.0.0.1"
+        record.NetworkAccess = False
+        intern.AddDeviceInformation(record)
+        intern.DisconnectFromDatabase()
+        Start(prepare:=False)
+        Dim records() As myDeviceDataStruct = Nothing
+        frm_Main.DataBaseIntern.GetDevicesToShow(records)
+        ' As CreateDeviceWindows opens the window of a reachable network device.
+        Dim clientRecord As myDeviceDataStruct = records.Single(Function(r) r.DeviceType = 2)
+        clientRecord.DeviceConnection = "Network"
+        Dim client As New frm_tubemeter_Rev1 With {.MdiParent = Main, .DeviceData = clientRecord}
+        client.Show()
+        Try
+            Assert.True(PumpUntil(Function() C(Of MivoTix.Label)("tubemeter_BarLevelPercentValueAvg", client).Text = "64 %"))
+            Assert.Equal("02002", C(Of MivoTix.Label)("disp_TmSerial", client).Text)
+            ' The client's LED switch reaches the USB device through the serving window.
+            Dim frames As Integer = File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Length
+            C(Of Button)("tubemeter_LedBlink", client).PerformClick()
+            Assert.True(PumpUntil(Function() File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Length > frames AndAlso LastFrame() = DataFrame(&H6), 4))
+        Finally
+            client.Close()
+        End Try
+    End Sub
+End Class
