@@ -173,9 +173,11 @@ Partial Public Class frm_tubemeter_Rev1
         'Einstellungen an Gerät senden
         '------------------------------------------------------------------------------------------------------------------------------
         ' Konfiguration bearbeiten
-        ' The whole register is written, so it starts from what the USB device holds now.
+        ' The whole register is written, so it starts from what the USB device holds now. Without
+        ' a connected USB device (network client, device not found) the register is not known yet.
+        If Cd_HIDConnected = False Then Exit Sub
         Dim ReadOk As Boolean
-        If Cd_HIDConnected Then Cd_TubemeterData.CreateStructureFromString(Cd_HIDControl.DirectReadFromDevice(Cd_HIDDeviceIndex, ReadOk))
+        Cd_TubemeterData.CreateStructureFromString(Cd_HIDControl.DirectReadFromDevice(Cd_HIDDeviceIndex, ReadOk))
         Dim Config As Byte = Cd_TubemeterData.Config
         SetBit(Config, 4, tubemeter_LedBlink.Checked)
         Cd_TubemeterData.Config = Config
