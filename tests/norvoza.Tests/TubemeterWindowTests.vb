@@ -309,10 +309,11 @@ Public Class TubemeterWindowTests
         Try
             Assert.True(PumpUntil(Function() C(Of MivoTix.Label)("tubemeter_BarLevelPercentValueAvg", client).Text = "64 %"))
             Assert.Equal("02002", C(Of MivoTix.Label)("disp_TmSerial", client).Text)
-            ' The client's LED switch reaches the USB device through the serving window.
-            Dim frames As Integer = File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Length
+            ' Opening the client sent nothing; its LED switch reaches the USB device through the serving window.
+            Dim frames = Function() File.ReadAllLines(Path.Combine(Devices, "tubemeter.out"))
+            Assert.Equal({DataFrame(&H6)}, frames())
             C(Of Button)("tubemeter_LedBlink", client).PerformClick()
-            Assert.True(PumpUntil(Function() File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Length > frames AndAlso LastFrame() = DataFrame(&H6), 4))
+            Assert.True(PumpUntil(Function() frames().SequenceEqual({DataFrame(&H6), DataFrame(&H6)}), 4))
         Finally
             client.Close()
         End Try
