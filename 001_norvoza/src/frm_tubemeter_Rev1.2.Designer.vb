@@ -1242,7 +1242,7 @@ Partial Public Class frm_tubemeter_Rev1
         Me.alarm_ChkDoNothing.Name = "alarm_ChkDoNothing"
         Me.alarm_ChkDoNothing.Size = New System.Drawing.Size(16, 16)
         Me.alarm_ChkDoNothing.TabIndex = 2010
-        Me.alarm_ChkDoNothing.TrueColor = System.Drawing.Color.Lime
+        Me.alarm_ChkDoNothing.TrueColor = System.Drawing.Color.White
         Me.alarm_ChkDoNothing.TrueImage = CType(resources.GetObject("alarm_ChkDoNothing.TrueImage"), System.Drawing.Image)
         '
         'alarm_ChkDoNothingLabel
