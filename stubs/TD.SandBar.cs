@@ -73,7 +73,7 @@ namespace TD.SandBar
     {
         private Form ownerForm;
         private MenuBar merged;
-        private Form mergedChild;
+        private Form mergedChild, activeChild;
 
         public MenuBar()
         {
@@ -92,7 +92,16 @@ namespace TD.SandBar
             {
                 ownerForm = value;
                 value.MdiChildActivate += OwnerForm_MdiChildActivate;
+                // Mono raises MdiChildActivate only when a child is shown, not when one is clicked.
+                Application.Idle += OwnerForm_Idle;
+                value.Disposed += (s, e) => Application.Idle -= OwnerForm_Idle;
             }
+        }
+
+        private void OwnerForm_Idle(object sender, EventArgs e)
+        {
+            if (ownerForm.ActiveMdiChild != activeChild)
+                Merge(ownerForm.ActiveMdiChild);
         }
 
         private void OwnerForm_MdiChildActivate(object sender, EventArgs e)
@@ -109,6 +118,7 @@ namespace TD.SandBar
 
         private void Merge(Form child)
         {
+            activeChild = child;
             if (merged != null)
             {
                 ToolStripManager.RevertMerge(this, merged);
