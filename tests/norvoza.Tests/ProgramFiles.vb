@@ -83,6 +83,29 @@ Public Module ProgramFiles
         Return dialog
     End Function
 
+    ''' <summary>
+    ''' Writes a firmware file in the .afd4 format the flash code reads: the 64 KB image encrypted
+    ''' with AES-256-CBC, the IV, the key, then the image's SHA-512.
+    ''' </summary>
+    Public Sub WriteFirmware(ByVal image() As Byte, ByVal file As String)
+        Using aes As New Security.Cryptography.RijndaelManaged With {.KeySize = 256}
+            Dim data() As Byte = aes.CreateEncryptor().TransformFinalBlock(image, 0, image.Length)
+            IO.File.WriteAllBytes(file, data.Concat(aes.IV).Concat(aes.Key).Concat(New Security.Cryptography.SHA512Managed().ComputeHash(image)).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Runs the action and answers every message box it shows with OK.</summary>
+    Public Sub AnswerOk(ByVal opens As Action)
+        Dim answer As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler answer.Tick, Sub()
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToArray()
+                                        box.DialogResult = DialogResult.OK
+                                    Next
+                                End Sub
+        opens()
+        answer.Dispose()
+    End Sub
+
     ''' <summary>Runs the message loop until the condition holds or the time is up.</summary>
     Public Function PumpUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
         Dim deadline As Date = Date.Now.AddSeconds(seconds)

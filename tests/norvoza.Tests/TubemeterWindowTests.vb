@@ -270,15 +270,28 @@ Public Class TubemeterWindowTests
     End Sub
 
     <Fact>
-    Public Sub FlashStopsAtAFileWithoutAValidSignatureBeforeAnyFrame()
+    Public Sub FlashWritesASignedFirmwareInFramesAndRescans()
         Start()
-        ' No routine of the program writes an .afd4 file, so only an unsigned one can be offered.
-        Dim file As String = Path.Combine(Application.StartupPath, "firmwareupdates", "unsigned.afd4")
-        IO.File.WriteAllBytes(file, New Byte(&H10010 + &H70 - 1) {})
-        Dim frames As Integer = IO.File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Length
+        ' OS 1.00-1.10, firmware 100-110, hardware 1.00, vendor 0C70, product 1003, big endian.
+        Dim image(&HFFFF) As Byte
+        Array.Copy(New Byte() {0, 100, 0, 110, 0, 100, 0, 110, 0, 100, 0, 100, 0, 103, CByte(AscW("T"c)), &HC, &H70, &H10, &H3}, image, 19)
+        image(&HDC00) = &H5A
+        Dim file As String = Path.Combine(Application.StartupPath, "firmwareupdates", "tubemeter.afd4")
+        ProgramFiles.WriteFirmware(image, file)
+        Dim out As String = Path.Combine(Devices, "tubemeter.out")
+        Dim before As Integer = IO.File.ReadAllLines(out).Length
         Dim flash As MethodInfo = GetType(frm_tubemeter_Rev1).GetMethod("Flash", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Assert.False(CBool(flash.Invoke(W, {file, 0, Field("Cd_TubemeterData")})))
-        Assert.Equal(frames, IO.File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).Length)
+        ProgramFiles.AnswerOk(Sub() flash.Invoke(W, {file, 0, Field("Cd_TubemeterData")}))
+
+        ' The unlock frame, 288 blocks of 16 bytes (XOR 5Ah) from DC00h to EDFFh, then the reset
+        ' (the rebuilt window writes its register after it).
+        Dim frames() As String = IO.File.ReadAllLines(out).Skip(before).ToArray()
+        Assert.Equal(289, frames.Count(Function(f) f.StartsWith("64 ")))
+        Assert.StartsWith("64 56 69 23 AE E3 6C 19 99", frames(0))
+        Assert.StartsWith("64 00 5A 5A", frames(1))
+        Assert.StartsWith("65", frames(289))
+        ' FlashenBeendet runs the main window's rescan, which builds a new window.
+        Assert.True(PumpUntil(Function() W.IsDisposed AndAlso Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
     End Sub
 
     <Fact>
