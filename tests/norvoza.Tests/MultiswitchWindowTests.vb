@@ -1,0 +1,109 @@
+Imports System.IO
+Imports System.Reflection
+Imports norvoza
+
+''' <summary>
+''' The multiswitch window's jobs on the sample device alone (the other sample devices are taken
+''' away): controls are found by name, handlers are the ones the controls call, and what the device
+''' received is read back from multiswitch.out.
+''' </summary>
+Public Class MultiswitchWindowTests
+    Private Devices As String
+    Private Main As frm_Main
+    Private Win As frm_multiswitch_Rev141
+
+    Private Sub Open()
+        If Devices Is Nothing Then
+            Devices = ProgramFiles.Prepare()
+            For Each other As String In Directory.GetFiles(Devices, "*.dev").Where(Function(f) Not f.EndsWith("multiswitch.dev"))
+                File.Delete(other)
+            Next
+        End If
+        Main = New frm_Main
+        Main.Show()
+        Assert.True(PumpUntil(Function() Main.MdiChildren.Length = 1))
+        Win = CType(Main.MdiChildren(0), frm_multiswitch_Rev141)
+        Assert.True(PumpUntil(Function() If(Win.MultiswitchReadString, "").Length > 60))
+    End Sub
+
+    Private Function Ctl(Of T As Control)(ByVal name As String) As T
+        Return CType(Win.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Function Field(ByVal name As String) As Object
+        Return GetType(frm_multiswitch_Rev141).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Win)
+    End Function
+
+    ''' <summary>Calls a handler of the window as its control does.</summary>
+    Private Sub Handler(ByVal name As String)
+        GetType(frm_multiswitch_Rev141).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(Win, {Nothing, EventArgs.Empty})
+    End Sub
+
+    Private Sub Tab(ByVal name As String)
+        Ctl(Of TD.SandDock.DockControl)(name).Activate()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types the value into the box and presses Enter.</summary>
+    Private Sub Type(ByVal box As String, ByVal value As String)
+        Dim b As MivoTix.TextBox = Ctl(Of MivoTix.TextBox)(box)
+        b.Text = value
+        GetType(MivoTix.TextBox).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+    ''' <summary>The frames the device received, as hex lines.</summary>
+    Private Function Frames() As String()
+        Dim out As String = Path.Combine(Devices, "multiswitch.out")
+        Return If(File.Exists(out), File.ReadAllLines(out), New String() {})
+    End Function
+
+    ''' <summary>Changes one byte of the report the device returns from now on.</summary>
+    Private Sub SetReportByte(ByVal index As Integer, ByVal value As Byte)
+        Dim dev As String = Path.Combine(Devices, "multiswitch.dev")
+        Dim lines() As String = File.ReadAllLines(dev)
+        Dim i As Integer = Array.FindIndex(lines, Function(l) l.StartsWith("report="))
+        Dim bytes() As String = lines(i).Substring(7).Split(" "c)
+        bytes(index) = value.ToString("X2")
+        lines(i) = "report=" & String.Join(" ", bytes)
+        File.WriteAllLines(dev, lines)
+    End Sub
+
+    <Fact>
+    Public Sub ShowsTheDeviceStateOnEveryTab()
+        Open()
+        Try
+            Tab("dc_Out")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.TextBox)("led_Pwm1").Text = "26"))
+            Assert.Equal({"26", "26", "16", "0"}, {"led_Pwm1", "led_Pwm2", "led_Pwm3", "led_Pwm4"}.Select(Function(n) Ctl(Of MivoTix.TextBox)(n).Text))
+            Assert.Equal("26", Ctl(Of MivoTix.TextBox)("amp_Pwm1").Text)
+            ' Without jumper J3 the boxes show the status bits (LED 1, 2; amp 1), with it PWM > 0 (LED 3 too).
+            Assert.Equal({True, True, False}, {"led_Out1", "led_Out2", "led_Out3"}.Select(Function(n) Ctl(Of MivoTix.BitButton)(n).Checked))
+            Assert.Equal({True, False}, {"amp_Out1", "amp_Out2"}.Select(Function(n) Ctl(Of MivoTix.BitButton)(n).Checked))
+            Assert.True(Ctl(Of MivoTix.BitButton)("rel_OnOff").Checked)
+            Assert.All({1, 2, 3, 4, 5, 6, 7, 8}, Sub(k) Assert.Equal(Drawing.Color.Silver, Ctl(Of Button)("key_Button" & k).BackColor))
+
+            Tab("dc_Settings")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_Serial").Text = "01001"))
+            Assert.Equal({(1.05).ToString("F2"), (1.41).ToString("F2"), (1.0).ToString("F2"), "0003", "06 / 2007"},
+                         {"set_Firmware", "set_Os", "set_Hardware", "set_Flash", "set_Date"}.Select(Function(n) Ctl(Of MivoTix.Label)(n).Text))
+            Assert.Equal("Jumper gesetzt", Ctl(Of MivoTix.Label)("set_J3Text").Text)
+
+            Tab("dc_aquastream")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.TextBox)("aquastream_Strom1").Text = "500"))
+            Assert.Equal({(1.0).ToString("F2"), (12.0).ToString("F2"), (6.0).ToString("F1"), "Status: OK"},
+                         {"aquastream_Fw1", "aquastream_Spannung1", "aquastream_Leistung1", "aquastrem_Status1"}.Select(Function(n) Ctl(Of Control)(n).Text))
+            Assert.Equal(50, Ctl(Of MivoTix.TextBox)("aquastream_Freq1").ValueInt)
+            Assert.Equal(47, Ctl(Of MivoTix.BarGraph)("aquastream_Bar1").Value)
+            Assert.False(Ctl(Of GroupBox)("aquastream_As2Group").Enabled)
+            Assert.Equal("Kein aquastream angeschlossen", Ctl(Of Control)("aquastrem_Status2").Text)
+
+            SetReportByte(67, &H10)
+            Tab("dc_Settings")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_J3Text").Text = "Jumper nicht gesetzt"))
+            Tab("dc_Out")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.BitButton)("led_Out3").Checked))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+End Class
