@@ -30,8 +30,11 @@ Public Class MultiswitchWindowTests
         Return CType(Win.Controls.Find(name, True)(0), T)
     End Function
 
+    ''' <summary>A private field of the window (WithEvents fields are properties).</summary>
     Private Function Field(ByVal name As String) As Object
-        Return GetType(frm_multiswitch_Rev141).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Win)
+        Dim f As FieldInfo = GetType(frm_multiswitch_Rev141).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        If f Is Nothing Then Return GetType(frm_multiswitch_Rev141).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Win)
+        Return f.GetValue(Win)
     End Function
 
     ''' <summary>Calls a handler of the window as its control does.</summary>
@@ -68,6 +71,15 @@ Public Class MultiswitchWindowTests
         File.WriteAllLines(dev, lines)
     End Sub
 
+    ''' <summary>The last frame the device received, as bytes.</summary>
+    Private Function LastFrame() As Byte()
+        Return Frames().Last().Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
+    End Function
+
+    Private Sub Click(ByVal name As String)
+        Ctl(Of Button)(name).PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ShowsTheDeviceStateOnEveryTab()
         Open()
@@ -102,6 +114,41 @@ Public Class MultiswitchWindowTests
             Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_J3Text").Text = "Jumper nicht gesetzt"))
             Tab("dc_Out")
             Assert.True(PumpUntil(Function() Ctl(Of MivoTix.BitButton)("led_Out3").Checked))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SwitchesOutputsAndSetsPwmAquastreamAndReadInterval()
+        Open()
+        Try
+            Tab("dc_Out")
+            PumpUntil(Function() Ctl(Of MivoTix.TextBox)("led_Pwm1").Text = "26")
+            ' LED 4 on: PWM 1Ah and status bit 8 go out in a whole OUTPUT frame (frame byte k = report byte k-1).
+            Click("led_Out4")
+            Assert.Equal("67 1A 1A 10 1A 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 0B 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames().Last())
+            Type("led_Pwm2", "13")
+            Assert.Equal(13, LastFrame()(2))
+            Click("amp_Out8")
+            Assert.Equal({&H67, &H1A, &H81}, {LastFrame()(0), LastFrame()(16), LastFrame()(20)})
+            Type("amp_Pwm1", "5")
+            Assert.Equal(5, LastFrame()(9))
+            Click("rel_OnOff")
+            Assert.Equal(0, LastFrame()(21))
+
+            Tab("dc_aquastream")
+            Type("aquastream_Freq1", "47")
+            Assert.Equal(50, LastFrame()(22))
+            Click("aquastream_DeaerLabel1")
+            Assert.Equal(151, LastFrame()(22))
+            Click("aquastream_StandardfreqLabel1")
+            Assert.Equal(250, LastFrame()(22))
+            Assert.All(Frames(), Sub(f) Assert.StartsWith("67 ", f))
+
+            Tab("dc_Settings")
+            Type("set_UsbReadSpeed", "3")
+            Assert.Equal(3000, CType(Field("ReadTimer"), Timer).Interval)
         Finally
             Main.Close()
         End Try
