@@ -153,4 +153,40 @@ Public Class MultiswitchWindowTests
             Main.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub RecordsListsPlaysAndDeletesAMacro()
+        Open()
+        Try
+            Tab("dc_Macro")
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "blink"
+            Click("mac_SaveMacro")
+            ' The sample device does not take the written outputs into its report, so a later read
+            ' would undo them: step 2 is recorded right after the click.
+            Tab("dc_Out")
+            Click("led_Out5")
+            Tab("dc_Macro")
+            Click("mac_SaveMacro")
+            Assert.Equal("2", Ctl(Of MivoTix.Label)("mac_Step").Text)
+            Dim list As ListBox = Ctl(Of ListBox)("mac_MacroListBox")
+            Assert.Equal({"blink"}, list.Items.Cast(Of DataBaseAccessDeclerations.myMultiswitchMakroList)().Select(Function(m) m.MakroName))
+
+            list.SelectedIndex = 0
+            Assert.Equal("blink", Ctl(Of MivoTix.TextBox)("mac_PlayMacroName").Text)
+            Dim before As Integer = Frames().Length
+            Click("mac_PlayMacro")
+            Assert.True(PumpUntil(Function() Frames().Length = before + 2))
+            ' The steps in order: the device's state (status 03h), then LED 5 on (PWM 1Ah, status 13h).
+            Assert.Equal({"67 1A 1A 10 00 00", "67 1A 1A 10 00 1A"}, Frames().Skip(before).Select(Function(f) f.Substring(0, 17)))
+            Assert.Equal({&H3, &H13}, Frames().Skip(before).Select(Function(f) Convert.ToInt32(f.Substring(19 * 3, 2), 16)))
+
+            Click("mac_MacroDelete")
+            Assert.Equal(0, list.Items.Count)
+            Dim stored As New ArrayList
+            frm_Main.DataBaseIntern.MultiswitchGetKeyList(stored)
+            Assert.Empty(stored)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
 End Class
