@@ -189,4 +189,44 @@ Public Class MultiswitchWindowTests
             Main.Close()
         End Try
     End Sub
+
+    ''' <summary>A C# script that switches the relay off and LED 8 to PWM 7 through the window's HID control.</summary>
+    Private Function ScriptFile() As String
+        Dim script As String = Path.Combine(Devices, "relay.cs")
+        File.WriteAllText(script, "//[C#]" & vbLf &
+            "public string StartScript(myTranslationClasses.multiswitch_Rev141 WriteData, ref myTranslationClasses.multiswitch_Rev141 ReadData, MyUSB.HidControl Usb, int UsbAdress) {" & vbLf &
+            "  WriteData.RelaisStatus = 0; WriteData.LedPwm[8] = 7;" & vbLf &
+            "  Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT));" & vbLf &
+            "  return """"; }")
+        Return script
+    End Function
+
+    <Fact>
+    Public Sub AKeyPressRunsItsMacroOrScriptAndIsAcknowledged()
+        Open()
+        Try
+            Tab("dc_Macro")
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "key"
+            Click("mac_SaveMacro")
+            Tab("dc_key")
+            Ctl(Of ComboBox)("key_Button1MakroSelect").SelectedIndex = 0
+            Click("key_Button1MakroEnable")
+            Ctl(Of MivoTix.TextBox)("key_Button2ScriptPath").Text = ScriptFile()
+            Click("key_Button2ScriptEnable")
+            Dim before As Integer = Frames().Length
+
+            SetReportByte(65, &HC0)
+            Assert.True(PumpUntil(Function() Ctl(Of Button)("key_Button1").BackColor = Drawing.Color.LimeGreen))
+            Assert.Equal(Drawing.Color.LimeGreen, Ctl(Of Button)("key_Button2").BackColor)
+            Assert.Equal(Drawing.Color.Silver, Ctl(Of Button)("key_Button3").BackColor)
+            ' The macro's thread acknowledges and plays its step; the script writes its frame; the next tick acknowledges.
+            Assert.True(PumpUntil(Function() Frames().Skip(before).Count(Function(f) f.StartsWith("63 ")) >= 2 And Frames().Skip(before).Any(Function(f) f.StartsWith("67 ") And f.Substring(8 * 3, 2) = "07"), 20))
+            Dim macroStep As String = "67 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01"
+            Assert.Contains(Frames().Skip(before), Function(f) f.StartsWith(macroStep))
+            Dim script As String = Frames().Skip(before).Single(Function(f) f.StartsWith("67 ") And f.Substring(8 * 3, 2) = "07")
+            Assert.Equal("00", script.Substring(21 * 3, 2))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
 End Class
