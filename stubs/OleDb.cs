@@ -4,6 +4,8 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.IO;
+using System.Linq;
+using System.Text;
 using System.Text.RegularExpressions;
 using Mono.Data.Sqlite;
 
@@ -102,7 +104,12 @@ namespace OleDb
         public int Fill(DataTable dataTable)
         {
             var read = new DataTable();
-            var count = OleDbException.Run(() => Prepared(true).Fill(read));
+            var count = OleDbException.Run(() =>
+            {
+                var n = Prepared(true).Fill(read);
+                WholeTexts(read);
+                return n;
+            });
             foreach (DataColumn column in read.Columns)
                 if (!dataTable.Columns.Contains(column.ColumnName))
                     dataTable.Columns.Add(column.ColumnName, JetType(column.DataType));
@@ -114,6 +121,32 @@ namespace OleDb
                 row.AcceptChanges();
             }
             return count;
+        }
+
+        // SQLite hands a TEXT value back only up to its first NUL, where Jet gives the whole text (a device
+        // report kept as text holds many): the text columns are read again as their bytes.
+        void WholeTexts(DataTable read)
+        {
+            var texts = read.Columns.Cast<DataColumn>().Where(c => c.DataType == typeof(string)).ToArray();
+            if (texts.Length == 0 || read.Rows.Count == 0) return;
+            var select = SelectCommand.ToSqlite();
+            select.CommandText = "SELECT " + string.Join(", ", texts.Select(c => "CAST([" + c.ColumnName + "] AS BLOB)")) + " FROM (" + select.CommandText + ")";
+            var close = select.Connection.State != ConnectionState.Open;
+            if (close) select.Connection.Open();
+            try
+            {
+                using (var reader = select.ExecuteReader())
+                    foreach (DataRow row in read.Rows)
+                    {
+                        reader.Read();
+                        for (var i = 0; i < texts.Length; i++)
+                            if (reader.GetValue(i) is byte[] bytes) row[texts[i]] = Encoding.UTF8.GetString(bytes);
+                    }
+            }
+            finally
+            {
+                if (close) select.Connection.Close();
+            }
         }
 
         public DataTable[] FillSchema(DataTable dataTable, SchemaType schemaType)
