@@ -248,6 +248,9 @@ Partial Public Class frm_multiswitch_Rev141
         End If
     End Sub
     Private Sub WriteToDevice(ByVal Data As myTranslationClasses.multiswitch_Rev141, ByVal TransferType As myTranslationClasses.multiswitch_Rev141.TransferTypeRegister)
+        ' A timer that is off stays off: a closed window still gets a write when its focused box
+        ' loses the focus on closing, and must not start polling again.
+        Dim Polling As Boolean = ReadTimer.Enabled
         If Cd_Devicedata.DeviceConnection = "Network" Then
             ' Disabling and re-enabling the timer restarts its countdown, so the next poll comes a
             ' full interval after the write.
@@ -257,7 +260,7 @@ Partial Public Class frm_multiswitch_Rev141
             Me.MultiswitchWriteString = t
             Network.WriteDeviceData(Cd_Devicedata.DeviceConnectionString, Cd_Devicedata.NetworkWritePasswort, t)
             Me.MultiswitchWriteFlag = True
-            ReadTimer.Enabled = True
+            ReadTimer.Enabled = Polling
         Else
             ReadTimer.Enabled = False
             Me.MultiswitchWriteString = Data.CreateStringFromStructure(TransferType)
@@ -266,7 +269,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Me.MultiswitchWriteString)
             End If
             Me.MultiswitchWriteFlag = True
-            ReadTimer.Enabled = True
+            ReadTimer.Enabled = Polling
         End If
 
     End Sub
