@@ -42,7 +42,7 @@ namespace MivoTix.Network
 		}
 
 		/// <summary>
-		/// Listens on every address and handles each connection on a pool thread, then closes it; a
+		/// Listens on every address and handles each connection on a thread of its own, then closes it; a
 		/// connection that fails is dropped. A new listener on a port stops the one this process
 		/// opened there before, so a closed window's port can be opened again.
 		/// </summary>
@@ -68,12 +68,16 @@ namespace MivoTix.Network
 					while (true)
 					{
 						TcpClient client = listener.AcceptTcpClient();
-						ThreadPool.QueueUserWorkItem(delegate
+						// Not on the pool: the handler waits for the other side, whose connection the pool
+						// completes when it is in this process too.
+						Thread handler = new Thread(delegate ()
 						{
 							try { accepted(client); }
 							catch (Exception) { }
 							finally { client.Close(); }
 						});
+						handler.IsBackground = true;
+						handler.Start();
 					}
 				}
 				catch (Exception) { } // stopped

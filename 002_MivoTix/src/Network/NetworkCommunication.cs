@@ -73,7 +73,9 @@ namespace MivoTix.Network
 			DataMessage message = new DataMessage();
 			message.Password = password;
 			message.Data = Encode(data);
-			ThreadPool.QueueUserWorkItem(delegate
+			// A thread of its own, not one of the pool: waiting here for the connection, which the pool
+			// completes, would let a few requests at once starve the pool into their timeouts.
+			Thread request = new Thread(delegate ()
 			{
 				string report = null;
 				try
@@ -93,6 +95,8 @@ namespace MivoTix.Network
 				if (type == ReadRequest)
 					NetInterop.Raise(context, delegate { if (NetworkRequestDeviceData != null) NetworkRequestDeviceData(-1, report ?? "", report != null); });
 			});
+			request.IsBackground = true;
+			request.Start();
 		}
 
 		/// <summary>
