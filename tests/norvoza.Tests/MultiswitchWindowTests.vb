@@ -13,11 +13,17 @@ Public Class MultiswitchWindowTests
     Private Win As frm_multiswitch_Rev141
 
     Private Sub Open()
+        ' As under Application.Run: what other threads raise for the windows comes on this thread.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         If Devices Is Nothing Then
             Devices = ProgramFiles.Prepare()
             For Each other As String In Directory.GetFiles(Devices, "*.dev").Where(Function(f) Not f.EndsWith("multiswitch.dev"))
                 File.Delete(other)
             Next
+        Else
+            ' Started again on the same databases: as Prepare does, a fresh USB control for the main window.
+            frm_Main.HIDControl = New MyUSB.HidControl
+            frm_Main.MdiDeleteWindowState.Clear()
         End If
         Main = New frm_Main
         Main.Show()
@@ -190,16 +196,28 @@ Public Class MultiswitchWindowTests
         End Try
     End Sub
 
-    ''' <summary>A C# script that switches the relay off and LED 8 to PWM 7 through the window's HID control.</summary>
-    Private Function ScriptFile() As String
-        Dim script As String = Path.Combine(Devices, "relay.cs")
+    Private Const Relay As String = "WriteData.RelaisStatus = 0; WriteData.LedPwm[8] = 7; Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT)); return """";"
+
+    ''' <summary>A C# script file whose StartScript runs the body (Relay: relay off, LED 8 to PWM 7).</summary>
+    Private Function ScriptFile(ByVal name As String, ByVal body As String) As String
+        Dim script As String = Path.Combine(Devices, name)
         File.WriteAllText(script, "//[C#]" & vbLf &
-            "public string StartScript(myTranslationClasses.multiswitch_Rev141 WriteData, ref myTranslationClasses.multiswitch_Rev141 ReadData, MyUSB.HidControl Usb, int UsbAdress) {" & vbLf &
-            "  WriteData.RelaisStatus = 0; WriteData.LedPwm[8] = 7;" & vbLf &
-            "  Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT));" & vbLf &
-            "  return """"; }")
+            "public string StartScript(myTranslationClasses.multiswitch_Rev141 WriteData, ref myTranslationClasses.multiswitch_Rev141 ReadData, MyUSB.HidControl Usb, int UsbAdress) {" & vbLf & body & " }")
         Return script
     End Function
+
+    ''' <summary>Answers the next file dialog as a user does: types the path and presses OK.</summary>
+    Private Sub AnswerFileDialog(ByVal file As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               d.ActiveControl.Text = file
+                               CType(d.AcceptButton, Button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
 
     <Fact>
     Public Sub AKeyPressRunsItsMacroOrScriptAndIsAcknowledged()
@@ -211,7 +229,7 @@ Public Class MultiswitchWindowTests
             Tab("dc_key")
             Ctl(Of ComboBox)("key_Button1MakroSelect").SelectedIndex = 0
             Click("key_Button1MakroEnable")
-            Ctl(Of MivoTix.TextBox)("key_Button2ScriptPath").Text = ScriptFile()
+            Ctl(Of MivoTix.TextBox)("key_Button2ScriptPath").Text = ScriptFile("relay.cs", Relay)
             Click("key_Button2ScriptEnable")
             Dim before As Integer = Frames().Length
 
@@ -225,6 +243,156 @@ Public Class MultiswitchWindowTests
             Assert.Contains(Frames().Skip(before), Function(f) f.StartsWith(macroStep))
             Dim script As String = Frames().Skip(before).Single(Function(f) f.StartsWith("67 ") And f.Substring(8 * 3, 2) = "07")
             Assert.Equal("00", script.Substring(21 * 3, 2))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadsSavesRunsAndStopsScriptsAndRunsTheAutostartScript()
+        Open()
+        Try
+            Tab("dc_Script")
+            Dim box As RichTextBox = Ctl(Of RichTextBox)("scr_ScriptBox")
+            Dim looping As String = ScriptFile("loop.cs", "while (true) { Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT)); System.Threading.Thread.Sleep(100); }")
+            AnswerFileDialog(looping)
+            Click("scr_LoadScript")
+            Assert.Equal(looping, Ctl(Of MivoTix.TextBox)("scr_ScriptPath").Text)
+            Assert.Equal(File.ReadAllText(looping), box.Text)
+            Dim copy As String = Path.Combine(Devices, "copy.cs")
+            AnswerFileDialog(copy)
+            Click("scr_SaveScript")
+            Assert.Equal(box.Text, File.ReadAllText(copy))
+
+            Dim before As Integer = Frames().Length
+            Click("scr_StartScript")
+            Assert.True(PumpUntil(Function() Frames().Length > before + 3, 20))
+            Click("scr_StopScript")
+            Dim stopped As Integer = Frames().Length
+            PumpUntil(Function() False, 1)
+            Assert.InRange(Frames().Length, stopped, stopped + 1)
+
+            ' Mono has no VB compiler (vbnc): a VB script ends in the window's compilation message.
+            box.Text = "''[VB]" & vbLf & "Public Function StartScript() As String" & vbLf & "End Function"
+            Click("scr_StartScript")
+            Dim message As Form = Nothing
+            Assert.True(PumpUntil(Function()
+                                      message = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                      Return message IsNot Nothing
+                                  End Function, 20))
+            Assert.StartsWith("Compilation Errors", CStr(message.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(message)))
+            message.Invoke(New MethodInvoker(AddressOf message.Close))
+
+            AnswerFileDialog(ScriptFile("relay.cs", Relay))
+            Click("scr_LoadScript")
+            Click("scr_AutostartScipt")
+        Finally
+            Main.Close()
+        End Try
+        ' Started again, the window runs the autostart script.
+        Dim last As Integer = Frames().Length
+        Open()
+        Try
+            Assert.True(PumpUntil(Function() Frames().Skip(last).Any(Function(f) f.Substring(8 * 3, 2) = "07"), 20))
+            Assert.True(Ctl(Of MivoTix.BitButton)("scr_AutostartScipt").Checked)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavesToTheDeviceResetsTheDisplayAndRestoresSettingsAndLayout()
+        Open()
+        Try
+            Handler("mnu_MultiswitchSaveData_Activate")
+            Assert.Equal("66 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames().Last())
+            Dim designer As TabPage = Win.DocumentContainer.SelectedTab
+            Tab("dc_Macro")
+            Handler("mnu_DisplayDefault_Activate")
+            Assert.Same(designer, Win.DocumentContainer.SelectedTab)
+
+            Tab("dc_Settings")
+            Type("set_UsbReadSpeed", "2")
+            Tab("dc_key")
+            Ctl(Of MivoTix.TextBox)("key_Button3ScriptPath").Text = "k3.cs"
+            Click("key_Button3ScriptEnable")
+            Win.Size = New Drawing.Size(600, 450)
+            Tab("dc_aquastream")
+        Finally
+            Main.Close()
+        End Try
+        Dim last As Integer = Frames().Length
+        Open()
+        Try
+            ' The outputs go back to the state last read, in one whole frame.
+            Assert.True(PumpUntil(Function() Frames().Length > last))
+            Assert.Equal("67 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames()(last))
+            Assert.Equal("dc_aquastream", Win.DocumentContainer.SelectedTab.Controls(0).Name)
+            Assert.Equal(2, Ctl(Of MivoTix.TextBox)("set_UsbReadSpeed").ValueInt)
+            Assert.Equal(2000, CType(Field("ReadTimer"), Timer).Interval)
+            Assert.Equal("k3.cs", Ctl(Of MivoTix.TextBox)("key_Button3ScriptPath").Text)
+            Assert.True(Ctl(Of MivoTix.BitButton)("key_Button3ScriptEnable").Checked)
+            Assert.Equal(New Drawing.Size(600, 450), Win.Size)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FlashingStopsAtTheSignatureOfAFileTheProgramDidNotMake()
+        Open()
+        Try
+            Dim afd4 As String = Path.Combine(Devices, "update.afd4")
+            File.WriteAllBytes(afd4, New Byte(65663) {})
+            Dim before As Integer = Frames().Length
+            AnswerFileDialog(afd4)
+            Handler("mnu_flash_Activate")
+            Assert.Equal(before, Frames().Length)
+            Assert.True(CType(Field("ReadTimer"), Timer).Enabled)
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is frm_flashPoupup)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ServesTheUsbDeviceToANetworkDeviceWindow()
+        Open()
+        Main.Close()
+        Dim records() As DataBaseAccessDeclerations.myDeviceDataStruct = Nothing
+        frm_Main.DataBaseIntern.GetDevicesToShow(records)
+        Dim usb As DataBaseAccessDeclerations.myDeviceDataStruct = records(0)
+        usb.NetworkAccess = True
+        usb.NetworkWriteAccess = True
+        usb.NetworkSendPort = 48000
+        usb.NetworkRecivePort = 48001
+        frm_Main.DataBaseIntern.UpdateDeviceInformation(usb)
+        Dim net As DataBaseAccessDeclerations.myDeviceDataStruct = usb
+        net.DeviceType = 2
+        net.DeviceConnection = "Network"
+        net.DeviceConnectionString = "127.0.0.1"
+        frm_Main.DataBaseIntern.AddDeviceInformation(net)
+        frm_Main.DataBaseIntern.GetDeviceInformationByConnectionType(2, records)
+        net = records(0)
+
+        Open()
+        Dim server As frm_multiswitch_Rev141 = Win
+        ' The network device's window, made as the main window makes it once the server answers.
+        Win = New frm_multiswitch_Rev141 With {.MdiParent = Main}
+        Win.DeviceData = net
+        Win.Show()
+        Try
+            Assert.True(PumpUntil(Function() If(Win.MultiswitchReadString, "").Length > 60))
+            Tab("dc_Settings")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_Serial").Text = "01001"))
+            Tab("dc_Out")
+            Click("led_Out4")
+            ' The server writes the client's frame to the device on its next tick.
+            Assert.True(PumpUntil(Function() Frames().Any(Function(f) f.StartsWith("67 1A 1A 10 1A 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 0B 01 01"))))
+            ' Closed, the window polls no more, though its focused box wrote once more on leaving.
+            Win.Close()
+            Assert.False(CType(Field("ReadTimer"), Timer).Enabled)
+            PumpUntil(Function() False, 1)
         Finally
             Main.Close()
         End Try
