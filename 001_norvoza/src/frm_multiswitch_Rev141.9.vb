@@ -472,11 +472,17 @@ Partial Public Class frm_multiswitch_Rev141
     ''' </summary>
     Private Sub mak_RefreshComboBox(ByVal Box As FlatComboBox)
         Dim TempList As ArrayList
+        ' The rebound box selects its first macro: the key gets back the macro it had, if it is
+        ' still there.
+        Dim Selected As String = Me.mak_GetSelectetMakroName(Box)
         TempList = New ArrayList(Me.mak_MakroList)
         Box.DataSource = Nothing
         Box.DataSource = TempList
         Box.DisplayMember = "MakroName"
         Box.ValueMember = "MakroId"
+        If Selected IsNot Nothing AndAlso Box.FindStringExact(Selected) >= 0 Then
+            Box.SelectedIndex = Box.FindStringExact(Selected)
+        End If
     End Sub
 
     Private Function mak_GetSelectetMakroName(ByVal Box As FlatComboBox) As String
