@@ -223,12 +223,22 @@ Public Class MultiswitchWindowTests
     Public Sub AKeyPressRunsItsMacroOrScriptAndIsAcknowledged()
         Open()
         Try
+            ' Key 1 gets the second of three macros: "b" sets LED 6 to PWM 9.
             Tab("dc_Macro")
-            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "key"
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "a"
+            Click("mac_SaveMacro")
+            Tab("dc_Out")
+            Type("led_Pwm6", "9")
+            Tab("dc_Macro")
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "b"
             Click("mac_SaveMacro")
             Tab("dc_key")
-            Ctl(Of ComboBox)("key_Button1MakroSelect").SelectedIndex = 0
+            Ctl(Of ComboBox)("key_Button1MakroSelect").SelectedIndex = 1
             Click("key_Button1MakroEnable")
+            Tab("dc_Macro")
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "c"
+            Click("mac_SaveMacro")
+            Tab("dc_key")
             Ctl(Of MivoTix.TextBox)("key_Button2ScriptPath").Text = ScriptFile("relay.cs", Relay)
             Click("key_Button2ScriptEnable")
             Dim before As Integer = Frames().Length
@@ -237,10 +247,9 @@ Public Class MultiswitchWindowTests
             Assert.True(PumpUntil(Function() Ctl(Of Button)("key_Button1").BackColor = Drawing.Color.LimeGreen))
             Assert.Equal(Drawing.Color.LimeGreen, Ctl(Of Button)("key_Button2").BackColor)
             Assert.Equal(Drawing.Color.Silver, Ctl(Of Button)("key_Button3").BackColor)
-            ' The macro's thread acknowledges and plays its step; the script writes its frame; the next tick acknowledges.
+            ' The macro's thread acknowledges and plays macro b; the script writes its frame; the next tick acknowledges.
             Assert.True(PumpUntil(Function() Frames().Skip(before).Count(Function(f) f.StartsWith("63 ")) >= 2 And Frames().Skip(before).Any(Function(f) f.StartsWith("67 ") And f.Substring(8 * 3, 2) = "07"), 20))
-            Dim macroStep As String = "67 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01"
-            Assert.Contains(Frames().Skip(before), Function(f) f.StartsWith(macroStep))
+            Assert.Contains(Frames().Skip(before), Function(f) f.StartsWith("67 1A 1A 10 00 00 09 00 00 1A"))
             Dim script As String = Frames().Skip(before).Single(Function(f) f.StartsWith("67 ") And f.Substring(8 * 3, 2) = "07")
             Assert.Equal("00", script.Substring(21 * 3, 2))
         Finally
@@ -254,7 +263,7 @@ Public Class MultiswitchWindowTests
         Try
             Tab("dc_Script")
             Dim box As RichTextBox = Ctl(Of RichTextBox)("scr_ScriptBox")
-            Dim looping As String = ScriptFile("loop.cs", "while (true) { Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT)); System.Threading.Thread.Sleep(100); }")
+            Dim looping As String = ScriptFile("loop.cs", "for (int i = 0; i < 200; i++) { Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT)); System.Threading.Thread.Sleep(100); } return """";")
             AnswerFileDialog(looping)
             Click("scr_LoadScript")
             Assert.Equal(looping, Ctl(Of MivoTix.TextBox)("scr_ScriptPath").Text)
@@ -312,7 +321,7 @@ Public Class MultiswitchWindowTests
             Assert.Same(designer, Win.DocumentContainer.SelectedTab)
 
             Tab("dc_Settings")
-            Type("set_UsbReadSpeed", "2")
+            Type("set_UsbReadSpeed", "5")
             Tab("dc_key")
             Ctl(Of MivoTix.TextBox)("key_Button3ScriptPath").Text = "k3.cs"
             Click("key_Button3ScriptEnable")
@@ -328,8 +337,8 @@ Public Class MultiswitchWindowTests
             Assert.True(PumpUntil(Function() Frames().Length > last))
             Assert.Equal("67 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames()(last))
             Assert.Equal("dc_aquastream", Win.DocumentContainer.SelectedTab.Controls(0).Name)
-            Assert.Equal(2, Ctl(Of MivoTix.TextBox)("set_UsbReadSpeed").ValueInt)
-            Assert.Equal(2000, CType(Field("ReadTimer"), Timer).Interval)
+            Assert.Equal(5, Ctl(Of MivoTix.TextBox)("set_UsbReadSpeed").ValueInt)
+            Assert.Equal(5000, CType(Field("ReadTimer"), Timer).Interval)
             Assert.Equal("k3.cs", Ctl(Of MivoTix.TextBox)("key_Button3ScriptPath").Text)
             Assert.True(Ctl(Of MivoTix.BitButton)("key_Button3ScriptEnable").Checked)
             Assert.Equal(New Drawing.Size(600, 450), Win.Size)
@@ -376,7 +385,6 @@ Public Class MultiswitchWindowTests
         net = records(0)
 
         Open()
-        Dim server As frm_multiswitch_Rev141 = Win
         ' The network device's window, made as the main window makes it once the server answers.
         Win = New frm_multiswitch_Rev141 With {.MdiParent = Main}
         Win.DeviceData = net
