@@ -65,9 +65,9 @@ Partial Public Class frm_multiswitch_Rev141
                 Dim strLenght As Integer = 4
 
                 ' The language tag is read from characters 2 to 5, so SourceCode must start with
-                ' two characters followed by "[VB]" or "[C#]". A source shorter than six
-                ' characters throws here, before the Try below.
-                language = parameters.ToString(2, strLenght)
+                ' two characters followed by "[VB]" or "[C#]". A shorter source (an empty box, a
+                ' missing key script) has no tag and runs nothing, as an unknown tag.
+                language = Mid(parameters.ToString, 3, strLenght)
   
                 Try
                     Select Case language
