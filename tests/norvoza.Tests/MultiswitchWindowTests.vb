@@ -1,0 +1,408 @@
+Imports System.IO
+Imports System.Reflection
+Imports norvoza
+
+''' <summary>
+''' The multiswitch window's jobs on the sample device alone (the other sample devices are taken
+''' away): controls are found by name, handlers are the ones the controls call, and what the device
+''' received is read back from multiswitch.out.
+''' </summary>
+Public Class MultiswitchWindowTests
+    Private Devices As String
+    Private Main As frm_Main
+    Private Win As frm_multiswitch_Rev141
+
+    Private Sub Open()
+        ' As under Application.Run: what other threads raise for the windows comes on this thread.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        If Devices Is Nothing Then
+            Devices = ProgramFiles.Prepare()
+            For Each other As String In Directory.GetFiles(Devices, "*.dev").Where(Function(f) Not f.EndsWith("multiswitch.dev"))
+                File.Delete(other)
+            Next
+        Else
+            ' Started again on the same databases: as Prepare does, a fresh USB control for the main window.
+            frm_Main.HIDControl = New MyUSB.HidControl
+            frm_Main.MdiDeleteWindowState.Clear()
+        End If
+        Main = New frm_Main
+        Main.Show()
+        Assert.True(PumpUntil(Function() Main.MdiChildren.Length = 1))
+        Win = CType(Main.MdiChildren(0), frm_multiswitch_Rev141)
+        Assert.True(PumpUntil(Function() If(Win.MultiswitchReadString, "").Length > 60))
+    End Sub
+
+    Private Function Ctl(Of T As Control)(ByVal name As String) As T
+        Return CType(Win.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>A private field of the window (WithEvents fields are properties).</summary>
+    Private Function Field(ByVal name As String) As Object
+        Dim f As FieldInfo = GetType(frm_multiswitch_Rev141).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        If f Is Nothing Then Return GetType(frm_multiswitch_Rev141).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Win)
+        Return f.GetValue(Win)
+    End Function
+
+    ''' <summary>Calls a handler of the window as its control does.</summary>
+    Private Sub Handler(ByVal name As String)
+        GetType(frm_multiswitch_Rev141).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(Win, {Nothing, EventArgs.Empty})
+    End Sub
+
+    Private Sub Tab(ByVal name As String)
+        Ctl(Of TD.SandDock.DockControl)(name).Activate()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types the value into the box and presses Enter.</summary>
+    Private Sub Type(ByVal box As String, ByVal value As String)
+        Dim b As MivoTix.TextBox = Ctl(Of MivoTix.TextBox)(box)
+        b.Text = value
+        GetType(MivoTix.TextBox).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+    ''' <summary>The frames the device received, as hex lines.</summary>
+    Private Function Frames() As String()
+        Dim out As String = Path.Combine(Devices, "multiswitch.out")
+        Return If(File.Exists(out), File.ReadAllLines(out), New String() {})
+    End Function
+
+    ''' <summary>Changes one byte of the report the device returns from now on.</summary>
+    Private Sub SetReportByte(ByVal index As Integer, ByVal value As Byte)
+        Dim dev As String = Path.Combine(Devices, "multiswitch.dev")
+        Dim lines() As String = File.ReadAllLines(dev)
+        Dim i As Integer = Array.FindIndex(lines, Function(l) l.StartsWith("report="))
+        Dim bytes() As String = lines(i).Substring(7).Split(" "c)
+        bytes(index) = value.ToString("X2")
+        lines(i) = "report=" & String.Join(" ", bytes)
+        File.WriteAllLines(dev, lines)
+    End Sub
+
+    ''' <summary>The last frame the device received, as bytes.</summary>
+    Private Function LastFrame() As Byte()
+        Return Frames().Last().Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
+    End Function
+
+    Private Sub Click(ByVal name As String)
+        Ctl(Of Button)(name).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ShowsTheDeviceStateOnEveryTab()
+        Open()
+        Try
+            Tab("dc_Out")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.TextBox)("led_Pwm1").Text = "26"))
+            Assert.Equal({"26", "26", "16", "0"}, {"led_Pwm1", "led_Pwm2", "led_Pwm3", "led_Pwm4"}.Select(Function(n) Ctl(Of MivoTix.TextBox)(n).Text))
+            Assert.Equal("26", Ctl(Of MivoTix.TextBox)("amp_Pwm1").Text)
+            ' Without jumper J3 the boxes show the status bits (LED 1, 2; amp 1), with it PWM > 0 (LED 3 too).
+            Assert.Equal({True, True, False}, {"led_Out1", "led_Out2", "led_Out3"}.Select(Function(n) Ctl(Of MivoTix.BitButton)(n).Checked))
+            Assert.Equal({True, False}, {"amp_Out1", "amp_Out2"}.Select(Function(n) Ctl(Of MivoTix.BitButton)(n).Checked))
+            Assert.True(Ctl(Of MivoTix.BitButton)("rel_OnOff").Checked)
+            Assert.All({1, 2, 3, 4, 5, 6, 7, 8}, Sub(k) Assert.Equal(Drawing.Color.Silver, Ctl(Of Button)("key_Button" & k).BackColor))
+
+            Tab("dc_Settings")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_Serial").Text = "01001"))
+            Assert.Equal({(1.05).ToString("F2"), (1.41).ToString("F2"), (1.0).ToString("F2"), "0003", "06 / 2007"},
+                         {"set_Firmware", "set_Os", "set_Hardware", "set_Flash", "set_Date"}.Select(Function(n) Ctl(Of MivoTix.Label)(n).Text))
+            Assert.Equal("Jumper gesetzt", Ctl(Of MivoTix.Label)("set_J3Text").Text)
+
+            Tab("dc_aquastream")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.TextBox)("aquastream_Strom1").Text = "500"))
+            Assert.Equal({(1.0).ToString("F2"), (12.0).ToString("F2"), (6.0).ToString("F1"), "Status: OK"},
+                         {"aquastream_Fw1", "aquastream_Spannung1", "aquastream_Leistung1", "aquastrem_Status1"}.Select(Function(n) Ctl(Of Control)(n).Text))
+            Assert.Equal(50, Ctl(Of MivoTix.TextBox)("aquastream_Freq1").ValueInt)
+            Assert.Equal(47, Ctl(Of MivoTix.BarGraph)("aquastream_Bar1").Value)
+            Assert.False(Ctl(Of GroupBox)("aquastream_As2Group").Enabled)
+            Assert.Equal("Kein aquastream angeschlossen", Ctl(Of Control)("aquastrem_Status2").Text)
+
+            SetReportByte(67, &H10)
+            Tab("dc_Settings")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_J3Text").Text = "Jumper nicht gesetzt"))
+            Tab("dc_Out")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.BitButton)("led_Out3").Checked))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SwitchesOutputsAndSetsPwmAquastreamAndReadInterval()
+        Open()
+        Try
+            Tab("dc_Out")
+            PumpUntil(Function() Ctl(Of MivoTix.TextBox)("led_Pwm1").Text = "26")
+            ' LED 4 on: PWM 1Ah and status bit 8 go out in a whole OUTPUT frame (frame byte k = report byte k-1).
+            Click("led_Out4")
+            Assert.Equal("67 1A 1A 10 1A 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 0B 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames().Last())
+            Type("led_Pwm2", "13")
+            Assert.Equal(13, LastFrame()(2))
+            Click("amp_Out8")
+            Assert.Equal({&H67, &H1A, &H81}, {LastFrame()(0), LastFrame()(16), LastFrame()(20)})
+            Type("amp_Pwm1", "5")
+            Assert.Equal(5, LastFrame()(9))
+            Click("rel_OnOff")
+            Assert.Equal(0, LastFrame()(21))
+
+            Tab("dc_aquastream")
+            Type("aquastream_Freq1", "47")
+            Assert.Equal(50, LastFrame()(22))
+            Click("aquastream_DeaerLabel1")
+            Assert.Equal(151, LastFrame()(22))
+            Click("aquastream_StandardfreqLabel1")
+            Assert.Equal(250, LastFrame()(22))
+            Assert.All(Frames(), Sub(f) Assert.StartsWith("67 ", f))
+
+            Tab("dc_Settings")
+            Type("set_UsbReadSpeed", "3")
+            Assert.Equal(3000, CType(Field("ReadTimer"), Timer).Interval)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RecordsListsPlaysAndDeletesAMacro()
+        Open()
+        Try
+            Tab("dc_Macro")
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "blink"
+            Click("mac_SaveMacro")
+            ' The sample device does not take the written outputs into its report, so a later read
+            ' would undo them: step 2 is recorded right after the click.
+            Tab("dc_Out")
+            Click("led_Out5")
+            Tab("dc_Macro")
+            Click("mac_SaveMacro")
+            Assert.Equal("2", Ctl(Of MivoTix.Label)("mac_Step").Text)
+            Dim list As ListBox = Ctl(Of ListBox)("mac_MacroListBox")
+            Assert.Equal({"blink"}, list.Items.Cast(Of DataBaseAccessDeclerations.myMultiswitchMakroList)().Select(Function(m) m.MakroName))
+
+            list.SelectedIndex = 0
+            Assert.Equal("blink", Ctl(Of MivoTix.TextBox)("mac_PlayMacroName").Text)
+            Dim before As Integer = Frames().Length
+            Click("mac_PlayMacro")
+            Assert.True(PumpUntil(Function() Frames().Length = before + 2))
+            ' The steps in order: the device's state (status 03h), then LED 5 on (PWM 1Ah, status 13h).
+            Assert.Equal({"67 1A 1A 10 00 00", "67 1A 1A 10 00 1A"}, Frames().Skip(before).Select(Function(f) f.Substring(0, 17)))
+            Assert.Equal({&H3, &H13}, Frames().Skip(before).Select(Function(f) Convert.ToInt32(f.Substring(19 * 3, 2), 16)))
+
+            Click("mac_MacroDelete")
+            Assert.Equal(0, list.Items.Count)
+            Dim stored As New ArrayList
+            frm_Main.DataBaseIntern.MultiswitchGetKeyList(stored)
+            Assert.Empty(stored)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    Private Const Relay As String = "WriteData.RelaisStatus = 0; WriteData.LedPwm[8] = 7; Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT)); return """";"
+
+    ''' <summary>A C# script file whose StartScript runs the body (Relay: relay off, LED 8 to PWM 7).</summary>
+    Private Function ScriptFile(ByVal name As String, ByVal body As String) As String
+        Dim script As String = Path.Combine(Devices, name)
+        File.WriteAllText(script, "//[C#]" & vbLf &
+            "public string StartScript(myTranslationClasses.multiswitch_Rev141 WriteData, ref myTranslationClasses.multiswitch_Rev141 ReadData, MyUSB.HidControl Usb, int UsbAdress) {" & vbLf & body & " }")
+        Return script
+    End Function
+
+    ''' <summary>Answers the next file dialog as a user does: types the path and presses OK.</summary>
+    Private Sub AnswerFileDialog(ByVal file As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               d.ActiveControl.Text = file
+                               CType(d.AcceptButton, Button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    <Fact>
+    Public Sub AKeyPressRunsItsMacroOrScriptAndIsAcknowledged()
+        Open()
+        Try
+            ' Key 1 gets the second of three macros: "b" sets LED 6 to PWM 9.
+            Tab("dc_Macro")
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "a"
+            Click("mac_SaveMacro")
+            Tab("dc_Out")
+            Type("led_Pwm6", "9")
+            Tab("dc_Macro")
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "b"
+            Click("mac_SaveMacro")
+            Tab("dc_key")
+            Ctl(Of ComboBox)("key_Button1MakroSelect").SelectedIndex = 1
+            Click("key_Button1MakroEnable")
+            Tab("dc_Macro")
+            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "c"
+            Click("mac_SaveMacro")
+            Tab("dc_key")
+            Ctl(Of MivoTix.TextBox)("key_Button2ScriptPath").Text = ScriptFile("relay.cs", Relay)
+            Click("key_Button2ScriptEnable")
+            Dim before As Integer = Frames().Length
+
+            SetReportByte(65, &HC0)
+            Assert.True(PumpUntil(Function() Ctl(Of Button)("key_Button1").BackColor = Drawing.Color.LimeGreen))
+            Assert.Equal(Drawing.Color.LimeGreen, Ctl(Of Button)("key_Button2").BackColor)
+            Assert.Equal(Drawing.Color.Silver, Ctl(Of Button)("key_Button3").BackColor)
+            ' The macro's thread acknowledges and plays macro b; the script writes its frame; the next tick acknowledges.
+            Assert.True(PumpUntil(Function() Frames().Skip(before).Count(Function(f) f.StartsWith("63 ")) >= 2 And Frames().Skip(before).Any(Function(f) f.StartsWith("67 ") And f.Substring(8 * 3, 2) = "07"), 20))
+            Assert.Contains(Frames().Skip(before), Function(f) f.StartsWith("67 1A 1A 10 00 00 09 00 00 1A"))
+            Dim script As String = Frames().Skip(before).Single(Function(f) f.StartsWith("67 ") And f.Substring(8 * 3, 2) = "07")
+            Assert.Equal("00", script.Substring(21 * 3, 2))
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadsSavesRunsAndStopsScriptsAndRunsTheAutostartScript()
+        Open()
+        Try
+            Tab("dc_Script")
+            Dim box As RichTextBox = Ctl(Of RichTextBox)("scr_ScriptBox")
+            Dim looping As String = ScriptFile("loop.cs", "for (int i = 0; i < 200; i++) { Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT)); System.Threading.Thread.Sleep(100); } return """";")
+            AnswerFileDialog(looping)
+            Click("scr_LoadScript")
+            Assert.Equal(looping, Ctl(Of MivoTix.TextBox)("scr_ScriptPath").Text)
+            Assert.Equal(File.ReadAllText(looping), box.Text)
+            Dim copy As String = Path.Combine(Devices, "copy.cs")
+            AnswerFileDialog(copy)
+            Click("scr_SaveScript")
+            Assert.Equal(box.Text, File.ReadAllText(copy))
+
+            Dim before As Integer = Frames().Length
+            Click("scr_StartScript")
+            Assert.True(PumpUntil(Function() Frames().Length > before + 3, 20))
+            Click("scr_StopScript")
+            Dim stopped As Integer = Frames().Length
+            PumpUntil(Function() False, 1)
+            Assert.InRange(Frames().Length, stopped, stopped + 1)
+
+            ' Mono has no VB compiler (vbnc): a VB script ends in the window's compilation message.
+            box.Text = "''[VB]" & vbLf & "Public Function StartScript() As String" & vbLf & "End Function"
+            Click("scr_StartScript")
+            Dim message As Form = Nothing
+            Assert.True(PumpUntil(Function()
+                                      message = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                      Return message IsNot Nothing
+                                  End Function, 20))
+            Assert.StartsWith("Compilation Errors", CStr(message.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(message)))
+            message.Invoke(New MethodInvoker(AddressOf message.Close))
+
+            AnswerFileDialog(ScriptFile("relay.cs", Relay))
+            Click("scr_LoadScript")
+            Click("scr_AutostartScipt")
+        Finally
+            Main.Close()
+        End Try
+        ' Started again, the window runs the autostart script.
+        Dim last As Integer = Frames().Length
+        Open()
+        Try
+            Assert.True(PumpUntil(Function() Frames().Skip(last).Any(Function(f) f.Substring(8 * 3, 2) = "07"), 20))
+            Assert.True(Ctl(Of MivoTix.BitButton)("scr_AutostartScipt").Checked)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavesToTheDeviceResetsTheDisplayAndRestoresSettingsAndLayout()
+        Open()
+        Try
+            Handler("mnu_MultiswitchSaveData_Activate")
+            Assert.Equal("66 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames().Last())
+            Dim designer As TabPage = Win.DocumentContainer.SelectedTab
+            Tab("dc_Macro")
+            Handler("mnu_DisplayDefault_Activate")
+            Assert.Same(designer, Win.DocumentContainer.SelectedTab)
+
+            Tab("dc_Settings")
+            Type("set_UsbReadSpeed", "5")
+            Tab("dc_key")
+            Ctl(Of MivoTix.TextBox)("key_Button3ScriptPath").Text = "k3.cs"
+            Click("key_Button3ScriptEnable")
+            Win.Size = New Drawing.Size(600, 450)
+            Tab("dc_aquastream")
+        Finally
+            Main.Close()
+        End Try
+        Dim last As Integer = Frames().Length
+        Open()
+        Try
+            ' The outputs go back to the state last read, in one whole frame.
+            Assert.True(PumpUntil(Function() Frames().Length > last))
+            Assert.Equal("67 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames()(last))
+            Assert.Equal("dc_aquastream", Win.DocumentContainer.SelectedTab.Controls(0).Name)
+            Assert.Equal(5, Ctl(Of MivoTix.TextBox)("set_UsbReadSpeed").ValueInt)
+            Assert.Equal(5000, CType(Field("ReadTimer"), Timer).Interval)
+            Assert.Equal("k3.cs", Ctl(Of MivoTix.TextBox)("key_Button3ScriptPath").Text)
+            Assert.True(Ctl(Of MivoTix.BitButton)("key_Button3ScriptEnable").Checked)
+            Assert.Equal(New Drawing.Size(600, 450), Win.Size)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FlashingStopsAtTheSignatureOfAFileTheProgramDidNotMake()
+        Open()
+        Try
+            Dim afd4 As String = Path.Combine(Devices, "update.afd4")
+            File.WriteAllBytes(afd4, New Byte(65663) {})
+            Dim before As Integer = Frames().Length
+            AnswerFileDialog(afd4)
+            Handler("mnu_flash_Activate")
+            Assert.Equal(before, Frames().Length)
+            Assert.True(CType(Field("ReadTimer"), Timer).Enabled)
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is frm_flashPoupup)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ServesTheUsbDeviceToANetworkDeviceWindow()
+        Open()
+        Main.Close()
+        Dim records() As DataBaseAccessDeclerations.myDeviceDataStruct = Nothing
+        frm_Main.DataBaseIntern.GetDevicesToShow(records)
+        Dim usb As DataBaseAccessDeclerations.myDeviceDataStruct = records(0)
+        usb.NetworkAccess = True
+        usb.NetworkWriteAccess = True
+        usb.NetworkSendPort = 48000
+        usb.NetworkRecivePort = 48001
+        frm_Main.DataBaseIntern.UpdateDeviceInformation(usb)
+        Dim net As DataBaseAccessDeclerations.myDeviceDataStruct = usb
+        net.DeviceType = 2
+        net.DeviceConnection = "Network"
+        net.DeviceConnectionString = "127.0.0.1"
+        frm_Main.DataBaseIntern.AddDeviceInformation(net)
+        frm_Main.DataBaseIntern.GetDeviceInformationByConnectionType(2, records)
+        net = records(0)
+
+        Open()
+        ' The network device's window, made as the main window makes it once the server answers.
+        Win = New frm_multiswitch_Rev141 With {.MdiParent = Main}
+        Win.DeviceData = net
+        Win.Show()
+        Try
+            Assert.True(PumpUntil(Function() If(Win.MultiswitchReadString, "").Length > 60))
+            Tab("dc_Settings")
+            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_Serial").Text = "01001"))
+            Tab("dc_Out")
+            Click("led_Out4")
+            ' The server writes the client's frame to the device on its next tick.
+            Assert.True(PumpUntil(Function() Frames().Any(Function(f) f.StartsWith("67 1A 1A 10 1A 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 0B 01 01"))))
+            ' Closed, the window polls no more, though its focused box wrote once more on leaving.
+            Win.Close()
+            Assert.False(CType(Field("ReadTimer"), Timer).Enabled)
+            PumpUntil(Function() False, 1)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+End Class
