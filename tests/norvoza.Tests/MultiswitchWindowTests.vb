@@ -348,17 +348,24 @@ Public Class MultiswitchWindowTests
     End Sub
 
     <Fact>
-    Public Sub FlashingStopsAtTheSignatureOfAFileTheProgramDidNotMake()
+    Public Sub FlashingSendsASignedFirmwareInFramesAndRescans()
         Open()
         Try
+            ' OS and firmware 1.00-2.00, hardware 1.00, vendor 0C70, product 1002, big endian.
+            Dim image(&HFFFF) As Byte
+            Array.Copy(New Byte() {0, 100, 0, 200, 0, 100, 0, 200, 0, 100, 0, 100, 0, 142, CByte(AscW("M"c)), &HC, &H70, &H10, &H2}, image, 19)
             Dim afd4 As String = Path.Combine(Devices, "update.afd4")
-            File.WriteAllBytes(afd4, New Byte(65663) {})
+            ProgramFiles.WriteFirmware(image, afd4)
             Dim before As Integer = Frames().Length
             AnswerFileDialog(afd4)
-            Handler("mnu_flash_Activate")
-            Assert.Equal(before, Frames().Length)
-            Assert.True(CType(Field("ReadTimer"), Timer).Enabled)
-            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is frm_flashPoupup)
+            ProgramFiles.AnswerOk(Sub() Handler("mnu_flash_Activate"))
+            ' The unlock frame, 56 blocks of 64 bytes from DC00h, then the reset.
+            Dim sent() As String = Frames().Skip(before).ToArray()
+            Assert.Equal(57, sent.Count(Function(f) f.StartsWith("64 ")))
+            Assert.StartsWith("64 56 69 23 AE E3 6C 19 99", sent(0))
+            Assert.StartsWith("65", sent(57))
+            ' FlashenBeendet runs the main window's rescan, which builds a new window.
+            Assert.True(PumpUntil(Function() Win.IsDisposed AndAlso Main.MdiChildren.OfType(Of frm_multiswitch_Rev141)().Any()))
         Finally
             Main.Close()
         End Try

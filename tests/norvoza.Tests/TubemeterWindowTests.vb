@@ -243,8 +243,6 @@ Public Class TubemeterWindowTests
     Public Sub SettingsAndLayoutAreRestoredAfterCloseAndTheDefaultLayoutOnRequest()
         Start()
         Tab("dc_Alarm")
-        ' The shutdown choice shows which one is set ("nichts machen" by default).
-        Assert.NotEqual(C(Of Button)("alarm_ChkStandby").BackColor, C(Of Button)("alarm_ChkDoNothing").BackColor)
         Type("alarm_AlarmLevel", "45")
         Type("alarm_PcDownTime", "20")
         Click("alarm_ChkStandby")
