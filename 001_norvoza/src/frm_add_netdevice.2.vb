@@ -500,7 +500,7 @@ Partial Public Class frm_add_netdevice
         ' Type 1 is the list that IpList_WhitelistRefersh reads. The blacklist uses 0.
         CurrenData.IpType = 1
         CurrenData.IpBegin = IpList_RangeBegin.Text
-        CurrenData.IpEnd = IpList_RangeEnd.Text
+        CurrenData.IpEnd = IIf(Ip2Ok, IpList_RangeEnd.Text, IpList_RangeBegin.Text)
         frm_Main.DataBaseIntern.NetworkAddIp(CurrenData)
         Me.IpList_WhitelistRefersh()
     End Sub
@@ -557,7 +557,7 @@ Partial Public Class frm_add_netdevice
         ' Type 0 is the list that IpList_BlacklistRefersh reads.
         CurrenData.IpType = 0
         CurrenData.IpBegin = IpList_RangeBegin.Text
-        CurrenData.IpEnd = IpList_RangeEnd.Text
+        CurrenData.IpEnd = IIf(Ip2Ok, IpList_RangeEnd.Text, IpList_RangeBegin.Text)
 
         frm_Main.DataBaseIntern.NetworkAddIp(CurrenData)
         Me.IpList_BlacklistRefersh()

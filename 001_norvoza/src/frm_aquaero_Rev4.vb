@@ -15,10 +15,10 @@ Public Class frm_aquaero_Rev4
     Private WithEvents ReadTimer As New System.Windows.Forms.Timer
     Private Cd_AquaeroData As New myTranslationClasses.aquaero_Rev4
     Private ValueLabels() As Label
-    Private Captions() As String = {"Name", "Serial number", "Firmware / Hardware / OS", _
-        "Temperatures (°C)", "Fan speed (rpm)", "Fan power (%)", "LED power (%)", "Flow (l/h)", _
-        "tubemeter level / wave", "Power sensors", "Power sensor power", _
-        "aquastream 1 (V / mA)", "aquastream 2 (V / mA)", "Relay / alarm status"}
+    Private Captions() As String = {"Name", "Serien Nummer", "Firmware / Hardware / OS", _
+        "Temperaturen (°C)", "Lüfterdrehzahl (U/min)", "Lüfterleistung (%)", "LED Leistung (%)", "Durchfluss (l/h)", _
+        "Füllstand / Wasserbewegung", "Powersensoren", "Powersensor Leistung", _
+        "aquastream 1 (V / mA)", "aquastream 2 (V / mA)", "Relais / Alarm Status"}
 
     Public Event FlashenBeendet(ByVal sender As Object, ByVal e As EventArgs)
 

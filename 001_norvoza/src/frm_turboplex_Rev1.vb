@@ -15,9 +15,9 @@ Public Class frm_turboplex_Rev1
     Private WithEvents ReadTimer As New System.Windows.Forms.Timer
     Private Cd_TurboplexData As New myTranslationClasses.turboplex_Rev1
     Private ValueLabels() As Label
-    Private Captions() As String = {"Serial number", "Firmware / Hardware / OS", _
-        "Firmware AVR / flash counter", "Production month / year", "Temperatures", "ADC values", _
-        "Fan / pump speed", "Fan / pump power", "Status", "Flow"}
+    Private Captions() As String = {"Serien Nummer", "Firmware / Hardware / OS", _
+        "AVR / Flash Counter", "Herstellungs Monat / Jahr", "Temperaturen", "ADC Werte", _
+        "Lüfter / Pumpe Drehzahl", "Lüfter / Pumpe Leistung", "Status", "Durchfluss"}
 
     Public Event FlashenBeendet(ByVal sender As Object, ByVal e As EventArgs)
 

@@ -131,7 +131,8 @@ Public Class NetworkWindowTests
             Member(Of TD.SandDock.DockControl)(net, "dc_IpList").Activate()
             For Each kind As String In {"Whitelist", "Blacklist"}
                 Find(Of MivoTix.TextBox)("IpList_RangeBegin").Text = "10.0.0.1"
-                Find(Of MivoTix.TextBox)("IpList_RangeEnd").Text = If(kind = "Whitelist", "10.0.0.9", "none")
+                ' The invalid end is not confirmed with Enter, so the box stays locked as the user's typing leaves it.
+                Type(Find(Of MivoTix.TextBox)("IpList_RangeEnd"), If(kind = "Whitelist", "10.0.0.9", "none"), enter:=kind = "Whitelist")
                 Find(Of Button)("IpList_" & kind & "AddIp").PerformClick()
                 Assert.Equal({If(kind = "Whitelist", "10.0.0.1 10.0.0.9", "10.0.0.1 10.0.0.1")}, Rows("IpList_" & kind))
             Next

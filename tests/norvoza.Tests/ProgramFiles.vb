@@ -106,6 +106,15 @@ Public Module ProgramFiles
         answer.Dispose()
     End Sub
 
+    ''' <summary>Types text into a box (its keys lock it, as the user's do), takes the given seconds, then presses Enter unless told not to.</summary>
+    Public Sub Type(ByVal box As MivoTix.TextBox, ByVal text As String, Optional ByVal seconds As Integer = 0, Optional ByVal enter As Boolean = True)
+        Dim press = Sub(key As Char) GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(key)})
+        box.Text = text
+        press(text.Last())
+        PumpUntil(Function() False, seconds)
+        If enter Then press(ChrW(13))
+    End Sub
+
     ''' <summary>Runs the message loop until the condition holds or the time is up.</summary>
     Public Function PumpUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
         Dim deadline As Date = Date.Now.AddSeconds(seconds)
