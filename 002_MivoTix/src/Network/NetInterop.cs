@@ -1,5 +1,5 @@
 using System;
-using System.Collections.Generic;
+using System.Collections;
 using System.IO;
 using System.Net;
 using System.Net.NetworkInformation;
@@ -10,12 +10,17 @@ using System.Threading;
 namespace MivoTix.Network
 {
 	/// <summary>
+	/// Handles one accepted connection; the listener closes it afterwards.
+	/// </summary>
+	internal delegate void ConnectionHandler(TcpClient client);
+
+	/// <summary>
 	/// Local address lookup, and the TCP helpers the other network classes share: one message per
 	/// connection, UTF-8, ended by closing the sending side; an answer may come back the same way.
 	/// </summary>
 	public class NetInterop
 	{
-		private static readonly Dictionary<int, TcpListener> listeners = new Dictionary<int, TcpListener>();
+		private static readonly Hashtable listeners = new Hashtable();
 
 		/// <summary>
 		/// The first IPv4 address of an active interface other than loopback, else 127.0.0.1.
@@ -33,12 +38,12 @@ namespace MivoTix.Network
 		/// <summary>
 		/// Raises on the thread of the given context (the UI thread), or directly when there is none.
 		/// </summary>
-		internal static void Raise(SynchronizationContext context, Action raise)
+		internal static void Raise(SynchronizationContext context, SendOrPostCallback raise, object state)
 		{
 			if (context == null)
-				raise();
+				raise(state);
 			else
-				context.Post(delegate { raise(); }, null);
+				context.Post(raise, state);
 		}
 
 		/// <summary>
@@ -46,7 +51,7 @@ namespace MivoTix.Network
 		/// connection that fails is dropped. A new listener on a port stops the one this process
 		/// opened there before, so a closed window's port can be opened again.
 		/// </summary>
-		internal static TcpListener Listen(int port, Action<TcpClient> accepted)
+		internal static TcpListener Listen(int port, ConnectionHandler accepted)
 		{
 			TcpListener listener = new TcpListener(IPAddress.Any, port);
 			// On Unix this only lets the port be bound again while closed connections wait (TIME_WAIT);
@@ -55,13 +60,33 @@ namespace MivoTix.Network
 				listener.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, true);
 			lock (listeners)
 			{
-				TcpListener old;
-				if (listeners.TryGetValue(port, out old))
+				TcpListener old = (TcpListener)listeners[port];
+				if (old != null)
 					old.Stop();
 				listeners[port] = listener;
 				listener.Start();
 			}
-			Thread thread = new Thread(delegate ()
+			Thread thread = new Thread(new ThreadStart(new Acceptor(listener, accepted).Run));
+			thread.IsBackground = true;
+			thread.Start();
+			return listener;
+		}
+
+		/// <summary>
+		/// Accepts connections until its listener is stopped.
+		/// </summary>
+		private class Acceptor
+		{
+			private readonly TcpListener listener;
+			private readonly ConnectionHandler accepted;
+
+			public Acceptor(TcpListener listener, ConnectionHandler accepted)
+			{
+				this.listener = listener;
+				this.accepted = accepted;
+			}
+
+			public void Run()
 			{
 				try
 				{
@@ -70,21 +95,20 @@ namespace MivoTix.Network
 						TcpClient client = listener.AcceptTcpClient();
 						// Not on the pool: the handler waits for the other side, whose connection the pool
 						// completes when it is in this process too.
-						Thread handler = new Thread(delegate ()
-						{
-							try { accepted(client); }
-							catch (Exception) { }
-							finally { client.Close(); }
-						});
+						Thread handler = new Thread(new ParameterizedThreadStart(Handle));
 						handler.IsBackground = true;
-						handler.Start();
+						handler.Start(client);
 					}
 				}
 				catch (Exception) { } // stopped
-			});
-			thread.IsBackground = true;
-			thread.Start();
-			return listener;
+			}
+
+			private void Handle(object client)
+			{
+				try { accepted((TcpClient)client); }
+				catch (Exception) { }
+				finally { ((TcpClient)client).Close(); }
+			}
 		}
 
 		/// <summary>

@@ -7,6 +7,10 @@ using System.Windows.Forms;
 
 namespace MivoTix.Network
 {
+	public delegate void NetworkWriteToDeviceEventHandler(string RawData);
+	public delegate void ConnectionLoseEventHandler(string Servername, string Port);
+	public delegate void NetworkRequestDeviceDataEventHandler(int Index, string ReadBuffer, bool Success);
+
 	/// <summary>
 	/// Shares one device over TCP. For a local (USB) device with network access it serves on the
 	/// receive port: it hands DeviceData to allowed readers, raises NetworkWriteToDevice for allowed
@@ -39,9 +43,9 @@ namespace MivoTix.Network
 		/// </summary>
 		public string DeviceData;
 
-		public event Action<string> NetworkWriteToDevice;
-		public event Action<string, string> ConnectionLose;
-		public event Action<int, string, bool> NetworkRequestDeviceData;
+		public event NetworkWriteToDeviceEventHandler NetworkWriteToDevice;
+		public event ConnectionLoseEventHandler ConnectionLose;
+		public event NetworkRequestDeviceDataEventHandler NetworkRequestDeviceData;
 
 		private readonly SynchronizationContext context = SynchronizationContext.Current;
 		private readonly int receivePort;
@@ -57,7 +61,7 @@ namespace MivoTix.Network
 		{
 			this.receivePort = receivePort;
 			if (networkAccess && useUsb)
-				listener = NetInterop.Listen(receivePort, Serve);
+				listener = NetInterop.Listen(receivePort, new ConnectionHandler(Serve));
 		}
 
 		/// <summary>
@@ -75,29 +79,46 @@ namespace MivoTix.Network
 			message.Data = Encode(data);
 			// A thread of its own, not one of the pool: waiting here for the connection, which the pool
 			// completes, would let a few requests at once starve the pool into their timeouts.
-			Thread request = new Thread(delegate ()
-			{
-				string report = null;
-				try
-				{
-					string answer = NetInterop.Exchange(host, receivePort, XmlProtocol.ToXml(type, message), Timeout);
-					lost = false;
-					if (answer.Length > 0)
-						report = Decode(XmlProtocol.FromXml<DataMessage>(answer).Data);
-				}
-				catch (Exception)
-				{
-					// Raised once per loss, not on every poll, until the server answers again.
-					if (!lost)
-						NetInterop.Raise(context, delegate { if (ConnectionLose != null) ConnectionLose(host, receivePort.ToString()); });
-					lost = true;
-				}
-				if (type == ReadRequest)
-					NetInterop.Raise(context, delegate { if (NetworkRequestDeviceData != null) NetworkRequestDeviceData(-1, report ?? "", report != null); });
-			});
+			Thread request = new Thread(new ParameterizedThreadStart(Exchange));
 			request.IsBackground = true;
-			request.Start();
+			request.Start(new object[] { host, type, XmlProtocol.ToXml(type, message) });
 		}
+
+		/// <summary>
+		/// Runs one request: host, type and the message to send.
+		/// </summary>
+		private void Exchange(object request)
+		{
+			object[] args = (object[])request;
+			string host = (string)args[0];
+			string report = null;
+			try
+			{
+				string answer = NetInterop.Exchange(host, receivePort, (string)args[2], Timeout);
+				lost = false;
+				if (answer.Length > 0)
+					report = Decode(((DataMessage)XmlProtocol.FromXml(answer, typeof(DataMessage))).Data);
+			}
+			catch (Exception)
+			{
+				// Raised once per loss, not on every poll, until the server answers again.
+				if (!lost)
+					NetInterop.Raise(context, new SendOrPostCallback(RaiseConnectionLose), host);
+				lost = true;
+			}
+			if ((int)args[1] == ReadRequest)
+				NetInterop.Raise(context, new SendOrPostCallback(RaiseRequestDeviceData), report);
+		}
+
+		private void RaiseConnectionLose(object host) { if (ConnectionLose != null) ConnectionLose((string)host, receivePort.ToString()); }
+
+		private void RaiseRequestDeviceData(object report)
+		{
+			if (NetworkRequestDeviceData != null)
+				NetworkRequestDeviceData(-1, report == null ? "" : (string)report, report != null);
+		}
+
+		private void RaiseWriteToDevice(object data) { if (NetworkWriteToDevice != null) NetworkWriteToDevice((string)data); }
 
 		/// <summary>
 		/// A refused or unknown message is closed without an answer; the listener closes the connection.
@@ -116,19 +137,20 @@ namespace MivoTix.Network
 			int type = new XmlProtocol().GetXmlProtcolType(xml);
 			if (type == 1001)
 			{
-				XmlProtocol.RequestHeaderData request = XmlProtocol.FromXml<XmlProtocol.RequestHeaderData>(xml);
+				XmlProtocol.RequestHeaderData request = (XmlProtocol.RequestHeaderData)XmlProtocol.FromXml(xml, typeof(XmlProtocol.RequestHeaderData));
 				client.Close();
 				NetInterop.Exchange(request.RequestIp, request.AnswerPort, XmlProtocol.ToXml(1000, HeaderData), Timeout);
 				return;
 			}
-			DataMessage message = XmlProtocol.FromXml<DataMessage>(xml);
+			DataMessage message = (DataMessage)XmlProtocol.FromXml(xml, typeof(DataMessage));
 			if (type == ReadRequest && Granted(UseReadPass, ReadPass, message.Password) && DeviceData != null)
-				NetInterop.Send(client, XmlProtocol.ToXml(DataAnswer, new DataMessage { Data = Encode(DeviceData) }));
-			else if (type == WriteRequest && AllowWrite && Granted(UseWritePass, WritePass, message.Password))
 			{
-				string data = Decode(message.Data);
-				NetInterop.Raise(context, delegate { if (NetworkWriteToDevice != null) NetworkWriteToDevice(data); });
+				DataMessage answer = new DataMessage();
+				answer.Data = Encode(DeviceData);
+				NetInterop.Send(client, XmlProtocol.ToXml(DataAnswer, answer));
 			}
+			else if (type == WriteRequest && AllowWrite && Granted(UseWritePass, WritePass, message.Password))
+				NetInterop.Raise(context, new SendOrPostCallback(RaiseWriteToDevice), Decode(message.Data));
 		}
 
 		/// <summary>
@@ -138,9 +160,18 @@ namespace MivoTix.Network
 		private bool Allowed(string ip)
 		{
 			uint address = Number(ip);
-			if (BlackList != null && Array.Exists(BlackList, r => InRange(r, address)))
+			if (InAny(BlackList, address))
 				return false;
-			return WhiteList == null || WhiteList.Length == 0 || Array.Exists(WhiteList, r => InRange(r, address));
+			return WhiteList == null || WhiteList.Length == 0 || InAny(WhiteList, address);
+		}
+
+		private static bool InAny(TIpList[] ranges, uint address)
+		{
+			if (ranges != null)
+				foreach (TIpList range in ranges)
+					if (InRange(range, address))
+						return true;
+			return false;
 		}
 
 		private static bool Granted(bool usePass, string pass, string given) { return !usePass || given == (pass ?? ""); }

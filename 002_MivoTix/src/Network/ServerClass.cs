@@ -4,6 +4,8 @@ using System.Threading;
 
 namespace MivoTix.Network
 {
+	public delegate void IncomingMessageEventHandler(ServerClass.InMessEvArgs eventargs);
+
 	/// <summary>
 	/// Listens on a port on a background thread and raises IncomingMessage for every message received,
 	/// on the thread that created it (the UI thread).
@@ -15,7 +17,7 @@ namespace MivoTix.Network
 			public string message, senderIP, HostName;
 		}
 
-		public event Action<InMessEvArgs> IncomingMessage;
+		public event IncomingMessageEventHandler IncomingMessage;
 
 		private readonly SynchronizationContext context = SynchronizationContext.Current;
 		private readonly TcpListener listener;
@@ -25,7 +27,7 @@ namespace MivoTix.Network
 		/// </summary>
 		public ServerClass(int port, bool flag, string path)
 		{
-			listener = NetInterop.Listen(port, Accepted);
+			listener = NetInterop.Listen(port, new ConnectionHandler(Accepted));
 		}
 
 		public string LocalIP { get { return NetInterop.GetLocalIP(); } }
@@ -39,8 +41,10 @@ namespace MivoTix.Network
 			e.senderIP = NetInterop.SenderIP(client);
 			client.Close();
 			e.HostName = NetInterop.HostName(e.senderIP);
-			NetInterop.Raise(context, delegate { if (IncomingMessage != null) IncomingMessage(e); });
+			NetInterop.Raise(context, new SendOrPostCallback(RaiseIncomingMessage), e);
 		}
+
+		private void RaiseIncomingMessage(object e) { if (IncomingMessage != null) IncomingMessage((InMessEvArgs)e); }
 	}
 
 	public class ClientClass

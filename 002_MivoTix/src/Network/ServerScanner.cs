@@ -8,6 +8,9 @@ namespace MivoTix.Network
 		public string IP, Hostname;
 	}
 
+	public delegate void IPfoundEventHandler(Hostdata Hostdata);
+	public delegate void ScanEventHandler();
+
 	/// <summary>
 	/// Tries x.y.z.1 to x.y.z.254 on one port with several threads. The events come on the thread that
 	/// created the scanner (the UI thread): IPfound for each address that accepts a connection,
@@ -15,8 +18,8 @@ namespace MivoTix.Network
 	/// </summary>
 	public class ServerScanner
 	{
-		public event Action<Hostdata> IPfound;
-		public event Action PerformPBStep, ScanFinished;
+		public event IPfoundEventHandler IPfound;
+		public event ScanEventHandler PerformPBStep, ScanFinished;
 
 		private readonly SynchronizationContext context = SynchronizationContext.Current;
 		private readonly string net;
@@ -40,7 +43,7 @@ namespace MivoTix.Network
 			running = threads;
 			for (int i = 0; i < threads; i++)
 			{
-				Thread thread = new Thread(Scan);
+				Thread thread = new Thread(new ThreadStart(Scan));
 				thread.IsBackground = true;
 				thread.Start();
 			}
@@ -58,13 +61,17 @@ namespace MivoTix.Network
 					Hostdata found = new Hostdata();
 					found.IP = ip;
 					found.Hostname = NetInterop.HostName(ip);
-					NetInterop.Raise(context, delegate { if (IPfound != null) IPfound(found); });
+					NetInterop.Raise(context, new SendOrPostCallback(RaiseIPfound), found);
 				}
 				catch (Exception) { } // nothing listens there
-				NetInterop.Raise(context, delegate { if (PerformPBStep != null) PerformPBStep(); });
+				NetInterop.Raise(context, new SendOrPostCallback(RaisePerformPBStep), null);
 			}
 			if (Interlocked.Decrement(ref running) == 0)
-				NetInterop.Raise(context, delegate { if (ScanFinished != null) ScanFinished(); });
+				NetInterop.Raise(context, new SendOrPostCallback(RaiseScanFinished), null);
 		}
+
+		private void RaiseIPfound(object found) { if (IPfound != null) IPfound((Hostdata)found); }
+		private void RaisePerformPBStep(object state) { if (PerformPBStep != null) PerformPBStep(); }
+		private void RaiseScanFinished(object state) { if (ScanFinished != null) ScanFinished(); }
 	}
 }

@@ -40,7 +40,7 @@ namespace MivoTix.Network
 			catch (Exception) { return -1; }
 		}
 
-		public HeaderData XmlHeaderToData(string xml) { return FromXml<HeaderData>(xml); }
+		public HeaderData XmlHeaderToData(string xml) { return (HeaderData)FromXml(xml, typeof(HeaderData)); }
 
 		internal static string ToXml(int type, object data)
 		{
@@ -54,19 +54,19 @@ namespace MivoTix.Network
 		}
 
 		/// <summary>
-		/// Fields missing from the message keep their default value.
+		/// A structure of the given type; fields missing from the message keep their default value.
 		/// </summary>
-		internal static T FromXml<T>(string xml) where T : struct
+		internal static object FromXml(string xml, Type type)
 		{
 			XmlElement root = Load(xml);
-			object data = new T();
-			foreach (FieldInfo f in typeof(T).GetFields())
+			object data = Activator.CreateInstance(type);
+			foreach (FieldInfo f in type.GetFields())
 			{
 				XmlNode n = root[f.Name];
 				if (n != null)
 					f.SetValue(data, Convert.ChangeType(n.InnerText, f.FieldType, CultureInfo.InvariantCulture));
 			}
-			return (T)data;
+			return data;
 		}
 
 		private static XmlElement Load(string xml)
