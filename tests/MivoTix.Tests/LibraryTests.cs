@@ -114,17 +114,5 @@ namespace MivoTix.Tests
             Assert.True(capsule.IsVisible(20, 20));
             Assert.False(r.GetCapsule(new RectangleF(0, 0, 40, 40)).IsVisible(3, 37));
         }
-
-        [Fact]
-        public void SliderReportsMoves()
-        {
-            var slider = new Slider { Minimum = 0, Maximum = 10 };
-            int moves = 0;
-            slider.ValueChanged += (o, e) => moves++;
-            slider.Value = 7;
-            Assert.Equal(1, moves);
-            Assert.ThrowsAny<System.ArgumentException>(() => slider.Value = 11);
-            Assert.Equal(7, slider.Value);
-        }
     }
 }

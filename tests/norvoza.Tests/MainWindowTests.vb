@@ -55,7 +55,7 @@ Public Class MainWindowTests
         ProgramFiles.Prepare()
         Dim main As frm_Main = Start()
         Try
-            Dim about As Control = main.MdiChildren.OfType(Of frm_tubemeter_Rev1).Single().Controls.Find("tubemeter_GroupAbout", True).Single()
+            Dim about As Control = Find(Of Control)(main.MdiChildren.OfType(Of frm_tubemeter_Rev1).Single(), "tubemeter_GroupAbout")
             Assert.Equal("tubmeter Informationen", about.Text)
             Click(Member(Of TD.SandBar.MenuBarItem)(main, "mnu_Language").Items(1))
             Assert.Equal("&File", Member(Of TD.SandBar.MenuBarItem)(main, "mnu_file").Text)

@@ -13,51 +13,19 @@ Public Class MultiswitchWindowTests
     Private Win As frm_multiswitch_Rev141
 
     Private Sub Open()
-        ' As under Application.Run: what other threads raise for the windows comes on this thread.
-        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         If Devices Is Nothing Then
             Devices = ProgramFiles.Prepare()
             For Each other As String In Directory.GetFiles(Devices, "*.dev").Where(Function(f) Not f.EndsWith("multiswitch.dev"))
                 File.Delete(other)
             Next
         Else
-            ' Started again on the same databases: as Prepare does, a fresh USB control for the main window.
-            frm_Main.HIDControl = New MyUSB.HidControl
-            frm_Main.MdiDeleteWindowState.Clear()
+            ProgramFiles.Restart()
         End If
         Main = New frm_Main
         Main.Show()
         Assert.True(PumpUntil(Function() Main.MdiChildren.Length = 1))
         Win = CType(Main.MdiChildren(0), frm_multiswitch_Rev141)
         Assert.True(PumpUntil(Function() If(Win.MultiswitchReadString, "").Length > 60))
-    End Sub
-
-    Private Function Ctl(Of T As Control)(ByVal name As String) As T
-        Return CType(Win.Controls.Find(name, True)(0), T)
-    End Function
-
-    ''' <summary>A private field of the window (WithEvents fields are properties).</summary>
-    Private Function Field(ByVal name As String) As Object
-        Dim f As FieldInfo = GetType(frm_multiswitch_Rev141).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
-        If f Is Nothing Then Return GetType(frm_multiswitch_Rev141).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Win)
-        Return f.GetValue(Win)
-    End Function
-
-    ''' <summary>Calls a handler of the window as its control does.</summary>
-    Private Sub Handler(ByVal name As String)
-        GetType(frm_multiswitch_Rev141).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(Win, {Nothing, EventArgs.Empty})
-    End Sub
-
-    Private Sub Tab(ByVal name As String)
-        Ctl(Of TD.SandDock.DockControl)(name).Activate()
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>Types the value into the box and presses Enter.</summary>
-    Private Sub Type(ByVal box As String, ByVal value As String)
-        Dim b As MivoTix.TextBox = Ctl(Of MivoTix.TextBox)(box)
-        b.Text = value
-        GetType(MivoTix.TextBox).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {New KeyPressEventArgs(ChrW(13))})
     End Sub
 
     ''' <summary>The frames the device received, as hex lines.</summary>
@@ -82,44 +50,40 @@ Public Class MultiswitchWindowTests
         Return Frames().Last().Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
     End Function
 
-    Private Sub Click(ByVal name As String)
-        Ctl(Of Button)(name).PerformClick()
-    End Sub
-
     <Fact>
     Public Sub ShowsTheDeviceStateOnEveryTab()
         Open()
         Try
-            Tab("dc_Out")
-            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.TextBox)("led_Pwm1").Text = "26"))
-            Assert.Equal({"26", "26", "16", "0"}, {"led_Pwm1", "led_Pwm2", "led_Pwm3", "led_Pwm4"}.Select(Function(n) Ctl(Of MivoTix.TextBox)(n).Text))
-            Assert.Equal("26", Ctl(Of MivoTix.TextBox)("amp_Pwm1").Text)
+            Tab(Win, "dc_Out")
+            Assert.True(PumpUntil(Function() Find(Of MivoTix.TextBox)(Win, "led_Pwm1").Text = "26"))
+            Assert.Equal({"26", "26", "16", "0"}, {"led_Pwm1", "led_Pwm2", "led_Pwm3", "led_Pwm4"}.Select(Function(n) Find(Of MivoTix.TextBox)(Win, n).Text))
+            Assert.Equal("26", Find(Of MivoTix.TextBox)(Win, "amp_Pwm1").Text)
             ' Without jumper J3 the boxes show the status bits (LED 1, 2; amp 1), with it PWM > 0 (LED 3 too).
-            Assert.Equal({True, True, False}, {"led_Out1", "led_Out2", "led_Out3"}.Select(Function(n) Ctl(Of MivoTix.BitButton)(n).Checked))
-            Assert.Equal({True, False}, {"amp_Out1", "amp_Out2"}.Select(Function(n) Ctl(Of MivoTix.BitButton)(n).Checked))
-            Assert.True(Ctl(Of MivoTix.BitButton)("rel_OnOff").Checked)
-            Assert.All({1, 2, 3, 4, 5, 6, 7, 8}, Sub(k) Assert.Equal(Drawing.Color.Silver, Ctl(Of Button)("key_Button" & k).BackColor))
+            Assert.Equal({True, True, False}, {"led_Out1", "led_Out2", "led_Out3"}.Select(Function(n) Find(Of MivoTix.BitButton)(Win, n).Checked))
+            Assert.Equal({True, False}, {"amp_Out1", "amp_Out2"}.Select(Function(n) Find(Of MivoTix.BitButton)(Win, n).Checked))
+            Assert.True(Find(Of MivoTix.BitButton)(Win, "rel_OnOff").Checked)
+            Assert.All({1, 2, 3, 4, 5, 6, 7, 8}, Sub(k) Assert.Equal(Drawing.Color.Silver, Find(Of Button)(Win, "key_Button" & k).BackColor))
 
-            Tab("dc_Settings")
-            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_Serial").Text = "01001"))
+            Tab(Win, "dc_Settings")
+            Assert.True(PumpUntil(Function() Find(Of MivoTix.Label)(Win, "set_Serial").Text = "01001"))
             Assert.Equal({(1.05).ToString("F2"), (1.41).ToString("F2"), (1.0).ToString("F2"), "0003", "06 / 2007"},
-                         {"set_Firmware", "set_Os", "set_Hardware", "set_Flash", "set_Date"}.Select(Function(n) Ctl(Of MivoTix.Label)(n).Text))
-            Assert.Equal("Jumper gesetzt", Ctl(Of MivoTix.Label)("set_J3Text").Text)
+                         {"set_Firmware", "set_Os", "set_Hardware", "set_Flash", "set_Date"}.Select(Function(n) Find(Of MivoTix.Label)(Win, n).Text))
+            Assert.Equal("Jumper gesetzt", Find(Of MivoTix.Label)(Win, "set_J3Text").Text)
 
-            Tab("dc_aquastream")
-            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.TextBox)("aquastream_Strom1").Text = "500"))
+            Tab(Win, "dc_aquastream")
+            Assert.True(PumpUntil(Function() Find(Of MivoTix.TextBox)(Win, "aquastream_Strom1").Text = "500"))
             Assert.Equal({(1.0).ToString("F2"), (12.0).ToString("F2"), (6.0).ToString("F1"), "Status: OK"},
-                         {"aquastream_Fw1", "aquastream_Spannung1", "aquastream_Leistung1", "aquastrem_Status1"}.Select(Function(n) Ctl(Of Control)(n).Text))
-            Assert.Equal(50, Ctl(Of MivoTix.TextBox)("aquastream_Freq1").ValueInt)
-            Assert.Equal(47, Ctl(Of MivoTix.BarGraph)("aquastream_Bar1").Value)
-            Assert.False(Ctl(Of GroupBox)("aquastream_As2Group").Enabled)
-            Assert.Equal("Kein aquastream angeschlossen", Ctl(Of Control)("aquastrem_Status2").Text)
+                         {"aquastream_Fw1", "aquastream_Spannung1", "aquastream_Leistung1", "aquastrem_Status1"}.Select(Function(n) Find(Of Control)(Win, n).Text))
+            Assert.Equal(50, Find(Of MivoTix.TextBox)(Win, "aquastream_Freq1").ValueInt)
+            Assert.Equal(47, Find(Of MivoTix.BarGraph)(Win, "aquastream_Bar1").Value)
+            Assert.False(Find(Of GroupBox)(Win, "aquastream_As2Group").Enabled)
+            Assert.Equal("Kein aquastream angeschlossen", Find(Of Control)(Win, "aquastrem_Status2").Text)
 
             SetReportByte(67, &H10)
-            Tab("dc_Settings")
-            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_J3Text").Text = "Jumper nicht gesetzt"))
-            Tab("dc_Out")
-            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.BitButton)("led_Out3").Checked))
+            Tab(Win, "dc_Settings")
+            Assert.True(PumpUntil(Function() Find(Of MivoTix.Label)(Win, "set_J3Text").Text = "Jumper nicht gesetzt"))
+            Tab(Win, "dc_Out")
+            Assert.True(PumpUntil(Function() Find(Of MivoTix.BitButton)(Win, "led_Out3").Checked))
         Finally
             Main.Close()
         End Try
@@ -129,32 +93,32 @@ Public Class MultiswitchWindowTests
     Public Sub SwitchesOutputsAndSetsPwmAquastreamAndReadInterval()
         Open()
         Try
-            Tab("dc_Out")
-            PumpUntil(Function() Ctl(Of MivoTix.TextBox)("led_Pwm1").Text = "26")
+            Tab(Win, "dc_Out")
+            PumpUntil(Function() Find(Of MivoTix.TextBox)(Win, "led_Pwm1").Text = "26")
             ' LED 4 on: PWM 1Ah and status bit 8 go out in a whole OUTPUT frame (frame byte k = report byte k-1).
-            Click("led_Out4")
+            Click(Win, "led_Out4")
             Assert.Equal("67 1A 1A 10 1A 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 0B 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames().Last())
-            Type("led_Pwm2", "13")
+            Type(Win, "led_Pwm2", "13")
             Assert.Equal(13, LastFrame()(2))
-            Click("amp_Out8")
+            Click(Win, "amp_Out8")
             Assert.Equal({&H67, &H1A, &H81}, {LastFrame()(0), LastFrame()(16), LastFrame()(20)})
-            Type("amp_Pwm1", "5")
+            Type(Win, "amp_Pwm1", "5")
             Assert.Equal(5, LastFrame()(9))
-            Click("rel_OnOff")
+            Click(Win, "rel_OnOff")
             Assert.Equal(0, LastFrame()(21))
 
-            Tab("dc_aquastream")
-            Type("aquastream_Freq1", "47")
+            Tab(Win, "dc_aquastream")
+            Type(Win, "aquastream_Freq1", "47")
             Assert.Equal(50, LastFrame()(22))
-            Click("aquastream_DeaerLabel1")
+            Click(Win, "aquastream_DeaerLabel1")
             Assert.Equal(151, LastFrame()(22))
-            Click("aquastream_StandardfreqLabel1")
+            Click(Win, "aquastream_StandardfreqLabel1")
             Assert.Equal(250, LastFrame()(22))
             Assert.All(Frames(), Sub(f) Assert.StartsWith("67 ", f))
 
-            Tab("dc_Settings")
-            Type("set_UsbReadSpeed", "3")
-            Assert.Equal(3000, CType(Field("ReadTimer"), Timer).Interval)
+            Tab(Win, "dc_Settings")
+            Type(Win, "set_UsbReadSpeed", "3")
+            Assert.Equal(3000, Member(Of Timer)(Win, "ReadTimer").Interval)
         Finally
             Main.Close()
         End Try
@@ -164,29 +128,31 @@ Public Class MultiswitchWindowTests
     Public Sub RecordsListsPlaysAndDeletesAMacro()
         Open()
         Try
-            Tab("dc_Macro")
-            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "blink"
-            Click("mac_SaveMacro")
+            Tab(Win, "dc_Macro")
+            Find(Of MivoTix.TextBox)(Win, "mac_MacroName").Text = "blink"
+            Click(Win, "mac_SaveMacro")
             ' The sample device does not take the written outputs into its report, so a later read
             ' would undo them: step 2 is recorded right after the click.
-            Tab("dc_Out")
-            Click("led_Out5")
-            Tab("dc_Macro")
-            Click("mac_SaveMacro")
-            Assert.Equal("2", Ctl(Of MivoTix.Label)("mac_Step").Text)
-            Dim list As ListBox = Ctl(Of ListBox)("mac_MacroListBox")
+            Tab(Win, "dc_Out")
+            Click(Win, "led_Out5")
+            Tab(Win, "dc_Macro")
+            Click(Win, "mac_SaveMacro")
+            Assert.Equal("2", Find(Of MivoTix.Label)(Win, "mac_Step").Text)
+            Dim list As ListBox = Find(Of ListBox)(Win, "mac_MacroListBox")
             Assert.Equal({"blink"}, list.Items.Cast(Of DataBaseAccessDeclerations.myMultiswitchMakroList)().Select(Function(m) m.MakroName))
 
             list.SelectedIndex = 0
-            Assert.Equal("blink", Ctl(Of MivoTix.TextBox)("mac_PlayMacroName").Text)
+            Assert.Equal("blink", Find(Of MivoTix.TextBox)(Win, "mac_PlayMacroName").Text)
+            ' A read while a step goes out makes the control busy and drops the step: no reads meanwhile.
+            Member(Of Timer)(Win, "ReadTimer").Stop()
             Dim before As Integer = Frames().Length
-            Click("mac_PlayMacro")
+            Click(Win, "mac_PlayMacro")
             Assert.True(PumpUntil(Function() Frames().Length = before + 2))
             ' The steps in order: the device's state (status 03h), then LED 5 on (PWM 1Ah, status 13h).
             Assert.Equal({"67 1A 1A 10 00 00", "67 1A 1A 10 00 1A"}, Frames().Skip(before).Select(Function(f) f.Substring(0, 17)))
             Assert.Equal({&H3, &H13}, Frames().Skip(before).Select(Function(f) Convert.ToInt32(f.Substring(19 * 3, 2), 16)))
 
-            Click("mac_MacroDelete")
+            Click(Win, "mac_MacroDelete")
             Assert.Equal(0, list.Items.Count)
             Dim stored As New ArrayList
             frm_Main.DataBaseIntern.MultiswitchGetKeyList(stored)
@@ -224,29 +190,29 @@ Public Class MultiswitchWindowTests
         Open()
         Try
             ' Key 1 gets the second of three macros: "b" sets LED 6 to PWM 9.
-            Tab("dc_Macro")
-            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "a"
-            Click("mac_SaveMacro")
-            Tab("dc_Out")
-            Type("led_Pwm6", "9")
-            Tab("dc_Macro")
-            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "b"
-            Click("mac_SaveMacro")
-            Tab("dc_key")
-            Ctl(Of ComboBox)("key_Button1MakroSelect").SelectedIndex = 1
-            Click("key_Button1MakroEnable")
-            Tab("dc_Macro")
-            Ctl(Of MivoTix.TextBox)("mac_MacroName").Text = "c"
-            Click("mac_SaveMacro")
-            Tab("dc_key")
-            Ctl(Of MivoTix.TextBox)("key_Button2ScriptPath").Text = ScriptFile("relay.cs", Relay)
-            Click("key_Button2ScriptEnable")
+            Tab(Win, "dc_Macro")
+            Find(Of MivoTix.TextBox)(Win, "mac_MacroName").Text = "a"
+            Click(Win, "mac_SaveMacro")
+            Tab(Win, "dc_Out")
+            Type(Win, "led_Pwm6", "9")
+            Tab(Win, "dc_Macro")
+            Find(Of MivoTix.TextBox)(Win, "mac_MacroName").Text = "b"
+            Click(Win, "mac_SaveMacro")
+            Tab(Win, "dc_key")
+            Find(Of ComboBox)(Win, "key_Button1MakroSelect").SelectedIndex = 1
+            Click(Win, "key_Button1MakroEnable")
+            Tab(Win, "dc_Macro")
+            Find(Of MivoTix.TextBox)(Win, "mac_MacroName").Text = "c"
+            Click(Win, "mac_SaveMacro")
+            Tab(Win, "dc_key")
+            Find(Of MivoTix.TextBox)(Win, "key_Button2ScriptPath").Text = ScriptFile("relay.cs", Relay)
+            Click(Win, "key_Button2ScriptEnable")
             Dim before As Integer = Frames().Length
 
             SetReportByte(65, &HC0)
-            Assert.True(PumpUntil(Function() Ctl(Of Button)("key_Button1").BackColor = Drawing.Color.LimeGreen))
-            Assert.Equal(Drawing.Color.LimeGreen, Ctl(Of Button)("key_Button2").BackColor)
-            Assert.Equal(Drawing.Color.Silver, Ctl(Of Button)("key_Button3").BackColor)
+            Assert.True(PumpUntil(Function() Find(Of Button)(Win, "key_Button1").BackColor = Drawing.Color.LimeGreen))
+            Assert.Equal(Drawing.Color.LimeGreen, Find(Of Button)(Win, "key_Button2").BackColor)
+            Assert.Equal(Drawing.Color.Silver, Find(Of Button)(Win, "key_Button3").BackColor)
             ' The macro's thread acknowledges and plays macro b; the script writes its frame; the next tick acknowledges.
             Assert.True(PumpUntil(Function() Frames().Skip(before).Count(Function(f) f.StartsWith("63 ")) >= 2 And Frames().Skip(before).Any(Function(f) f.StartsWith("67 ") And f.Substring(8 * 3, 2) = "07"), 20))
             Assert.Contains(Frames().Skip(before), Function(f) f.StartsWith("67 1A 1A 10 00 00 09 00 00 1A"))
@@ -261,40 +227,40 @@ Public Class MultiswitchWindowTests
     Public Sub LoadsSavesRunsAndStopsScriptsAndRunsTheAutostartScript()
         Open()
         Try
-            Tab("dc_Script")
-            Dim box As RichTextBox = Ctl(Of RichTextBox)("scr_ScriptBox")
+            Tab(Win, "dc_Script")
+            Dim box As RichTextBox = Find(Of RichTextBox)(Win, "scr_ScriptBox")
             Dim looping As String = ScriptFile("loop.cs", "for (int i = 0; i < 200; i++) { Usb.WriteToDevice(UsbAdress, WriteData.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.OUTPUT)); System.Threading.Thread.Sleep(100); } return """";")
             AnswerFileDialog(looping)
-            Click("scr_LoadScript")
-            Assert.Equal(looping, Ctl(Of MivoTix.TextBox)("scr_ScriptPath").Text)
+            Click(Win, "scr_LoadScript")
+            Assert.Equal(looping, Find(Of MivoTix.TextBox)(Win, "scr_ScriptPath").Text)
             Assert.Equal(File.ReadAllText(looping), box.Text)
             Dim copy As String = Path.Combine(Devices, "copy.cs")
             AnswerFileDialog(copy)
-            Click("scr_SaveScript")
+            Click(Win, "scr_SaveScript")
             Assert.Equal(box.Text, File.ReadAllText(copy))
 
             Dim before As Integer = Frames().Length
-            Click("scr_StartScript")
+            Click(Win, "scr_StartScript")
             Assert.True(PumpUntil(Function() Frames().Length > before + 3, 20))
-            Click("scr_StopScript")
+            Click(Win, "scr_StopScript")
             Dim stopped As Integer = Frames().Length
             PumpUntil(Function() False, 1)
             Assert.InRange(Frames().Length, stopped, stopped + 1)
 
             ' Mono has no VB compiler (vbnc): a VB script ends in the window's compilation message.
             box.Text = "''[VB]" & vbLf & "Public Function StartScript() As String" & vbLf & "End Function"
-            Click("scr_StartScript")
+            Click(Win, "scr_StartScript")
             Dim message As Form = Nothing
             Assert.True(PumpUntil(Function()
                                       message = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
                                       Return message IsNot Nothing
                                   End Function, 20))
-            Assert.StartsWith("Compilation Errors", CStr(message.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(message)))
+            Assert.StartsWith("Compilation Errors", Member(Of String)(message, "msgbox_text"))
             message.Invoke(New MethodInvoker(AddressOf message.Close))
 
             AnswerFileDialog(ScriptFile("relay.cs", Relay))
-            Click("scr_LoadScript")
-            Click("scr_AutostartScipt")
+            Click(Win, "scr_LoadScript")
+            Click(Win, "scr_AutostartScipt")
         Finally
             Main.Close()
         End Try
@@ -303,7 +269,7 @@ Public Class MultiswitchWindowTests
         Open()
         Try
             Assert.True(PumpUntil(Function() Frames().Skip(last).Any(Function(f) f.Substring(8 * 3, 2) = "07"), 20))
-            Assert.True(Ctl(Of MivoTix.BitButton)("scr_AutostartScipt").Checked)
+            Assert.True(Find(Of MivoTix.BitButton)(Win, "scr_AutostartScipt").Checked)
         Finally
             Main.Close()
         End Try
@@ -313,20 +279,20 @@ Public Class MultiswitchWindowTests
     Public Sub SavesToTheDeviceResetsTheDisplayAndRestoresSettingsAndLayout()
         Open()
         Try
-            Handler("mnu_MultiswitchSaveData_Activate")
+            Handle(Win, "mnu_MultiswitchSaveData_Activate")
             Assert.Equal("66 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames().Last())
             Dim designer As TabPage = Win.DocumentContainer.SelectedTab
-            Tab("dc_Macro")
-            Handler("mnu_DisplayDefault_Activate")
+            Tab(Win, "dc_Macro")
+            Handle(Win, "mnu_DisplayDefault_Activate")
             Assert.Same(designer, Win.DocumentContainer.SelectedTab)
 
-            Tab("dc_Settings")
-            Type("set_UsbReadSpeed", "5")
-            Tab("dc_key")
-            Ctl(Of MivoTix.TextBox)("key_Button3ScriptPath").Text = "k3.cs"
-            Click("key_Button3ScriptEnable")
+            Tab(Win, "dc_Settings")
+            Type(Win, "set_UsbReadSpeed", "5")
+            Tab(Win, "dc_key")
+            Find(Of MivoTix.TextBox)(Win, "key_Button3ScriptPath").Text = "k3.cs"
+            Click(Win, "key_Button3ScriptEnable")
             Win.Size = New Drawing.Size(600, 450)
-            Tab("dc_aquastream")
+            Tab(Win, "dc_aquastream")
         Finally
             Main.Close()
         End Try
@@ -337,10 +303,10 @@ Public Class MultiswitchWindowTests
             Assert.True(PumpUntil(Function() Frames().Length > last))
             Assert.Equal("67 1A 1A 10 00 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 03 01 01 FA FA " & String.Join(" ", Enumerable.Repeat("00", 41)), Frames()(last))
             Assert.Equal("dc_aquastream", Win.DocumentContainer.SelectedTab.Controls(0).Name)
-            Assert.Equal(5, Ctl(Of MivoTix.TextBox)("set_UsbReadSpeed").ValueInt)
-            Assert.Equal(5000, CType(Field("ReadTimer"), Timer).Interval)
-            Assert.Equal("k3.cs", Ctl(Of MivoTix.TextBox)("key_Button3ScriptPath").Text)
-            Assert.True(Ctl(Of MivoTix.BitButton)("key_Button3ScriptEnable").Checked)
+            Assert.Equal(5, Find(Of MivoTix.TextBox)(Win, "set_UsbReadSpeed").ValueInt)
+            Assert.Equal(5000, Member(Of Timer)(Win, "ReadTimer").Interval)
+            Assert.Equal("k3.cs", Find(Of MivoTix.TextBox)(Win, "key_Button3ScriptPath").Text)
+            Assert.True(Find(Of MivoTix.BitButton)(Win, "key_Button3ScriptEnable").Checked)
             Assert.Equal(New Drawing.Size(600, 450), Win.Size)
         Finally
             Main.Close()
@@ -358,7 +324,7 @@ Public Class MultiswitchWindowTests
             ProgramFiles.WriteFirmware(image, afd4)
             Dim before As Integer = Frames().Length
             AnswerFileDialog(afd4)
-            ProgramFiles.AnswerOk(Sub() Handler("mnu_flash_Activate"))
+            ProgramFiles.AnswerOk(Sub() Handle(Win, "mnu_flash_Activate"))
             ' The unlock frame, 56 blocks of 64 bytes from DC00h, then the reset.
             Dim sent() As String = Frames().Skip(before).ToArray()
             Assert.Equal(57, sent.Count(Function(f) f.StartsWith("64 ")))
@@ -398,15 +364,15 @@ Public Class MultiswitchWindowTests
         Win.Show()
         Try
             Assert.True(PumpUntil(Function() If(Win.MultiswitchReadString, "").Length > 60))
-            Tab("dc_Settings")
-            Assert.True(PumpUntil(Function() Ctl(Of MivoTix.Label)("set_Serial").Text = "01001"))
-            Tab("dc_Out")
-            Click("led_Out4")
+            Tab(Win, "dc_Settings")
+            Assert.True(PumpUntil(Function() Find(Of MivoTix.Label)(Win, "set_Serial").Text = "01001"))
+            Tab(Win, "dc_Out")
+            Click(Win, "led_Out4")
             ' The server writes the client's frame to the device on its next tick.
             Assert.True(PumpUntil(Function() Frames().Any(Function(f) f.StartsWith("67 1A 1A 10 1A 00 00 00 00 1A 00 00 00 00 00 00 00 00 00 0B 01 01"))))
             ' Closed, the window polls no more, though its focused box wrote once more on leaving.
             Win.Close()
-            Assert.False(CType(Field("ReadTimer"), Timer).Enabled)
+            Assert.False(Member(Of Timer)(Win, "ReadTimer").Enabled)
             PumpUntil(Function() False, 1)
         Finally
             Main.Close()

@@ -106,8 +106,24 @@ Public Module ProgramFiles
         answer.Dispose()
     End Sub
 
+    ''' <summary>A control of a window, by name.</summary>
+    Public Function Find(Of T As Control)(ByVal owner As Control, ByVal name As String) As T
+        Return CType(owner.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>Brings a tab forward, as clicking it does.</summary>
+    Public Sub Tab(ByVal owner As Control, ByVal name As String)
+        Find(Of TD.SandDock.DockControl)(owner, name).Activate()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Click(ByVal owner As Control, ByVal name As String)
+        Find(Of Button)(owner, name).PerformClick()
+    End Sub
+
     ''' <summary>Types text into a box (its keys lock it, as the user's do), takes the given seconds, then presses Enter unless told not to.</summary>
-    Public Sub Type(ByVal box As MivoTix.TextBox, ByVal text As String, Optional ByVal seconds As Integer = 0, Optional ByVal enter As Boolean = True)
+    Public Sub Type(ByVal owner As Control, ByVal name As String, ByVal text As String, Optional ByVal seconds As Integer = 0, Optional ByVal enter As Boolean = True)
+        Dim box As MivoTix.TextBox = Find(Of MivoTix.TextBox)(owner, name)
         Dim press = Sub(key As Char) GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(key)})
         box.Text = text
         press(text.Last())

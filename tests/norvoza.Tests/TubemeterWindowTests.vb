@@ -25,41 +25,12 @@ Public Class TubemeterWindowTests
         Main.Show()
         Assert.True(PumpUntil(Function() Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
         W = Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Single()
-        Assert.True(PumpUntil(Function() C(Of MivoTix.Label)("tubemeter_BarLevelPercentValueAvg").Text = "64 %"))
+        Assert.True(PumpUntil(Function() Find(Of MivoTix.Label)(W, "tubemeter_BarLevelPercentValueAvg").Text = "64 %"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Main IsNot Nothing Then Main.Close()
         Threading.Thread.CurrentThread.CurrentCulture = Culture
-    End Sub
-
-    Private Function C(Of T As Control)(ByVal name As String, Optional ByVal form As Form = Nothing) As T
-        Return DirectCast((If(form, W)).Controls.Find(name, True).Single(), T)
-    End Function
-
-    Private Function Field(ByVal name As String, Optional ByVal owner As Object = Nothing) As Object
-        owner = If(owner, W)
-        Return owner.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
-    End Function
-
-    ''' <summary>Brings a tab forward, as clicking it does.</summary>
-    Private Sub Tab(ByVal name As String)
-        C(Of TD.SandDock.DockControl)(name).Activate()
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>Types text into a box (its keys lock it), takes the given seconds, then presses Enter.</summary>
-    Private Sub Type(ByVal name As String, ByVal text As String, Optional ByVal seconds As Integer = 0)
-        Dim box As MivoTix.TextBox = C(Of MivoTix.TextBox)(name)
-        Dim press = Sub(key As Char) GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(key)})
-        box.Text = text
-        press(text.Last())
-        PumpUntil(Function() False, seconds)
-        press(ChrW(13))
-    End Sub
-
-    Private Sub Click(ByVal name As String)
-        C(Of Button)(name).PerformClick()
     End Sub
 
     Private Function LastFrame() As String
@@ -91,10 +62,10 @@ Public Class TubemeterWindowTests
     <Fact>
     Public Sub LevelBarsAndDeviceInformationShowTheReport()
         Start()
-        Assert.Equal({64, 34, 3}, {C(Of MivoTix.BarGraph)("tubemeter_BarLevelPercentAvg").Value, C(Of MivoTix.BarGraph)("tubemeter_BarLevelmm").Value, C(Of MivoTix.BarGraph)("tubemeter_BarMove").Value})
-        Assert.Equal({"64 %", "34 mm", "3 %"}, {"tubemeter_BarLevelPercentValueAvg", "tubemeter_BarLevelmmValue", "tubemeter_BarMoveLabel"}.Select(Function(n) C(Of MivoTix.Label)(n).Text))
+        Assert.Equal({64, 34, 3}, {Find(Of MivoTix.BarGraph)(W, "tubemeter_BarLevelPercentAvg").Value, Find(Of MivoTix.BarGraph)(W, "tubemeter_BarLevelmm").Value, Find(Of MivoTix.BarGraph)(W, "tubemeter_BarMove").Value})
+        Assert.Equal({"64 %", "34 mm", "3 %"}, {"tubemeter_BarLevelPercentValueAvg", "tubemeter_BarLevelmmValue", "tubemeter_BarMoveLabel"}.Select(Function(n) Find(Of MivoTix.Label)(W, n).Text))
         Assert.Equal({"1,02", "1,05", "1,00", "02002", "0001", "03 / 2008"},
-                     {"disp_TmFirmware", "disp_TmOs", "disp_TmHardware", "disp_TmSerial", "disp_TmFlash", "disp_TmDate"}.Select(Function(n) C(Of MivoTix.Label)(n).Text))
+                     {"disp_TmFirmware", "disp_TmOs", "disp_TmHardware", "disp_TmSerial", "disp_TmFlash", "disp_TmDate"}.Select(Function(n) Find(Of MivoTix.Label)(W, n).Text))
     End Sub
 
     <Fact>
@@ -103,34 +74,35 @@ Public Class TubemeterWindowTests
         ' On opening, the saved LED setting (on by default) goes out with the register the device holds.
         Assert.Equal(DataFrame(&H6), File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).First())
         ' The sample device keeps reporting its LED off.
-        Assert.True(PumpUntil(Function() Not C(Of MivoTix.BitButton)("tubemeter_LedBlink").Checked))
-        Click("tubemeter_LedBlink")
+        Assert.True(PumpUntil(Function() Not Find(Of MivoTix.BitButton)(W, "tubemeter_LedBlink").Checked))
+        Click(W, "tubemeter_LedBlink")
         Assert.Equal(DataFrame(&H6), LastFrame())
-        Click("tubemeter_LedBlink")
+        Click(W, "tubemeter_LedBlink")
         Assert.Equal(DataFrame(&H2), LastFrame())
     End Sub
 
     <Fact>
     Public Sub LoggingStoresTheReportEachLogIntervalWhileSwitchedOn()
         Start()
-        Tab("dc_trace")
+        Tab(W, "dc_trace")
         ' Reports arrive while the user types; they leave the box alone.
-        Type("trace_LogInterval", "1", 2)
-        Type("trace_ReadInterval", "2")
-        Click("trace_LogEnable")
+        Type(W, "trace_LogInterval", "1", 2)
+        Type(W, "trace_ReadInterval", "2")
+        Click(W, "trace_LogEnable")
         Dim records() As myDeviceDataStruct = Nothing
         frm_Main.DataBaseIntern.GetDevicesToShow(records)
         Dim record As myDeviceDataStruct = records.Single(Function(r) r.DeviceID = W.DeviceData.DeviceID)
         Assert.Equal({2, 1}, {record.DeviceReadTimer, record.DeviceLoggingTimer})
         Assert.True(record.DeviceLogging)
 
-        Dim started As Date = Date.Now
-        Assert.True(PumpUntil(Function() LogRows().Length >= 2, 4))
-        Assert.True(Date.Now - started < TimeSpan.FromSeconds(2.9))
+        Assert.True(PumpUntil(Function() LogRows().Length >= 2))
+        ' Rows come one second apart, not the default five.
+        Dim times() As Date = LogRows().Select(Function(r) r.Zeit).OrderBy(Function(t) t).ToArray()
+        Assert.InRange((times(1) - times(0)).TotalSeconds, 0, 3)
         Dim row As myTubemeterRev1LogData = LogRows().First()
         Assert.Equal({65, 64, 34, 3, 512}, {row.Level, row.LevelAvg, row.LevelMm, row.LevelWave, row.RawLevel})
 
-        Click("trace_LogEnable")
+        Click(W, "trace_LogEnable")
         Dim count As Integer = LogRows().Length
         PumpUntil(Function() False, 2)
         Assert.Equal(count, LogRows().Length)
@@ -142,16 +114,16 @@ Public Class TubemeterWindowTests
         AddLogRow(Date.Now.AddDays(-1))
         AddLogRow(Date.Now.AddSeconds(-30))
         AddLogRow(Date.Now.AddSeconds(-20))
-        Tab("dc_trace")
-        C(Of DateTimePicker)("trace_StartDateSelect").Value = Date.Now.AddMinutes(-1)
-        Type("trace_StartTimeSelect", Date.Now.AddMinutes(-1).ToString("H:mm"))
-        Assert.Matches("^\d\d:\d\d:00$", C(Of MivoTix.TextBox)("trace_StartTimeSelect").Text)
-        Click("trace_NowEnable")
-        Assert.True(PumpUntil(Function() C(Of MivoTix.TextBox)("trace_EndTimeSelect").Text <> "00:00:00"))
-        Click("trace_Refresh")
-        Assert.Equal("Gefundene Datensätze: 2", C(Of MivoTix.Label)("trace_FoundDataSets").Text)
-        Dim series = C(Of C1.Win.C1Chart.C1Chart)("trace_Chart1").ChartGroups.Group0.ChartData.SeriesList
-        Dim values = Function(a As Object) DirectCast(a.GetType().GetField("Values", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(a), Double())
+        Tab(W, "dc_trace")
+        Find(Of DateTimePicker)(W, "trace_StartDateSelect").Value = Date.Now.AddMinutes(-1)
+        Type(W, "trace_StartTimeSelect", Date.Now.AddMinutes(-1).ToString("H:mm"))
+        Assert.Matches("^\d\d:\d\d:00$", Find(Of MivoTix.TextBox)(W, "trace_StartTimeSelect").Text)
+        Click(W, "trace_NowEnable")
+        Assert.True(PumpUntil(Function() Find(Of MivoTix.TextBox)(W, "trace_EndTimeSelect").Text <> "00:00:00"))
+        Click(W, "trace_Refresh")
+        Assert.Equal("Gefundene Datensätze: 2", Find(Of MivoTix.Label)(W, "trace_FoundDataSets").Text)
+        Dim series = Find(Of C1.Win.C1Chart.C1Chart)(W, "trace_Chart1").ChartGroups.Group0.ChartData.SeriesList
+        Dim values = Function(a As Object) Member(Of Double())(a, "Values")
         Assert.Equal({64.0, 64.0, 65.0, 65.0, 3.0, 3.0}, {0, 1, 2}.SelectMany(Function(i) values(series(i).Y)))
         Assert.Equal(2, values(series(0).X).Length)
     End Sub
@@ -162,9 +134,9 @@ Public Class TubemeterWindowTests
         AddLogRow(Date.Now.AddDays(-10))
         AddLogRow(Date.Now.AddDays(-3))
         AddLogRow(Date.Now)
-        Tab("dc_trace")
-        Type("trace_DeleteTime", "5")
-        Click("trace_Delete")
+        Tab(W, "dc_trace")
+        Type(W, "trace_DeleteTime", "5")
+        Click(W, "trace_Delete")
         Assert.Equal(2, LogRows().Length)
         Assert.True(LogRows().All(Function(r) r.Zeit > Date.Now.AddDays(-5)))
     End Sub
@@ -174,31 +146,31 @@ Public Class TubemeterWindowTests
         Start()
         ' PlaySound runs on a thread of its own and winmm.dll is missing here: its exception would end
         ' the test host. With the player marked busy, Wave drops the request at its call.
-        Dim player As Object = Field("PlayWave", Field("Sound"))
+        Dim player As Object = Member(Of Object)(Member(Of Object)(W, "Sound"), "PlayWave")
         player.GetType().GetField("ThreadBusyState").SetValue(player, True)
-        Tab("dc_Alarm")
-        Click("alarm_SoundActivate")
-        Type("alarm_AlarmLevel", "70")
-        Dim bar As MivoTix.BarGraph = C(Of MivoTix.BarGraph)("alarm_LevelBar")
-        Assert.True(PumpUntil(Function() CBool(Field("AlarmPlayFlag")), 3))
+        Tab(W, "dc_Alarm")
+        Click(W, "alarm_SoundActivate")
+        Type(W, "alarm_AlarmLevel", "70")
+        Dim bar As MivoTix.BarGraph = Find(Of MivoTix.BarGraph)(W, "alarm_LevelBar")
+        Assert.True(PumpUntil(Function() CBool(Member(Of Object)(W, "AlarmPlayFlag")), 3))
         Assert.Equal({64, 70}, {bar.Value, bar.Marker3.MarkerPos})
-        Assert.Equal("64 %", C(Of MivoTix.Label)("alarm_LevelValue").Text)
-        Click("alarm_SoundAck")
-        Assert.True(CBool(Field("QuittierenFlag")))
-        Type("alarm_AlarmLevel", "30")
-        Assert.True(PumpUntil(Function() Not CBool(Field("QuittierenFlag")) AndAlso Not CBool(Field("AlarmFlag")), 3))
-        Assert.Equal(0, Field("CntPcOff"))
+        Assert.Equal("64 %", Find(Of MivoTix.Label)(W, "alarm_LevelValue").Text)
+        Click(W, "alarm_SoundAck")
+        Assert.True(CBool(Member(Of Object)(W, "QuittierenFlag")))
+        Type(W, "alarm_AlarmLevel", "30")
+        Assert.True(PumpUntil(Function() Not CBool(Member(Of Object)(W, "QuittierenFlag")) AndAlso Not CBool(Member(Of Object)(W, "AlarmFlag")), 3))
+        Assert.Equal(0, Member(Of Object)(W, "CntPcOff"))
 
         ' The countdown ends in ExitWindows, whose Windows API is missing here; the timer lets the
         ' exception through (Mono ends the program with it).
-        Type("alarm_PcDownTime", "1")
-        Click("alarm_ChkPcOff")
-        Type("alarm_AlarmLevel", "70")
+        Type(W, "alarm_PcDownTime", "1")
+        Click(W, "alarm_ChkPcOff")
+        Type(W, "alarm_AlarmLevel", "70")
         Dim shutdown As Exception = Record.Exception(Sub() PumpUntil(Function() False, 5))
         Assert.True(TypeOf shutdown Is DllNotFoundException OrElse TypeOf shutdown Is EntryPointNotFoundException, shutdown?.ToString())
         Assert.Contains("WindowsController.ExitWindows", shutdown.StackTrace)
         ' Suspended, the countdown stays at 0.
-        Click("alarm_AckDown")
+        Click(W, "alarm_AckDown")
         Assert.Null(Record.Exception(Sub() PumpUntil(Function() False, 3)))
     End Sub
 
@@ -206,10 +178,10 @@ Public Class TubemeterWindowTests
     Public Sub XmlSnapshotIsWrittenEachExportInterval()
         Start()
         Dim file As String = Path.Combine(Devices, "snapshot.xml")
-        Tab("dc_Xml")
-        C(Of MivoTix.TextBox)("xml_ExportFilePath").Text = file
-        Type("xml_ExportTime", "1")
-        Click("xml_ExportEnable")
+        Tab(W, "dc_Xml")
+        Find(Of MivoTix.TextBox)(W, "xml_ExportFilePath").Text = file
+        Type(W, "xml_ExportTime", "1")
+        Click(W, "xml_ExportEnable")
         Assert.True(PumpUntil(Function() IO.File.Exists(file), 2))
         IO.File.Delete(file)
         Assert.True(PumpUntil(Function() IO.File.Exists(file), 2))
@@ -228,26 +200,26 @@ Public Class TubemeterWindowTests
         AddLogRow(Date.Today.AddDays(-1).AddHours(12))
         AddLogRow(Date.Now.AddSeconds(-10))
         Dim file As String = Path.Combine(Devices, "range.xml")
-        Tab("dc_Xml")
-        C(Of DateTimePicker)("xml_StartDateSelect").Value = Date.Today.AddDays(-1)
-        Type("xml_StartTimeSelect", "6:00")
-        Click("xml_NowEnable")
-        Assert.True(PumpUntil(Function() C(Of MivoTix.TextBox)("xml_EndTimeSelect").Text <> "00:00:00"))
-        C(Of MivoTix.TextBox)("xml_SelectExportFilePath").Text = file
-        Click("xml_Export")
-        Assert.Equal("Gefundene Datensätze: 2", C(Of MivoTix.Label)("xml_FoundDataSets").Text)
+        Tab(W, "dc_Xml")
+        Find(Of DateTimePicker)(W, "xml_StartDateSelect").Value = Date.Today.AddDays(-1)
+        Type(W, "xml_StartTimeSelect", "6:00")
+        Click(W, "xml_NowEnable")
+        Assert.True(PumpUntil(Function() Find(Of MivoTix.TextBox)(W, "xml_EndTimeSelect").Text <> "00:00:00"))
+        Find(Of MivoTix.TextBox)(W, "xml_SelectExportFilePath").Text = file
+        Click(W, "xml_Export")
+        Assert.Equal("Gefundene Datensätze: 2", Find(Of MivoTix.Label)(W, "xml_FoundDataSets").Text)
         Assert.Equal(2, XElement.Load(file).Elements().Count())
     End Sub
 
     <Fact>
     Public Sub SettingsAndLayoutAreRestoredAfterCloseAndTheDefaultLayoutOnRequest()
         Start()
-        Tab("dc_Alarm")
-        Type("alarm_AlarmLevel", "45")
-        Type("alarm_PcDownTime", "20")
-        Click("alarm_ChkStandby")
-        C(Of MivoTix.TextBox)("alarm_SoundPath").Text = "/tmp/alarm.wav"
-        Tab("dc_Xml")
+        Tab(W, "dc_Alarm")
+        Type(W, "alarm_AlarmLevel", "45")
+        Type(W, "alarm_PcDownTime", "20")
+        Click(W, "alarm_ChkStandby")
+        Find(Of MivoTix.TextBox)(W, "alarm_SoundPath").Text = Path.Combine(Devices, "alarm.wav")
+        Tab(W, "dc_Xml")
         W.Location = New Drawing.Point(40, 30)
         W.Close()
         ' The window's button opens it again.
@@ -255,16 +227,16 @@ Public Class TubemeterWindowTests
         button.PerformClick()
         Assert.True(PumpUntil(Function() Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
         W = Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Single()
-        Assert.True(PumpUntil(Function() W.DocumentContainer.SelectedTab Is C(Of Control)("dc_Xml").Parent))
+        Assert.True(PumpUntil(Function() W.DocumentContainer.SelectedTab Is Find(Of Control)(W, "dc_Xml").Parent))
         Assert.Equal(New Drawing.Point(40, 30), W.Location)
-        Assert.Equal({45, 20}, {C(Of MivoTix.TextBox)("alarm_AlarmLevel").ValueInt, C(Of MivoTix.TextBox)("alarm_PcDownTime").ValueInt})
-        Assert.Equal("/tmp/alarm.wav", C(Of MivoTix.TextBox)("alarm_SoundPath").Text)
-        Assert.Equal({False, True}, {C(Of MivoTix.BitButton)("alarm_ChkDoNothing").Checked, C(Of MivoTix.BitButton)("alarm_ChkStandby").Checked})
+        Assert.Equal({45, 20}, {Find(Of MivoTix.TextBox)(W, "alarm_AlarmLevel").ValueInt, Find(Of MivoTix.TextBox)(W, "alarm_PcDownTime").ValueInt})
+        Assert.Equal(Path.Combine(Devices, "alarm.wav"), Find(Of MivoTix.TextBox)(W, "alarm_SoundPath").Text)
+        Assert.Equal({False, True}, {Find(Of MivoTix.BitButton)(W, "alarm_ChkDoNothing").Checked, Find(Of MivoTix.BitButton)(W, "alarm_ChkStandby").Checked})
 
         ' Menu tubemeter (merged into the main menu), "Fenstereinstellungen zurücksetzen".
         Dim menu As ToolStripMenuItem = DirectCast(Main.Controls.OfType(Of TD.SandBar.MenuBar)().Single(), MenuStrip).Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "&tubemeter")
         menu.DropDownItems(1).PerformClick()
-        Assert.Same(C(Of Control)("dc_tubemeter").Parent, W.DocumentContainer.SelectedTab)
+        Assert.Same(Find(Of Control)(W, "dc_tubemeter").Parent, W.DocumentContainer.SelectedTab)
     End Sub
 
     <Fact>
@@ -279,7 +251,7 @@ Public Class TubemeterWindowTests
         Dim out As String = Path.Combine(Devices, "tubemeter.out")
         Dim before As Integer = IO.File.ReadAllLines(out).Length
         Dim flash As MethodInfo = GetType(frm_tubemeter_Rev1).GetMethod("Flash", BindingFlags.NonPublic Or BindingFlags.Instance)
-        ProgramFiles.AnswerOk(Sub() flash.Invoke(W, {file, 0, Field("Cd_TubemeterData")}))
+        ProgramFiles.AnswerOk(Sub() flash.Invoke(W, {file, 0, Member(Of Object)(W, "Cd_TubemeterData")}))
 
         ' The unlock frame, 288 blocks of 16 bytes (XOR 5Ah) from DC00h to EDFFh, then the reset
         ' (the rebuilt window writes its register after it).
@@ -318,12 +290,12 @@ Public Class TubemeterWindowTests
         Dim client As New frm_tubemeter_Rev1 With {.MdiParent = Main, .DeviceData = clientRecord}
         client.Show()
         Try
-            Assert.True(PumpUntil(Function() C(Of MivoTix.Label)("tubemeter_BarLevelPercentValueAvg", client).Text = "64 %"))
-            Assert.Equal("02002", C(Of MivoTix.Label)("disp_TmSerial", client).Text)
+            Assert.True(PumpUntil(Function() Find(Of MivoTix.Label)(client, "tubemeter_BarLevelPercentValueAvg").Text = "64 %"))
+            Assert.Equal("02002", Find(Of MivoTix.Label)(client, "disp_TmSerial").Text)
             ' Opening the client sent nothing; its LED switch reaches the USB device through the serving window.
             Dim frames = Function() File.ReadAllLines(Path.Combine(Devices, "tubemeter.out"))
             Assert.Equal({DataFrame(&H6)}, frames())
-            C(Of Button)("tubemeter_LedBlink", client).PerformClick()
+            Click(client, "tubemeter_LedBlink")
             Assert.True(PumpUntil(Function() frames().SequenceEqual({DataFrame(&H6), DataFrame(&H6)}), 4))
         Finally
             client.Close()
