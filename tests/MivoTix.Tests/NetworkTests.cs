@@ -1,3 +1,5 @@
+using System.Net;
+using System.Net.Sockets;
 using System.Threading;
 using System.Threading.Tasks;
 using MivoTix.Network;
@@ -40,6 +42,24 @@ namespace MivoTix.Tests
 			server.ReadPass = "secret";
 			Assert.Equal(("", false), Read(client, "wrong"));
 			Assert.Equal(("data", true), Read(client, "secret"));
+		}
+
+		// No window test counts the progress steps: one for each of the 254 addresses, found or not.
+		[Fact]
+		public void ScannerStepsOncePerAddressThenFinishes()
+		{
+			NoContext();
+			var listener = new TcpListener(IPAddress.Loopback, 47816);
+			listener.Start();
+			var scanner = new ServerScanner("127.0.0.0", 47816, 20, 1000, true, 1);
+			int steps = 0;
+			var finished = new TaskCompletionSource<bool>();
+			scanner.PerformPBStep += () => Interlocked.Increment(ref steps);
+			scanner.ScanFinished += () => finished.TrySetResult(true);
+			scanner.StartScan();
+			Wait(finished);
+			listener.Stop();
+			Assert.Equal(254, steps);
 		}
 	}
 }
