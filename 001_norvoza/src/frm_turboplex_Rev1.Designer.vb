@@ -1,16 +1,5 @@
 Partial Class frm_turboplex_Rev1
-    Inherits System.Windows.Forms.Form
-
-    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing Then
-            If Not (components Is Nothing) Then
-                components.Dispose()
-            End If
-        End If
-        MyBase.Dispose(disposing)
-    End Sub
-
-    Private components As System.ComponentModel.IContainer
+    Inherits frm_DeviceValues
 
     ' The label grid is built in Load, one caption and one value label per row.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()

@@ -60,9 +60,14 @@ Public Module ProgramFiles
     ''' <summary>A private control, field or WithEvents member of a window, by name.</summary>
     Public Function Member(Of T)(ByVal owner As Object, ByVal name As String) As T
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
-        Dim p As Reflection.PropertyInfo = owner.GetType().GetProperty(name, flags)
+        ' A private member of a base class is found on that class only.
+        Dim type As Type = owner.GetType()
+        While type.GetProperty(name, flags) Is Nothing AndAlso type.GetField(name, flags) Is Nothing
+            type = type.BaseType
+        End While
+        Dim p As Reflection.PropertyInfo = type.GetProperty(name, flags)
         If p IsNot Nothing Then Return CType(p.GetValue(owner), T)
-        Return CType(owner.GetType().GetField(name, flags).GetValue(owner), T)
+        Return CType(type.GetField(name, flags).GetValue(owner), T)
     End Function
 
     ''' <summary>Calls a private handler of a window, as the control wired to it would.</summary>
