@@ -8,8 +8,8 @@ Module globals
   End Enum
 
   ''' <summary>
-  ''' LED blink bit in the tubemeter config register (ConfigRegister.LED_ON).
+  ''' LED blink bit in the tubemeter config register.
   ''' </summary>
-  Public Const TubemeterRev1LedBlink As Byte = &H4
+  Public Const TubemeterRev1LedBlink As Byte = myTranslationClasses.tubemeter_Rev1.ConfigRegister.LED_ON
 
 End Module
