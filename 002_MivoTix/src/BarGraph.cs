@@ -219,14 +219,12 @@ namespace MivoTix
 				else  // jemand nutzt diese dynamischen extras
 				{
 					//ist ein maretr ist am endpunkt geknüpft
-					if(BereichLow.SelectBeginnPos!=Farbverlauf.SelectBereich.Wert 
-						&& BereichLow.SelectEndPos!=Farbverlauf.SelectBereich.Wert
+					if(BereichLow.SelectEndPos!=Farbverlauf.SelectBereich.Wert
 						&& BereichGood.SelectBeginnPos!=Farbverlauf.SelectBereich.Wert 
 						&& BereichGood.SelectEndPos!=Farbverlauf.SelectBereich.Wert 
 						&& BereichHigh.SelectBeginnPos!=Farbverlauf.SelectBereich.Wert 
 						&& BereichHigh.SelectEndPos!=Farbverlauf.SelectBereich.Wert 
-						&& BereichOver.SelectBeginnPos!=Farbverlauf.SelectBereich.Wert 
-						&& BereichOver.SelectEndPos!=Farbverlauf.SelectBereich.Wert )
+						&& BereichOver.SelectBeginnPos!=Farbverlauf.SelectBereich.Wert )
 					{
 						#region An Marker gebuden
 						//welcher marker ist an den Farbverlauf geknüpft
@@ -1244,9 +1242,9 @@ namespace MivoTix
 					int OffsetSize;			
 					OffsetSize=Width*m_SkaleZoomBeginnPos/100;
 					
-					// The first zone scales Value itself, not Value-Minimum. Its result matches
-					// the later zones only when Minimum is 0.
-					NewPos=Value*OffsetSize/(m_SkaleZoomBeginnValue-m_Minimum);  //newpost um den offset ohne die ersten x % berechnen
+					// The first zone scales Value-Minimum, so it starts at the bar start like the
+					// linear mapping.
+					NewPos=(Value-m_Minimum)*OffsetSize/(m_SkaleZoomBeginnValue-m_Minimum);  //newpost um den offset ohne die ersten x % berechnen
 				}
 				else if(Value>m_SkaleZoomEndValue)	  //im letzten bereich
 				{
@@ -1410,7 +1408,7 @@ namespace MivoTix
 					// as fit within the current bar length, so they show just on the filled part.
 					// Example: a height of 120 with frequency 10 gives a spacing of 12, and a bar
 					// of 60 gets lines 0 to 5.
-					cur=height/(base.Height/m_LinesFrequence);
+					cur=height*m_LinesFrequence/base.Height;
 					for(int i=0;i<=cur;i++)
 					{
 						OldPoint=new Point(offsetX,base.Height-base.Height*i/m_LinesFrequence);
@@ -1420,7 +1418,7 @@ namespace MivoTix
 				}
 				else //Horizontal
 				{
-					cur=width/(base.Width/m_LinesFrequence);
+					cur=width*m_LinesFrequence/base.Width;
 					for(int i=0;i<=cur;i++)
 					{
 						OldPoint=new Point((base.Width*i/m_LinesFrequence),offsetY);
