@@ -409,13 +409,11 @@ namespace MivoTix
         if ((button1.Bounds.Contains(PointToClient(Control.MousePosition))==false)
           &(SliderFrm.trackBar1.Bounds.Contains(SliderFrm.PointToClient(Control.MousePosition))==false))
       {
-        my_TextEditEnd(e,new System.EventArgs());
+        my_TextEditEnd(this,new System.EventArgs());
         m_Lock = false;
       }
       SliderFrm.Visible = false;
       base.OnLeave(e);
-      if (my_TextEditEnd!=null)
-        my_TextEditEnd(e,new System.EventArgs());
     }
     /// <summary>
     /// Event der angesprungen wird, wenn das Element Focus bekommt
@@ -459,14 +457,14 @@ namespace MivoTix
         CheckText();
         m_Lock = false;
         if (my_TextEditEnd!=null)
-          my_TextEditEnd(e,new System.EventArgs());
+          my_TextEditEnd(this,new System.EventArgs());
       }
       // Control characters such as Backspace pass unchecked. Printable ones start the edit and are
       // checked on the resulting text.
       if (Char.IsControl(c)==false)
       {
         if (my_TextEditStart!=null)
-          if (!m_Lock) my_TextEditStart(e,new System.EventArgs());
+          if (!m_Lock) my_TextEditStart(this,new System.EventArgs());
         m_Lock = true;
 
         // Spaces are rejected for numbers because the parsers accept surrounding whitespace and
@@ -549,7 +547,7 @@ namespace MivoTix
       // Gives about 30 ticks across the range; a range under 30 gives a frequency of 0.
       SliderFrm.trackBar1.TickFrequency = (SliderFrm.trackBar1.Maximum-SliderFrm.trackBar1.Minimum)/30;
       if (my_TextEditStart!=null)
-        if (!m_Lock) my_TextEditStart(e,new System.EventArgs());
+        if (!m_Lock) my_TextEditStart(this,new System.EventArgs());
       m_Lock = true;
       BackColor = m_EditColor;
     }
