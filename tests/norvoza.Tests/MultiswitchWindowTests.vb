@@ -103,6 +103,11 @@ Public Class MultiswitchWindowTests
             Assert.Equal({&H67, &H1A, &H81}, {LastFrame()(0), LastFrame()(16), LastFrame()(20)})
             Type(Win, "amp_Pwm1", "5")
             Assert.Equal(5, LastFrame()(9))
+            ' Leaving a typed box ends the edit once: one frame goes out, not two.
+            Dim sent As Integer = Frames().Length
+            Type(Win, "led_Pwm3", "9", enter:=False)
+            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of MivoTix.TextBox)(Win, "led_Pwm3"), {EventArgs.Empty})
+            Assert.Equal({sent + 1, 9}, {Frames().Length, LastFrame()(3)})
             Click(Win, "rel_OnOff")
             Assert.Equal(0, LastFrame()(21))
 
