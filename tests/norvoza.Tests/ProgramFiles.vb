@@ -19,12 +19,12 @@ Public Module ProgramFiles
         For Each name As String In {"norvoza", "norvozadata"}
             Dim target As String = Path.Combine(startup, "database", name & ".mdb")
             File.Delete(target)
-            Sql(name, File.ReadAllText(Path.Combine(Root, "001_norvoza/src/database", name & ".sql")))
+            Sql(name, File.ReadAllText(Path.Combine(Root, "src/norvoza/database", name & ".sql")))
         Next
         For Each folder As String In {"skin", "script", "firmwareupdates", "picture"}
             Directory.CreateDirectory(Path.Combine(startup, folder))
         Next
-        File.Copy(Path.Combine(Root, "001_norvoza/src/Resources/blank.ico"), Path.Combine(startup, "picture", "acicon.ico"), True)
+        File.Copy(Path.Combine(Root, "src/norvoza/Resources/blank.ico"), Path.Combine(startup, "picture", "acicon.ico"), True)
         Dim devices As String = Path.Combine(Path.GetTempPath(), "norvoza-devices-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(devices)
         For Each dev As String In Directory.GetFiles(Path.Combine(Root, "stubs/devices"), "*.dev")
