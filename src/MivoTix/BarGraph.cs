@@ -1218,15 +1218,15 @@ namespace MivoTix
 		
 		private int CalculateZoom(int Value)
 		{
-			int Width;
+			int length;
 			int NewPos=0;
 			// For a vertical bar the mapping runs along the control height, and for a horizontal
 			// bar along the width. The result is a pixel length measured from the start of the
 			// bar.
 			if(BarAusrichtung==Ausrichtung.Vertical)
-				Width	   =Height;
+				length	   =Height;
 			else
-				Width	   =base.Width;
+				length	   =base.Width;
 
 			// Zoom splits the length into three zones. Values below SkaleZoomBeginnValue are
 			// mapped into the first SkaleZoomBeginnPos percent. Values above SkaleZoomEndValue are
@@ -1240,7 +1240,7 @@ namespace MivoTix
 				{
 					
 					int OffsetSize;			
-					OffsetSize=Width*m_SkaleZoomBeginnPos/100;
+					OffsetSize=length*m_SkaleZoomBeginnPos/100;
 					
 					// The first zone scales Value-Minimum, so it starts at the bar start like the
 					// linear mapping.
@@ -1252,25 +1252,25 @@ namespace MivoTix
 					
 					// Here OffsetSize is the size of the last zone, measured from SkaleZoomEndPos
 					// percent to the far end.
-					OffsetSize=Width-(Width*m_SkaleZoomEndPos/100);
+					OffsetSize=length-(length*m_SkaleZoomEndPos/100);
 					
 					NewPos=((Value-m_SkaleZoomEndValue)*OffsetSize/(m_Maximum-m_SkaleZoomEndValue));
-					NewPos=NewPos+(Width-OffsetSize);
+					NewPos=NewPos+(length-OffsetSize);
 				}
 				else								//im bereich
 				{
 					int OffsetSize1;				//erster offset
 					int OffsetSize2;				//zweiter offset...
-					int temp;
+					int middleSize;
 				
-					OffsetSize1=Width*m_SkaleZoomBeginnPos/100;					//größe der ersten zone
+					OffsetSize1=length*m_SkaleZoomBeginnPos/100;					//größe der ersten zone
 				
-					OffsetSize2=Width-(Width*m_SkaleZoomEndPos/100); 			//größe der zweiten zone, noch um den anfang 
+					OffsetSize2=length-(length*m_SkaleZoomEndPos/100); 			//größe der zweiten zone, noch um den anfang 
 				
 			
-					temp=Width-OffsetSize2-OffsetSize1;   			//temporärer wert abzüglich aller zonen
+					middleSize=length-OffsetSize2-OffsetSize1;   			//temporärer wert abzüglich aller zonen
 				
-					NewPos=(Value-m_SkaleZoomBeginnValue)*(temp)/(m_SkaleZoomEndValue-m_SkaleZoomBeginnValue) ;
+					NewPos=(Value-m_SkaleZoomBeginnValue)*(middleSize)/(m_SkaleZoomEndValue-m_SkaleZoomBeginnValue) ;
 					NewPos=NewPos+OffsetSize1;		//und dazu den offset vom anfang aufaddiert
 				
 				}
@@ -1279,7 +1279,7 @@ namespace MivoTix
 			{
 				// Without zoom the mapping is plain linear. Example: range 0..100 on 120 pixels
 				// puts value 50 at 60. Integer division truncates toward zero.
-				NewPos =(Value-m_Minimum)*(Width)/(m_Maximum-m_Minimum);			
+				NewPos =(Value-m_Minimum)*(length)/(m_Maximum-m_Minimum);			
 			}
 			return NewPos;
 
@@ -1518,16 +1518,16 @@ namespace MivoTix
 
 			
 			}
-			int schrift;
-			schrift=m_TextListe.Count;
+			int labelCount;
+			labelCount=m_TextListe.Count;
 			// Labels are drawn even when TextEnable is false. TextEnable only reserves room for
 			// them.
-			if(schrift>0)
+			if(labelCount>0)
 			{
-				for (int i=0; i<schrift;i++)
+				for (int i=0; i<labelCount;i++)
 				{
 					Beschriftung mytext;
-					mytext=(Beschriftung)m_TextListe[i];
+					mytext=m_TextListe[i];
 					if(BarAusrichtung==Ausrichtung.Vertical)
 					{
 						int y;
@@ -1606,12 +1606,12 @@ namespace MivoTix
 		private void drawMarkers(System.Drawing.Graphics dc)
 		{
 			Point[] Dreieck=new Point[3];
-			int Width;
-			// Width is passed as the marker area size. It is the height less the text strip, which
+			int markerAreaHeight;
+			// markerAreaHeight is passed as the marker area size. It is the height less the text strip, which
 			// is the space the markers have in horizontal mode.
-			Width=base.Height;
+			markerAreaHeight=base.Height;
 			if(TextEnable)
-					Width-=((base.Height*m_TextWidth)/100);
+					markerAreaHeight-=((base.Height*m_TextWidth)/100);
 
 			if(m_Marker1.MarkerView)
 			{
@@ -1624,7 +1624,7 @@ namespace MivoTix
 				Marker=base.Height-Marker;
 				Dreieck=BerechneMarker(
 					m_Ausrichtung,
-					Width,
+					markerAreaHeight,
 					MarkerWidth,
 					Marker,
 					0);
@@ -1638,7 +1638,7 @@ namespace MivoTix
 				Marker=base.Height-Marker;
 				Dreieck=BerechneMarker(
 					m_Ausrichtung,
-					Width,
+					markerAreaHeight,
 					MarkerWidth,
 					Marker,
 					0);
@@ -1653,7 +1653,7 @@ namespace MivoTix
 				Marker=base.Height-Marker;
 				Dreieck=BerechneMarker(
 					m_Ausrichtung,
-					Width,
+					markerAreaHeight,
 					MarkerWidth,
 					Marker,
 					0);
@@ -1667,7 +1667,7 @@ namespace MivoTix
 				Marker=base.Height-Marker;
 				Dreieck=BerechneMarker(
 					m_Ausrichtung,
-					Width,
+					markerAreaHeight,
 					MarkerWidth,
 					Marker,
 					0);
@@ -1690,7 +1690,7 @@ namespace MivoTix
 		/// <summary>
 		/// berechnet das Marker-Dreieck im Markerstreifen, die Spitze zeigt auf den Balken
 		/// </summary>
-		private Point[] BerechneMarker(Ausrichtung richtung,int width,int markerWidthPercent,int markerPos,int offset)
+		private Point[] BerechneMarker(Ausrichtung richtung,int markerAreaHeight,int markerWidthPercent,int markerPos,int offset)
 		{
 			int strip,half;
 			if(richtung==Ausrichtung.Vertical)
@@ -1702,12 +1702,12 @@ namespace MivoTix
 					new Point(base.Width-1,markerPos+offset-half),
 					new Point(base.Width-1,markerPos+offset+half)};
 			}
-			// horizontal: the strip lies below the bar and ends at width, the tip points up
+			// horizontal: the strip lies below the bar and ends at markerAreaHeight, the tip points up
 			strip=(base.Height*markerWidthPercent)/100;
 			half=strip/2;
-			return new Point[]{new Point(markerPos+offset,width-strip),
-				new Point(markerPos+offset-half,width-1),
-				new Point(markerPos+offset+half,width-1)};
+			return new Point[]{new Point(markerPos+offset,markerAreaHeight-strip),
+				new Point(markerPos+offset-half,markerAreaHeight-1),
+				new Point(markerPos+offset+half,markerAreaHeight-1)};
 		}
 		/// <summary>
 		/// und berichnet sie wieder (in einer Hilfsklasse packen)
