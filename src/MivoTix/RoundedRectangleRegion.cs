@@ -31,7 +31,7 @@ namespace MivoTix
                 return this.GetCapsule( BaseRect );
 
             // Create a radius area to follow
-            float diameter = (float)Radius + (float)Radius;
+            float diameter = (float)Radius + Radius;
             SizeF sizeF = new SizeF( diameter, diameter );
             RectangleF arc = new RectangleF( BaseRect.Location, sizeF );
 

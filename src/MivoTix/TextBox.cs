@@ -137,7 +137,7 @@ namespace MivoTix
         m_ValueInt = value;
         // Divides by the factor, so 25 with factor 10 gives 2.5. There is no Min/Max clamping
         // here, and a zero factor yields infinity or NaN.
-        m_Value =  (double) m_ValueInt/ m_Skale;
+        m_Value =  m_ValueInt/ m_Skale;
         String formatter = "F" + m_Digits.ToString();
         if (m_inpType != NumEditType.Text)
           base.Text = m_Value.ToString(formatter);
@@ -328,8 +328,8 @@ namespace MivoTix
         {
           // Parsing follows the current culture, so the decimal separator depends on it.
           // Int32.Parse rejects "1.5" and values beyond Int32.
-          case NumEditType.Double : double myDwuble = Double.Parse(val); m_Value = myDwuble ;break;
-          case NumEditType.Integer : int myInt = Int32.Parse(val); m_Value = myInt;break;
+          case NumEditType.Double : m_Value = Double.Parse(val);break;
+          case NumEditType.Integer : m_Value = Int32.Parse(val);break;
           case NumEditType.Text:break;
           // An unknown type throws and is caught below, so it counts as invalid.
           default:
@@ -565,7 +565,7 @@ namespace MivoTix
       // Converts the slider position back to a value: 250 with factor 100 and Digits 2 shows
       // "2.50". base.Text bypasses the lock and the validity check.
       m_ValueInt = SliderFrm.trackBar1.Value;
-      m_Value =  (double) m_ValueInt / m_Skale;
+      m_Value =  m_ValueInt / m_Skale;
       String formatter = "F" + m_Digits.ToString();
       base.Text = m_Value.ToString(formatter);
     }

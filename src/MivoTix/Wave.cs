@@ -214,8 +214,7 @@ namespace MivoTix
         dwFlags   = DwFlags;
         
         // Not started here; the caller decides when to call Start.
-        Thread PlaySoundThread = new Thread(new ThreadStart(this.PlayWave));
-        return PlaySoundThread;
+        return new Thread(new ThreadStart(this.PlayWave));
         
       }
       /// <summary>

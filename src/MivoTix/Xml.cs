@@ -42,12 +42,9 @@ namespace MivoTix
         /// <returns>die Darstellbare XML von Byteindex 0 bis zu ende des MemoryStreams</returns>
         public string MemoryStreamToString(MemoryStream IoStream)
         {
-            string MyXmlString;
             // Reads from the current position to the end, so a stream that was not rewound yields
             // only the remainder.
-            StreamReader myReader = new StreamReader(IoStream);
-            MyXmlString = myReader.ReadToEnd();
-            return MyXmlString;
+            return new StreamReader(IoStream).ReadToEnd();
         }
     }
 }

@@ -38,8 +38,7 @@ namespace MivoTix.Compiler
 				compiled = new CompilerResults(null);
 				compiled.Errors.Add(new CompilerError("", 0, 0, "", e.Message));
 			}
-			AssemblyResults results = new AssemblyResults(compiled, code);
-			return results.GetType(NamespaceName + "." + TypeName, true).GetMethod(methodName);
+			return new AssemblyResults(compiled, code).GetType(NamespaceName + "." + TypeName, true).GetMethod(methodName);
 		}
 	}
 }
