@@ -207,7 +207,7 @@ Public Const Bit0 As Double = 1
 
 
         Try
-            MSB = Int(myInteger \ 256L)
+            MSB = myInteger \ 256L
             LSB = myInteger - (MSB * Bit8)
             RawData &= Chr(MSB)
             RawData &= Chr(LSB)
@@ -356,12 +356,8 @@ Public Const Bit0 As Double = 1
     ''' rethrown.
     ''' </summary>
     Public Shared Sub HandleException(ByVal moduleName As String, ByVal e As Exception)
-        Dim MsgCaption As String
-        Dim MsgText As String
         Try
-            MsgText = "Exception: " & e.Message & ControlChars.NewLine & "Module: " & moduleName & ControlChars.NewLine & "Method: " & e.TargetSite.Name
-            MsgCaption = "Unexpected Exception"
-            Windows.Forms.MessageBox.Show(MsgText, MsgCaption, Windows.Forms.MessageBoxButtons.OK)
+            Windows.Forms.MessageBox.Show("Exception: " & e.Message & ControlChars.NewLine & "Module: " & moduleName & ControlChars.NewLine & "Method: " & e.TargetSite.Name, "Unexpected Exception", Windows.Forms.MessageBoxButtons.OK)
         Finally
         End Try
     End Sub
@@ -378,9 +374,7 @@ Public Const Bit0 As Double = 1
         Else
             ' Long.MaxValue Xor mask has the sign bit at zero, so clearing any bit also clears
             ' bit 63; the Integer overload does the same with bit 31.
-            Dim MaxValue As Long = Long.MaxValue
-            Dim TempValue As Long = MaxValue Xor BitNumber
-            MyValue = TempValue And MyValue
+            MyValue = (Long.MaxValue Xor BitNumber) And MyValue
         End If
         BitSource = MyValue
     End Sub
@@ -413,9 +407,8 @@ Public Const Bit0 As Double = 1
         ' True only if every mask bit is set; mask 0 always gives True. Mask 6 on 6 is True,
         ' on 4 False.
         Dim Bitvalue As Long = 0
-        Dim BitMask As Long = BitNumber
-        Bitvalue = Bitsource And BitMask
-        If Bitvalue = BitMask Then
+        Bitvalue = Bitsource And BitNumber
+        If Bitvalue = BitNumber Then
             Return True
         Else
             Return False
@@ -423,9 +416,8 @@ Public Const Bit0 As Double = 1
     End Function
     Public Shared Function GetBit(ByVal Bitsource As Integer, ByVal BitNumber As Integer) As Boolean
         Dim Bitvalue As Integer = 0
-        Dim BitMask As Integer = BitNumber
-        Bitvalue = Bitsource And BitMask
-        If Bitvalue = BitMask Then
+        Bitvalue = Bitsource And BitNumber
+        If Bitvalue = BitNumber Then
             Return True
         Else
             Return False
@@ -433,9 +425,8 @@ Public Const Bit0 As Double = 1
     End Function
     Public Shared Function GetBit(ByVal Bitsource As Byte, ByVal BitNumber As Byte) As Boolean
         Dim Bitvalue As Byte = 0
-        Dim BitMask As Byte = BitNumber
-        Bitvalue = Bitsource And BitMask
-        If Bitvalue = BitMask Then
+        Bitvalue = Bitsource And BitNumber
+        If Bitvalue = BitNumber Then
             Return True
         Else
             Return False
