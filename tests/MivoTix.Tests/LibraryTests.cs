@@ -84,8 +84,7 @@ namespace MivoTix.Tests
             s.Key3Settings.MakroIndex = 4;
             var ser = new XmlSerializer(typeof(CMultiswitchSoftwareSettings));
             var ms = new MemoryStream();
-            var w = new StreamWriter(ms);
-            ser.Serialize(w, s);
+            ser.Serialize(new StreamWriter(ms), s);
             ms.Position = 0;
             var xml = new Xml();
             string text = xml.MemoryStreamToString(ms);

@@ -178,15 +178,15 @@ Public Class MultiswitchWindowTests
 
     ''' <summary>Answers the next file dialog as a user does: types the path and presses OK.</summary>
     Private Sub AnswerFileDialog(ByVal file As String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim d As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
-                               If d Is Nothing Then Return
-                               t.Stop()
-                               d.ActiveControl.Text = file
-                               CType(d.AcceptButton, Button).PerformClick()
-                           End Sub
-        t.Start()
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                                    If dialog Is Nothing Then Return
+                                    answer.Stop()
+                                    dialog.ActiveControl.Text = file
+                                    CType(dialog.AcceptButton, Button).PerformClick()
+                                End Sub
+        answer.Start()
     End Sub
 
     <Fact>

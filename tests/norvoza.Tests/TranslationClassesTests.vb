@@ -42,12 +42,11 @@ Public Class TranslationClassesTests
         ' OUTPUT frame: command byte, then register block 0..63 with bytes 16-17 zeroed
         ms.LedPwm(1) = 26
         ms.RelaisStatus = 0
-        Dim f() As Byte = Bytes(ms.CreateStringFromStructure(multiswitch_Rev141.TransferTypeRegister.OUTPUT))
         Dim expected(64) As Byte
         expected(0) = &H67
         Array.Copy(b, 0, expected, 1, 64)
         expected(1) = 26 : expected(21) = 0
-        Assert.Equal(expected, f)
+        Assert.Equal(expected, Bytes(ms.CreateStringFromStructure(multiswitch_Rev141.TransferTypeRegister.OUTPUT)))
     End Sub
 
     <Fact>

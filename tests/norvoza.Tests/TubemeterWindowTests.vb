@@ -15,7 +15,7 @@ Public Class TubemeterWindowTests
     Private ReadOnly Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private Devices As String
     Private Main As frm_Main
-    Private W As frm_tubemeter_Rev1
+    Private Win As frm_tubemeter_Rev1
 
     ''' <summary>Starts the program as StartUp.Main does and waits until the window shows a report.</summary>
     Private Sub Start(Optional ByVal prepare As Boolean = True)
@@ -24,8 +24,8 @@ Public Class TubemeterWindowTests
         Main = New frm_Main
         Main.Show()
         Assert.True(PumpUntil(Function() Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
-        W = Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Single()
-        Assert.True(PumpUntil(Function() Find(Of MivoTix.Label)(W, "tubemeter_BarLevelPercentValueAvg").Text = "64 %"))
+        Win = Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Single()
+        Assert.True(PumpUntil(Function() Find(Of MivoTix.Label)(Win, "tubemeter_BarLevelPercentValueAvg").Text = "64 %"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -44,7 +44,7 @@ Public Class TubemeterWindowTests
 
     Private Function LogRows() As myTubemeterRev1LogData()
         Dim rows() As myTubemeterRev1LogData = Nothing
-        frm_Main.DataBase.TubemeterGetLogdataBySerial(W.DeviceData.DeviceID, Date.Now.AddYears(-1), Date.Now.AddYears(1), rows)
+        frm_Main.DataBase.TubemeterGetLogdataBySerial(Win.DeviceData.DeviceID, Date.Now.AddYears(-1), Date.Now.AddYears(1), rows)
         Return If(rows, {})
     End Function
 
@@ -55,17 +55,17 @@ Public Class TubemeterWindowTests
             .Connection = New OleDb.OleDbConnection("Data Source=" & Path.Combine(Application.StartupPath, "database", "norvoza.mdb"))})
         adapter.FillSchema(table, SchemaType.Source)
         Dim builder As New OleDb.OleDbCommandBuilder(adapter) With {.QuotePrefix = "[", .QuoteSuffix = "]"}
-        table.Rows.Add(Nothing, time, W.DeviceData.DeviceID, 65, 64, 34, 3, 512)
+        table.Rows.Add(Nothing, time, Win.DeviceData.DeviceID, 65, 64, 34, 3, 512)
         adapter.Update(table)
     End Sub
 
     <Fact>
     Public Sub LevelBarsAndDeviceInformationShowTheReport()
         Start()
-        Assert.Equal({64, 34, 3}, {Find(Of MivoTix.BarGraph)(W, "tubemeter_BarLevelPercentAvg").Value, Find(Of MivoTix.BarGraph)(W, "tubemeter_BarLevelmm").Value, Find(Of MivoTix.BarGraph)(W, "tubemeter_BarMove").Value})
-        Assert.Equal({"64 %", "34 mm", "3 %"}, {"tubemeter_BarLevelPercentValueAvg", "tubemeter_BarLevelmmValue", "tubemeter_BarMoveLabel"}.Select(Function(n) Find(Of MivoTix.Label)(W, n).Text))
+        Assert.Equal({64, 34, 3}, {Find(Of MivoTix.BarGraph)(Win, "tubemeter_BarLevelPercentAvg").Value, Find(Of MivoTix.BarGraph)(Win, "tubemeter_BarLevelmm").Value, Find(Of MivoTix.BarGraph)(Win, "tubemeter_BarMove").Value})
+        Assert.Equal({"64 %", "34 mm", "3 %"}, {"tubemeter_BarLevelPercentValueAvg", "tubemeter_BarLevelmmValue", "tubemeter_BarMoveLabel"}.Select(Function(n) Find(Of MivoTix.Label)(Win, n).Text))
         Assert.Equal({"1,02", "1,05", "1,00", "02002", "0001", "03 / 2008"},
-                     {"disp_TmFirmware", "disp_TmOs", "disp_TmHardware", "disp_TmSerial", "disp_TmFlash", "disp_TmDate"}.Select(Function(n) Find(Of MivoTix.Label)(W, n).Text))
+                     {"disp_TmFirmware", "disp_TmOs", "disp_TmHardware", "disp_TmSerial", "disp_TmFlash", "disp_TmDate"}.Select(Function(n) Find(Of MivoTix.Label)(Win, n).Text))
     End Sub
 
     <Fact>
@@ -74,24 +74,24 @@ Public Class TubemeterWindowTests
         ' On opening, the saved LED setting (on by default) goes out with the register the device holds.
         Assert.Equal(DataFrame(&H6), File.ReadAllLines(Path.Combine(Devices, "tubemeter.out")).First())
         ' The sample device keeps reporting its LED off.
-        Assert.True(PumpUntil(Function() Not Find(Of MivoTix.BitButton)(W, "tubemeter_LedBlink").Checked))
-        Click(W, "tubemeter_LedBlink")
+        Assert.True(PumpUntil(Function() Not Find(Of MivoTix.BitButton)(Win, "tubemeter_LedBlink").Checked))
+        Click(Win, "tubemeter_LedBlink")
         Assert.Equal(DataFrame(&H6), LastFrame())
-        Click(W, "tubemeter_LedBlink")
+        Click(Win, "tubemeter_LedBlink")
         Assert.Equal(DataFrame(&H2), LastFrame())
     End Sub
 
     <Fact>
     Public Sub LoggingStoresTheReportEachLogIntervalWhileSwitchedOn()
         Start()
-        Tab(W, "dc_trace")
+        Tab(Win, "dc_trace")
         ' Reports arrive while the user types; they leave the box alone.
-        Type(W, "trace_LogInterval", "1", 2)
-        Type(W, "trace_ReadInterval", "2")
-        Click(W, "trace_LogEnable")
+        Type(Win, "trace_LogInterval", "1", 2)
+        Type(Win, "trace_ReadInterval", "2")
+        Click(Win, "trace_LogEnable")
         Dim records() As myDeviceDataStruct = Nothing
         frm_Main.DataBaseIntern.GetDevicesToShow(records)
-        Dim record As myDeviceDataStruct = records.Single(Function(r) r.DeviceID = W.DeviceData.DeviceID)
+        Dim record As myDeviceDataStruct = records.Single(Function(r) r.DeviceID = Win.DeviceData.DeviceID)
         Assert.Equal({2, 1}, {record.DeviceReadTimer, record.DeviceLoggingTimer})
         Assert.True(record.DeviceLogging)
 
@@ -102,7 +102,7 @@ Public Class TubemeterWindowTests
         Dim row As myTubemeterRev1LogData = LogRows().First()
         Assert.Equal({65, 64, 34, 3, 512}, {row.Level, row.LevelAvg, row.LevelMm, row.LevelWave, row.RawLevel})
 
-        Click(W, "trace_LogEnable")
+        Click(Win, "trace_LogEnable")
         Dim count As Integer = LogRows().Length
         PumpUntil(Function() False, 2)
         Assert.Equal(count, LogRows().Length)
@@ -114,15 +114,15 @@ Public Class TubemeterWindowTests
         AddLogRow(Date.Now.AddDays(-1))
         AddLogRow(Date.Now.AddSeconds(-30))
         AddLogRow(Date.Now.AddSeconds(-20))
-        Tab(W, "dc_trace")
-        Find(Of DateTimePicker)(W, "trace_StartDateSelect").Value = Date.Now.AddMinutes(-1)
-        Type(W, "trace_StartTimeSelect", Date.Now.AddMinutes(-1).ToString("H:mm"))
-        Assert.Matches("^\d\d:\d\d:00$", Find(Of MivoTix.TextBox)(W, "trace_StartTimeSelect").Text)
-        Click(W, "trace_NowEnable")
-        Assert.True(PumpUntil(Function() Find(Of MivoTix.TextBox)(W, "trace_EndTimeSelect").Text <> "00:00:00"))
-        Click(W, "trace_Refresh")
-        Assert.Equal("Gefundene Datensätze: 2", Find(Of MivoTix.Label)(W, "trace_FoundDataSets").Text)
-        Dim series = Find(Of C1.Win.C1Chart.C1Chart)(W, "trace_Chart1").ChartGroups.Group0.ChartData.SeriesList
+        Tab(Win, "dc_trace")
+        Find(Of DateTimePicker)(Win, "trace_StartDateSelect").Value = Date.Now.AddMinutes(-1)
+        Type(Win, "trace_StartTimeSelect", Date.Now.AddMinutes(-1).ToString("H:mm"))
+        Assert.Matches("^\d\d:\d\d:00$", Find(Of MivoTix.TextBox)(Win, "trace_StartTimeSelect").Text)
+        Click(Win, "trace_NowEnable")
+        Assert.True(PumpUntil(Function() Find(Of MivoTix.TextBox)(Win, "trace_EndTimeSelect").Text <> "00:00:00"))
+        Click(Win, "trace_Refresh")
+        Assert.Equal("Gefundene Datensätze: 2", Find(Of MivoTix.Label)(Win, "trace_FoundDataSets").Text)
+        Dim series = Find(Of C1.Win.C1Chart.C1Chart)(Win, "trace_Chart1").ChartGroups.Group0.ChartData.SeriesList
         Dim values = Function(a As Object) Member(Of Double())(a, "Values")
         Assert.Equal({64.0, 64.0, 65.0, 65.0, 3.0, 3.0}, {0, 1, 2}.SelectMany(Function(i) values(series(i).Y)))
         Assert.Equal(2, values(series(0).X).Length)
@@ -134,9 +134,9 @@ Public Class TubemeterWindowTests
         AddLogRow(Date.Now.AddDays(-10))
         AddLogRow(Date.Now.AddDays(-3))
         AddLogRow(Date.Now)
-        Tab(W, "dc_trace")
-        Type(W, "trace_DeleteTime", "5")
-        Click(W, "trace_Delete")
+        Tab(Win, "dc_trace")
+        Type(Win, "trace_DeleteTime", "5")
+        Click(Win, "trace_Delete")
         Assert.Equal(2, LogRows().Length)
         Assert.True(LogRows().All(Function(r) r.Zeit > Date.Now.AddDays(-5)))
     End Sub
@@ -146,31 +146,31 @@ Public Class TubemeterWindowTests
         Start()
         ' PlaySound runs on a thread of its own and winmm.dll is missing here: its exception would end
         ' the test host. With the player marked busy, Wave drops the request at its call.
-        Dim player As Object = Member(Of Object)(Member(Of Object)(W, "Sound"), "PlayWave")
+        Dim player As Object = Member(Of Object)(Member(Of Object)(Win, "Sound"), "PlayWave")
         player.GetType().GetField("ThreadBusyState").SetValue(player, True)
-        Tab(W, "dc_Alarm")
-        Click(W, "alarm_SoundActivate")
-        Type(W, "alarm_AlarmLevel", "70")
-        Dim bar As MivoTix.BarGraph = Find(Of MivoTix.BarGraph)(W, "alarm_LevelBar")
-        Assert.True(PumpUntil(Function() CBool(Member(Of Object)(W, "AlarmPlayFlag")), 3))
+        Tab(Win, "dc_Alarm")
+        Click(Win, "alarm_SoundActivate")
+        Type(Win, "alarm_AlarmLevel", "70")
+        Dim bar As MivoTix.BarGraph = Find(Of MivoTix.BarGraph)(Win, "alarm_LevelBar")
+        Assert.True(PumpUntil(Function() CBool(Member(Of Object)(Win, "AlarmPlayFlag")), 3))
         Assert.Equal({64, 70}, {bar.Value, bar.Marker3.MarkerPos})
-        Assert.Equal("64 %", Find(Of MivoTix.Label)(W, "alarm_LevelValue").Text)
-        Click(W, "alarm_SoundAck")
-        Assert.True(CBool(Member(Of Object)(W, "QuittierenFlag")))
-        Type(W, "alarm_AlarmLevel", "30")
-        Assert.True(PumpUntil(Function() Not CBool(Member(Of Object)(W, "QuittierenFlag")) AndAlso Not CBool(Member(Of Object)(W, "AlarmFlag")), 3))
-        Assert.Equal(0, Member(Of Object)(W, "CntPcOff"))
+        Assert.Equal("64 %", Find(Of MivoTix.Label)(Win, "alarm_LevelValue").Text)
+        Click(Win, "alarm_SoundAck")
+        Assert.True(CBool(Member(Of Object)(Win, "QuittierenFlag")))
+        Type(Win, "alarm_AlarmLevel", "30")
+        Assert.True(PumpUntil(Function() Not CBool(Member(Of Object)(Win, "QuittierenFlag")) AndAlso Not CBool(Member(Of Object)(Win, "AlarmFlag")), 3))
+        Assert.Equal(0, Member(Of Object)(Win, "CntPcOff"))
 
         ' The countdown ends in ExitWindows, whose Windows API is missing here; the timer lets the
         ' exception through (Mono ends the program with it).
-        Type(W, "alarm_PcDownTime", "1")
-        Click(W, "alarm_ChkPcOff")
-        Type(W, "alarm_AlarmLevel", "70")
+        Type(Win, "alarm_PcDownTime", "1")
+        Click(Win, "alarm_ChkPcOff")
+        Type(Win, "alarm_AlarmLevel", "70")
         Dim shutdown As Exception = Record.Exception(Sub() PumpUntil(Function() False, 5))
         Assert.True(TypeOf shutdown Is DllNotFoundException OrElse TypeOf shutdown Is EntryPointNotFoundException, shutdown?.ToString())
         Assert.Contains("WindowsController.ExitWindows", shutdown.StackTrace)
         ' Suspended, the countdown stays at 0.
-        Click(W, "alarm_AckDown")
+        Click(Win, "alarm_AckDown")
         Assert.Null(Record.Exception(Sub() PumpUntil(Function() False, 3)))
     End Sub
 
@@ -178,17 +178,17 @@ Public Class TubemeterWindowTests
     Public Sub XmlSnapshotIsWrittenEachExportInterval()
         Start()
         Dim file As String = Path.Combine(Devices, "snapshot.xml")
-        Tab(W, "dc_Xml")
-        Find(Of MivoTix.TextBox)(W, "xml_ExportFilePath").Text = file
-        Type(W, "xml_ExportTime", "1")
-        Click(W, "xml_ExportEnable")
+        Tab(Win, "dc_Xml")
+        Find(Of MivoTix.TextBox)(Win, "xml_ExportFilePath").Text = file
+        Type(Win, "xml_ExportTime", "1")
+        Click(Win, "xml_ExportEnable")
         Assert.True(PumpUntil(Function() IO.File.Exists(file), 2))
         IO.File.Delete(file)
         Assert.True(PumpUntil(Function() IO.File.Exists(file), 2))
         Dim data As XElement = XElement.Load(file).Element("tubemeterLogData")
         Assert.Equal({"65", "64", "34", "3", "512"}, {"Level", "Average_x0020_Level", "Level_x0020_in_x0020_mm", "Wave_x0020_level", "Rawdata"}.Select(Function(n) data.Element(n).Value))
         ' A closed window writes no more.
-        W.Close()
+        Win.Close()
         IO.File.Delete(file)
         Assert.False(PumpUntil(Function() IO.File.Exists(file), 2))
     End Sub
@@ -200,43 +200,43 @@ Public Class TubemeterWindowTests
         AddLogRow(Date.Today.AddDays(-1).AddHours(12))
         AddLogRow(Date.Now.AddSeconds(-10))
         Dim file As String = Path.Combine(Devices, "range.xml")
-        Tab(W, "dc_Xml")
-        Find(Of DateTimePicker)(W, "xml_StartDateSelect").Value = Date.Today.AddDays(-1)
-        Type(W, "xml_StartTimeSelect", "6:00")
-        Click(W, "xml_NowEnable")
-        Assert.True(PumpUntil(Function() Find(Of MivoTix.TextBox)(W, "xml_EndTimeSelect").Text <> "00:00:00"))
-        Find(Of MivoTix.TextBox)(W, "xml_SelectExportFilePath").Text = file
-        Click(W, "xml_Export")
-        Assert.Equal("Gefundene Datensätze: 2", Find(Of MivoTix.Label)(W, "xml_FoundDataSets").Text)
+        Tab(Win, "dc_Xml")
+        Find(Of DateTimePicker)(Win, "xml_StartDateSelect").Value = Date.Today.AddDays(-1)
+        Type(Win, "xml_StartTimeSelect", "6:00")
+        Click(Win, "xml_NowEnable")
+        Assert.True(PumpUntil(Function() Find(Of MivoTix.TextBox)(Win, "xml_EndTimeSelect").Text <> "00:00:00"))
+        Find(Of MivoTix.TextBox)(Win, "xml_SelectExportFilePath").Text = file
+        Click(Win, "xml_Export")
+        Assert.Equal("Gefundene Datensätze: 2", Find(Of MivoTix.Label)(Win, "xml_FoundDataSets").Text)
         Assert.Equal(2, XElement.Load(file).Elements().Count())
     End Sub
 
     <Fact>
     Public Sub SettingsAndLayoutAreRestoredAfterCloseAndTheDefaultLayoutOnRequest()
         Start()
-        Tab(W, "dc_Alarm")
-        Type(W, "alarm_AlarmLevel", "45")
-        Type(W, "alarm_PcDownTime", "20")
-        Click(W, "alarm_ChkStandby")
-        Find(Of MivoTix.TextBox)(W, "alarm_SoundPath").Text = Path.Combine(Devices, "alarm.wav")
-        Tab(W, "dc_Xml")
-        W.Location = New Drawing.Point(40, 30)
-        W.Close()
+        Tab(Win, "dc_Alarm")
+        Type(Win, "alarm_AlarmLevel", "45")
+        Type(Win, "alarm_PcDownTime", "20")
+        Click(Win, "alarm_ChkStandby")
+        Find(Of MivoTix.TextBox)(Win, "alarm_SoundPath").Text = Path.Combine(Devices, "alarm.wav")
+        Tab(Win, "dc_Xml")
+        Win.Location = New Drawing.Point(40, 30)
+        Win.Close()
         ' The window's button opens it again.
         Dim button As ToolStripItem = DirectCast(Main.Controls.OfType(Of TD.SandBar.ToolBar)().Single(), ToolStrip).Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "tubemeter Revision 1")
         button.PerformClick()
         Assert.True(PumpUntil(Function() Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
-        W = Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Single()
-        Assert.True(PumpUntil(Function() W.DocumentContainer.SelectedTab Is Find(Of Control)(W, "dc_Xml").Parent))
-        Assert.Equal(New Drawing.Point(40, 30), W.Location)
-        Assert.Equal({45, 20}, {Find(Of MivoTix.TextBox)(W, "alarm_AlarmLevel").ValueInt, Find(Of MivoTix.TextBox)(W, "alarm_PcDownTime").ValueInt})
-        Assert.Equal(Path.Combine(Devices, "alarm.wav"), Find(Of MivoTix.TextBox)(W, "alarm_SoundPath").Text)
-        Assert.Equal({False, True}, {Find(Of MivoTix.BitButton)(W, "alarm_ChkDoNothing").Checked, Find(Of MivoTix.BitButton)(W, "alarm_ChkStandby").Checked})
+        Win = Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Single()
+        Assert.True(PumpUntil(Function() Win.DocumentContainer.SelectedTab Is Find(Of Control)(Win, "dc_Xml").Parent))
+        Assert.Equal(New Drawing.Point(40, 30), Win.Location)
+        Assert.Equal({45, 20}, {Find(Of MivoTix.TextBox)(Win, "alarm_AlarmLevel").ValueInt, Find(Of MivoTix.TextBox)(Win, "alarm_PcDownTime").ValueInt})
+        Assert.Equal(Path.Combine(Devices, "alarm.wav"), Find(Of MivoTix.TextBox)(Win, "alarm_SoundPath").Text)
+        Assert.Equal({False, True}, {Find(Of MivoTix.BitButton)(Win, "alarm_ChkDoNothing").Checked, Find(Of MivoTix.BitButton)(Win, "alarm_ChkStandby").Checked})
 
         ' Menu tubemeter (merged into the main menu), "Fenstereinstellungen zurücksetzen".
         Dim menu As ToolStripMenuItem = DirectCast(Main.Controls.OfType(Of TD.SandBar.MenuBar)().Single(), MenuStrip).Items.OfType(Of ToolStripMenuItem)().Single(Function(i) i.Text = "&tubemeter")
         menu.DropDownItems(1).PerformClick()
-        Assert.Same(Find(Of Control)(W, "dc_tubemeter").Parent, W.DocumentContainer.SelectedTab)
+        Assert.Same(Find(Of Control)(Win, "dc_tubemeter").Parent, Win.DocumentContainer.SelectedTab)
     End Sub
 
     <Fact>
@@ -251,7 +251,7 @@ Public Class TubemeterWindowTests
         Dim out As String = Path.Combine(Devices, "tubemeter.out")
         Dim before As Integer = IO.File.ReadAllLines(out).Length
         Dim flash As MethodInfo = GetType(frm_tubemeter_Rev1).GetMethod("Flash", BindingFlags.NonPublic Or BindingFlags.Instance)
-        ProgramFiles.AnswerOk(Sub() flash.Invoke(W, {file, 0, Member(Of Object)(W, "Cd_TubemeterData")}))
+        ProgramFiles.AnswerOk(Sub() flash.Invoke(Win, {file, 0, Member(Of Object)(Win, "Cd_TubemeterData")}))
 
         ' The unlock frame, 288 blocks of 16 bytes (XOR 5Ah) from DC00h to EDFFh, then the reset
         ' (the rebuilt window writes its register after it).
@@ -261,7 +261,7 @@ Public Class TubemeterWindowTests
         Assert.StartsWith("64 00 5A 5A", frames(1))
         Assert.StartsWith("65", frames(289))
         ' FlashenBeendet runs the main window's rescan, which builds a new window.
-        Assert.True(PumpUntil(Function() W.IsDisposed AndAlso Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
+        Assert.True(PumpUntil(Function() Win.IsDisposed AndAlso Main.MdiChildren.OfType(Of frm_tubemeter_Rev1)().Any()))
     End Sub
 
     <Fact>
