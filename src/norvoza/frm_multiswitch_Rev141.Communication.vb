@@ -47,9 +47,7 @@ Partial Public Class frm_multiswitch_Rev141
             Cd_HIDControl.USBInit()
             Cd_HIDConnected = False
             For i As Integer = 0 To Cd_HIDControl.DeviceArray.Count - 1
-                Dim temp As myDeviceStruct
-                temp = CType(Cd_HIDControl.DeviceArray.Item(i), myDeviceStruct)
-                If temp.DevicePathName = Cd_Devicedata.DeviceConnectionString Then
+                If Cd_HIDControl.DeviceArray.Item(i).DevicePathName = Cd_Devicedata.DeviceConnectionString Then
                     Cd_HIDDeviceIndex = i
                     Cd_HIDConnected = True
                 End If
@@ -108,21 +106,21 @@ Partial Public Class frm_multiswitch_Rev141
 
     End Sub
     Private Sub InitNetworkClass(ByVal NetworkObj As NetworkCommunication)
-        Dim SackColl As NetworkCommunication.TIpList()
-        Dim OrgSackColl As DataBaseAccessDeclerations.TIpListData()
+        Dim BlackColl As NetworkCommunication.TIpList()
+        Dim OrgBlackColl As DataBaseAccessDeclerations.TIpListData()
         Dim OrgWhiteColl As DataBaseAccessDeclerations.TIpListData()
 
         ' List type 1 fills WhiteList and type 0 fills BlackList. When the database returns
         ' Nothing, the matching list is set to Nothing.
         frm_Main.DataBaseIntern.NetworkGetIpList(OrgWhiteColl, 1)
-        frm_Main.DataBaseIntern.NetworkGetIpList(OrgSackColl, 0)
+        frm_Main.DataBaseIntern.NetworkGetIpList(OrgBlackColl, 0)
         Dim WhiteColl As NetworkCommunication.TIpList()
 
-        If OrgSackColl IsNot Nothing Then
-            ReDim SackColl(OrgSackColl.Length - 1)
-            For i As Integer = 0 To SackColl.Length - 1
-                SackColl(i).IpBegin = OrgSackColl(i).IpBegin
-                SackColl(i).IpEnd = OrgSackColl(i).IpEnd
+        If OrgBlackColl IsNot Nothing Then
+            ReDim BlackColl(OrgBlackColl.Length - 1)
+            For i As Integer = 0 To BlackColl.Length - 1
+                BlackColl(i).IpBegin = OrgBlackColl(i).IpBegin
+                BlackColl(i).IpEnd = OrgBlackColl(i).IpEnd
             Next
         End If
 
@@ -134,7 +132,7 @@ Partial Public Class frm_multiswitch_Rev141
             Next
         End If
 
-        NetworkObj.BlackList = SackColl
+        NetworkObj.BlackList = BlackColl
         NetworkObj.WhiteList = WhiteColl
 
         Dim Header As XmlProtocol.HeaderData
@@ -255,10 +253,8 @@ Partial Public Class frm_multiswitch_Rev141
             ' Disabling and re-enabling the timer restarts its countdown, so the next poll comes a
             ' full interval after the write.
             ReadTimer.Enabled = False
-            Dim t As String
-            t = Data.CreateStringFromStructure(TransferType)
-            Me.MultiswitchWriteString = t
-            Network.WriteDeviceData(Cd_Devicedata.DeviceConnectionString, Cd_Devicedata.NetworkWritePasswort, t)
+            Me.MultiswitchWriteString = Data.CreateStringFromStructure(TransferType)
+            Network.WriteDeviceData(Cd_Devicedata.DeviceConnectionString, Cd_Devicedata.NetworkWritePasswort, Me.MultiswitchWriteString)
             Me.MultiswitchWriteFlag = True
             ReadTimer.Enabled = Polling
         Else
@@ -593,46 +589,43 @@ Partial Public Class frm_multiswitch_Rev141
 #Region "   Sonstige Funktionen"
 
     Private Sub set_UpdatatePage(ByVal Data As myTranslationClasses.multiswitch_Rev141)
-        Dim tsize As Integer
         ' Versions are stored in hundredths and "/" yields a Double. Example: 141 shows as "1.41".
         set_Firmware.Text = (Data.FirmwareRevision / 100).ToString("F2")
         set_Os.Text = (Data.OS_Version / 100).ToString("F2")
         set_Hardware.Text = (Data.HardwareRevision / 100).ToString("F2")
-        tsize = Data.Serialnumber
         ' Example: serial 42 shows as "00042". Flashcounter 7 shows as "0007".
-        set_Serial.Text = tsize.ToString("D5")
-        tsize = Data.Flashcounter
-        set_Flash.Text = tsize.ToString("D4")
+        set_Serial.Text = Data.Serialnumber.ToString("D5")
+        set_Flash.Text = Data.Flashcounter.ToString("D4")
         ' The year is stored as an offset from 2000. Example: month 3, year 9 shows as "03 /
         ' 2009".
         set_Date.Text = Data.ProductionMonth.ToString("D2") & " / " & (Data.ProductionYear + 2000).ToString
         ' Jumpers J1 to J5 are bits 2 to 6 (masks 4 to 64). A cleared bit shows the SetText and a
         ' set bit the NoSetText. JumperSettings above 255 makes CByte raise an OverflowException.
-        If GetBit(CByte(Data.JumperSettings), CByte(4)) = False Then
+        If GetBit(CByte(Data.JumperSettings), myTranslationClasses.multiswitch_Rev141.JumperSettingsRegister.J1) = False Then
             set_J1Text.Text = Texts.J1SetText
         Else
             set_J1Text.Text = Texts.J1NoSetText
         End If
 
-        If GetBit(CByte(Data.JumperSettings), CByte(8)) = False Then
+        If GetBit(CByte(Data.JumperSettings), myTranslationClasses.multiswitch_Rev141.JumperSettingsRegister.J2) = False Then
             set_J2Text.Text = Texts.J2SetText
         Else
             set_J2Text.Text = Texts.J2NoSetText
         End If
 
-        If GetBit(CByte(Data.JumperSettings), CByte(16)) = False Then
+        If GetBit(CByte(Data.JumperSettings), myTranslationClasses.multiswitch_Rev141.JumperSettingsRegister.J3) = False Then
             set_J3Text.Text = Texts.J3SetText
         Else
             set_J3Text.Text = Texts.J3NoSetText
         End If
 
-        If GetBit(CByte(Data.JumperSettings), CByte(32)) = False Then
+        If GetBit(CByte(Data.JumperSettings), myTranslationClasses.multiswitch_Rev141.JumperSettingsRegister.J4) = False Then
             set_J4Text.Text = Texts.J4SetText
         Else
             set_J4Text.Text = Texts.J4NoSetText
         End If
 
-        If GetBit(CByte(Data.JumperSettings), CByte(64)) = False Then
+        If GetBit(CByte(Data.JumperSettings), myTranslationClasses.multiswitch_Rev141.JumperSettingsRegister.J5) = False Then
             set_J5Text.Text = Texts.J5SetText
         Else
             set_J5Text.Text = Texts.J5NoSetText
@@ -681,11 +674,7 @@ Partial Public Class frm_multiswitch_Rev141
     ''' never a negative value. index + 1 must lie inside Buffer. Example: {1, 44} gives 300.
     ''' </summary>
     Private Function GetInt16(ByVal Buffer() As Byte, ByVal index As Integer) As Integer
-        Dim value As Integer
-
-        value = 256 * Buffer(index) + Buffer(index + 1)
-
-        Return CInt(value)
+        Return 256 * Buffer(index) + Buffer(index + 1)
 
     End Function
 

@@ -20,13 +20,12 @@ Partial Public Class frm_multiswitch_Rev141
     Dim Offset As Integer
     Dim Counter As Integer
     Dim fileData() As Byte
-    Dim Header(15) As Byte
+    Dim bytIV(15) As Byte
     Dim bytKey(31) As Byte
     Dim HashCodeFile() As Byte
     Dim HashCodeVerschluesselt(64) As Byte
     Dim CryptAlgorithmus As SymmetricAlgorithm
     Dim Entschluesselter As ICryptoTransform
-    Dim args As EventArgs
     Dim FlashPic As frm_flashPoupup = New frm_flashPoupup
 
     Progress = 0
@@ -35,7 +34,7 @@ Partial Public Class frm_multiswitch_Rev141
     FileBinaryReader = New BinaryReader(FileStreamReader.BaseStream)
 
     fileData = FileBinaryReader.ReadBytes(65536 + 16)
-    Header = FileBinaryReader.ReadBytes(16)
+    bytIV = FileBinaryReader.ReadBytes(16)
     bytKey = FileBinaryReader.ReadBytes(32)
     HashCodeVerschluesselt = FileBinaryReader.ReadBytes(64)
 
@@ -46,7 +45,7 @@ Partial Public Class frm_multiswitch_Rev141
 
 
 
-    Entschluesselter = CryptAlgorithmus.CreateDecryptor(bytKey, Header)
+    Entschluesselter = CryptAlgorithmus.CreateDecryptor(bytKey, bytIV)
 
 
     Entschluesselter.TransformBlock(fileData, 0, 65536 + 16, DLN_Firmware, 0)
@@ -181,17 +180,17 @@ Partial Public Class frm_multiswitch_Rev141
     Data.Flash_Data &= "V"
     Data.Flash_Data &= "i"
     Data.Flash_Data &= "#"
-    Data.Flash_Data &= Chr(CInt(&HAE))
-    Data.Flash_Data &= Chr(CInt(&HE3))
+    Data.Flash_Data &= Chr(&HAE)
+    Data.Flash_Data &= Chr(&HE3)
     Data.Flash_Data &= "l"
-    Data.Flash_Data &= Chr(CInt(&H19))
-    Data.Flash_Data &= Chr(CInt(&H99))
-    Data.Flash_Data &= Chr(CInt(&H14))
-    Data.Flash_Data &= Chr(CInt(&HAA))
-    Data.Flash_Data &= Chr(CInt(&HCC))
-    Data.Flash_Data &= Chr(CInt(&HFA))
+    Data.Flash_Data &= Chr(&H19)
+    Data.Flash_Data &= Chr(&H99)
+    Data.Flash_Data &= Chr(&H14)
+    Data.Flash_Data &= Chr(&HAA)
+    Data.Flash_Data &= Chr(&HCC)
+    Data.Flash_Data &= Chr(&HFA)
     Data.Flash_Data &= "!"
-    Data.Flash_Data &= Chr(CInt(&HB4))
+    Data.Flash_Data &= Chr(&HB4)
     Data.Flash_Data &= "7"
     Data.Flash_Data &= "#"
 
@@ -244,19 +243,14 @@ Partial Public Class frm_multiswitch_Rev141
     Me.ReadTimer.Enabled = False
     Me.LogTimer.Enabled = False
     '# Message ausgabe das Programm erfolgreich geflasht wurde!
-    Dim msg As String
-
-    msg = Texts.FlashEndText
     Caption = Texts.FlashEndCaption
 
     ButtonTyp = MessageBoxButtons.OK
-    MessageBox.Show(Me, msg, Caption, ButtonTyp, System.Windows.Forms.MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1)
+    MessageBox.Show(Me, Texts.FlashEndText, Caption, ButtonTyp, System.Windows.Forms.MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1)
 
     'Event auslösen bzw Scanen starten   
-    Dim Sender As New Object()
-    args = New EventArgs
     '### EVENT Aufrufen ###
-    RaiseEvent FlashenBeendet(Sender, args)
+    RaiseEvent FlashenBeendet(New Object(), New EventArgs)
 
     Return False
   End Function
@@ -272,7 +266,7 @@ Partial Public Class frm_multiswitch_Rev141
     led_Pwm7.ValueInt = CType(Data.LedPwm(7), Integer)
     led_Pwm8.ValueInt = CType(Data.LedPwm(8), Integer)
 
-    If GetBit(CType(Data.JumperSettings, Byte), &H10) = False Then
+    If GetBit(CType(Data.JumperSettings, Byte), JumperSettingsRegister.J3) = False Then
       led_Out1.Checked = GetBit(CType(Data.LEDStatus, Integer), &H1)
       led_Out2.Checked = GetBit(CType(Data.LEDStatus, Integer), &H2)
       led_Out3.Checked = GetBit(CType(Data.LEDStatus, Integer), &H4)
@@ -392,7 +386,7 @@ Partial Public Class frm_multiswitch_Rev141
     amp_Pwm7.ValueInt = CType(Data.AmpPwm(7), Integer)
     amp_Pwm8.ValueInt = CType(Data.AmpPwm(8), Integer)
 
-    If GetBit(CType(Data.JumperSettings, Byte), &H10) = False Then
+    If GetBit(CType(Data.JumperSettings, Byte), JumperSettingsRegister.J3) = False Then
       amp_Out1.Checked = GetBit(CType(Data.AMPStatus, Integer), &H1)
       amp_Out2.Checked = GetBit(CType(Data.AMPStatus, Integer), &H2)
       amp_Out3.Checked = GetBit(CType(Data.AMPStatus, Integer), &H4)

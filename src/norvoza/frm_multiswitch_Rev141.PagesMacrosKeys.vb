@@ -471,13 +471,11 @@ Partial Public Class frm_multiswitch_Rev141
     ''' selection in all eight.
     ''' </summary>
     Private Sub mak_RefreshComboBox(ByVal Box As FlatComboBox)
-        Dim TempList As ArrayList
         ' The rebound box selects its first macro: the key gets back the macro it had, if it is
         ' still there.
         Dim Selected As String = Me.mak_GetSelectetMakroName(Box)
-        TempList = New ArrayList(Me.mak_MakroList)
         Box.DataSource = Nothing
-        Box.DataSource = TempList
+        Box.DataSource = New ArrayList(Me.mak_MakroList)
         Box.DisplayMember = "MakroName"
         Box.ValueMember = "MakroId"
         If Selected IsNot Nothing AndAlso Box.FindStringExact(Selected) >= 0 Then
@@ -556,10 +554,8 @@ Partial Public Class frm_multiswitch_Rev141
         If Not Tasten(1) And (Me.GetBit(Data.KeyPressed, &H80)) Then
             Tasten(1) = True
             If Me.key_Button1MakroEnable.Checked Then
-                Dim MakroName As String
-                MakroName = Me.mak_GetSelectetMakroName(Me.key_Button1MakroSelect)
                 ' AckKeys is True only on this key path; the Play button passes False.
-                PlayMacro(Me.Cd_MultiswitchData, MakroName, True)
+                PlayMacro(Me.Cd_MultiswitchData, Me.mak_GetSelectetMakroName(Me.key_Button1MakroSelect), True)
             End If
             If Me.key_Button1ScriptEnable.Checked Then
                 Me.tas_RunScript(Me.key_Button1ScriptPath.Text, 1)
@@ -573,9 +569,7 @@ Partial Public Class frm_multiswitch_Rev141
         If Not Tasten(2) And (Me.GetBit(Data.KeyPressed, &H40)) Then
             Tasten(2) = True
             If Me.key_Button2MakroEnable.Checked Then
-                Dim MakroName As String
-                MakroName = Me.mak_GetSelectetMakroName(Me.key_Button2MakroSelect)
-                PlayMacro(Me.Cd_MultiswitchData, MakroName, True)
+                PlayMacro(Me.Cd_MultiswitchData, Me.mak_GetSelectetMakroName(Me.key_Button2MakroSelect), True)
             End If
             If Me.key_Button2ScriptEnable.Checked Then
                 Me.tas_RunScript(Me.key_Button2ScriptPath.Text, 2)
@@ -589,9 +583,7 @@ Partial Public Class frm_multiswitch_Rev141
         If Not Tasten(3) And (Me.GetBit(Data.KeyPressed, &H20)) Then
             Tasten(3) = True
             If Me.key_Button3MakroEnable.Checked Then
-                Dim MakroName As String
-                MakroName = Me.mak_GetSelectetMakroName(Me.key_Button3MakroSelect)
-                PlayMacro(Me.Cd_MultiswitchData, MakroName, True)
+                PlayMacro(Me.Cd_MultiswitchData, Me.mak_GetSelectetMakroName(Me.key_Button3MakroSelect), True)
             End If
             If Me.key_Button3ScriptEnable.Checked Then
                 Me.tas_RunScript(Me.key_Button3ScriptPath.Text, 3)
@@ -605,9 +597,7 @@ Partial Public Class frm_multiswitch_Rev141
         If Not Tasten(4) And (Me.GetBit(Data.KeyPressed, &H10)) Then
             Tasten(4) = True
             If Me.key_Button4MakroEnable.Checked Then
-                Dim MakroName As String
-                MakroName = Me.mak_GetSelectetMakroName(Me.key_Button4MakroSelect)
-                PlayMacro(Me.Cd_MultiswitchData, MakroName, True)
+                PlayMacro(Me.Cd_MultiswitchData, Me.mak_GetSelectetMakroName(Me.key_Button4MakroSelect), True)
             End If
             If Me.key_Button4ScriptEnable.Checked Then
                 Me.tas_RunScript(Me.key_Button4ScriptPath.Text, 4)
@@ -621,9 +611,7 @@ Partial Public Class frm_multiswitch_Rev141
         If Not Tasten(5) And (Me.GetBit(Data.KeyPressed, &H8)) Then
             Tasten(5) = True
             If Me.key_Button5MakroEnable.Checked Then
-                Dim MakroName As String
-                MakroName = Me.mak_GetSelectetMakroName(Me.key_Button5MakroSelect)
-                PlayMacro(Me.Cd_MultiswitchData, MakroName, True)
+                PlayMacro(Me.Cd_MultiswitchData, Me.mak_GetSelectetMakroName(Me.key_Button5MakroSelect), True)
             End If
             If Me.key_Button5ScriptEnable.Checked Then
                 Me.tas_RunScript(Me.key_Button5ScriptPath.Text, 5)
@@ -637,9 +625,7 @@ Partial Public Class frm_multiswitch_Rev141
         If Not Tasten(6) And (Me.GetBit(Data.KeyPressed, &H4)) Then
             Tasten(6) = True
             If Me.key_Button6MakroEnable.Checked Then
-                Dim MakroName As String
-                MakroName = Me.mak_GetSelectetMakroName(Me.key_Button6MakroSelect)
-                PlayMacro(Me.Cd_MultiswitchData, MakroName, True)
+                PlayMacro(Me.Cd_MultiswitchData, Me.mak_GetSelectetMakroName(Me.key_Button6MakroSelect), True)
             End If
             If Me.key_Button6ScriptEnable.Checked Then
                 Me.tas_RunScript(Me.key_Button6ScriptPath.Text, 6)
@@ -653,9 +639,7 @@ Partial Public Class frm_multiswitch_Rev141
         If Not Tasten(7) And (Me.GetBit(Data.KeyPressed, &H2)) Then
             Tasten(7) = True
             If Me.key_Button7MakroEnable.Checked Then
-                Dim MakroName As String
-                MakroName = Me.mak_GetSelectetMakroName(Me.key_Button7MakroSelect)
-                PlayMacro(Me.Cd_MultiswitchData, MakroName, True)
+                PlayMacro(Me.Cd_MultiswitchData, Me.mak_GetSelectetMakroName(Me.key_Button7MakroSelect), True)
             End If
             If Me.key_Button7ScriptEnable.Checked Then
                 Me.tas_RunScript(Me.key_Button7ScriptPath.Text, 7)
@@ -669,9 +653,7 @@ Partial Public Class frm_multiswitch_Rev141
         If Not Tasten(8) And (Me.GetBit(Data.KeyPressed, &H1)) Then
             Tasten(8) = True
             If Me.key_Button8MakroEnable.Checked Then
-                Dim MakroName As String
-                MakroName = Me.mak_GetSelectetMakroName(Me.key_Button8MakroSelect)
-                PlayMacro(Me.Cd_MultiswitchData, MakroName, True)
+                PlayMacro(Me.Cd_MultiswitchData, Me.mak_GetSelectetMakroName(Me.key_Button8MakroSelect), True)
             End If
             If Me.key_Button8ScriptEnable.Checked Then
                 Me.tas_RunScript(Me.key_Button8ScriptPath.Text, 8)
@@ -705,7 +687,6 @@ Partial Public Class frm_multiswitch_Rev141
     Private Sub tas_RunScript(ByVal FileName As String, ByVal ButtonNumber As Integer)
         Dim ScriptThread As System.Threading.Thread
         Dim Script As New ScriptRunClass
-        Dim Code As String
         ' An empty path only shows a message; no thread is created and the key's abort slot keeps
         ' its old thread.
         If FileName.Length = 0 Then
@@ -714,10 +695,9 @@ Partial Public Class frm_multiswitch_Rev141
         End If
         ' The file is read again on every key press, so edits to the script file take effect the
         ' next time the key fires.
-        Code = Me.GetFileContent(FileName)
+        Script.SourceCode = Me.GetFileContent(FileName)
         Script.HIDControl = Me.Cd_HIDControl
         Script.HIDDeviceNumber = Me.Cd_HIDDeviceIndex
-        Script.SourceCode = Code
         Script.ChangeSourceCode = True
         Script.ReadData = Me.Cd_MultiswitchData
         Script.ReadString = Me.MultiswitchReadString
@@ -731,7 +711,7 @@ Partial Public Class frm_multiswitch_Rev141
     Private Sub tas_AckTastendruck() Handles KeyEventObject.Tastendruck
         ' Clears the key register and sends it with the ReadWriteShort transfer type instead of
         ' the full ReadWrite used elsewhere.
-        Me.Cd_MultiswitchData.KeyPressed = 0
+        Me.Cd_MultiswitchData.KeyPressed = a_Keys.NoKey
         Me.WriteToDevice(Me.Cd_MultiswitchData, multiswitch_Rev141.TransferTypeRegister.ReadWriteShort)
     End Sub
 

@@ -16,7 +16,7 @@ Partial Public Class frm_multiswitch_Rev141
 #Region " Class Definition "
 
     ''' <summary>
-    ''' Runs a user script on a thread of its own. The compiled method is kept in stringChanger, so
+    ''' Runs a user script on a thread of its own. The compiled method is kept in compiledScript, so
     ''' later runs of the same instance reuse it unless ChangeSourceCode is set.
     ''' </summary>
     Private Class ScriptRunClass
@@ -26,15 +26,14 @@ Partial Public Class frm_multiswitch_Rev141
         Public ChangeSourceCode As Boolean
         Public ReadString As String
         Public ReadData As multiswitch_Rev141
-        Private stringChanger As MethodResults = Nothing
+        Private compiledScript As MethodResults = Nothing
 
         ''' <summary>
         ''' Returns an unstarted thread; the caller has to start it.
         ''' </summary>
         Public Function GetThread() As Threading.Thread
 
-            Dim NewThread As New Threading.Thread(New Threading.ThreadStart(AddressOf Me.ScriptFunction))
-            Return NewThread
+            Return New Threading.Thread(New Threading.ThreadStart(AddressOf Me.ScriptFunction))
 
         End Function
 
@@ -48,15 +47,15 @@ Partial Public Class frm_multiswitch_Rev141
             ' Setting ChangeSourceCode drops the cached method so the new SourceCode is compiled.
             ' Without it, edited source would be ignored.
             If Me.ChangeSourceCode Then
-                Me.stringChanger = Nothing
+                Me.compiledScript = Nothing
             End If
 
-            If Me.stringChanger Is Nothing Then
+            If Me.compiledScript Is Nothing Then
 
                 ' Get the parameter input
-                Dim parameters As StringBuilder = New StringBuilder()
+                Dim source As StringBuilder = New StringBuilder()
 
-                parameters.Append(SourceCode)
+                source.Append(SourceCode)
 
                 ' Use the IParameters interface to get the parameters quickly and properly
                 Dim language As String
@@ -67,7 +66,7 @@ Partial Public Class frm_multiswitch_Rev141
                 ' The language tag is read from characters 2 to 5, so SourceCode must start with
                 ' two characters followed by "[VB]" or "[C#]". A shorter source (an empty box, a
                 ' missing key script) has no tag and runs nothing, as an unknown tag.
-                language = Mid(parameters.ToString, 3, strLenght)
+                language = Mid(source.ToString, 3, strLenght)
   
                 Try
                     Select Case language
@@ -77,15 +76,15 @@ Partial Public Class frm_multiswitch_Rev141
 
                             ' The script must define a method named StartScript. It is invoked
                             ' below with four arguments in a fixed order.
-                            Me.stringChanger = mivotix.compiler.Eval.CreateVirtualMethod(vbComp, parameters.ToString, "StartScript", New mivotix.compiler.VBLanguage, False, New String() {})
+                            Me.compiledScript = mivotix.compiler.Eval.CreateVirtualMethod(vbComp, source.ToString, "StartScript", New mivotix.compiler.VBLanguage, False, New String() {})
 
                         Case "[C#]"
                             Dim cscp As Microsoft.CSharp.CSharpCodeProvider = New Microsoft.CSharp.CSharpCodeProvider()
                             Dim csComp As System.CodeDom.Compiler.ICodeCompiler = cscp.CreateCompiler()
 
-                            Me.stringChanger = mivotix.compiler.Eval.CreateVirtualMethod(csComp, parameters.ToString, "StartScript", New mivotix.compiler.CSharpLanguage, False, New String() {})
+                            Me.compiledScript = mivotix.compiler.Eval.CreateVirtualMethod(csComp, source.ToString, "StartScript", New mivotix.compiler.CSharpLanguage, False, New String() {})
 
-                        ' An unknown tag compiles nothing and runs nothing, and stringChanger
+                        ' An unknown tag compiles nothing and runs nothing, and compiledScript
                         ' stays Nothing.
                         Case Else
                             Return
@@ -107,7 +106,7 @@ Partial Public Class frm_multiswitch_Rev141
 
                 ' The script receives a fresh structure parsed from ReadString, the live ReadData,
                 ' the HID control and the device number, in that order.
-                scriptResult = CStr(Me.stringChanger.Invoke(newMultiswitchData, Me.ReadData, Me.HIDControl, Me.HIDDeviceNumber))
+                scriptResult = CStr(Me.compiledScript.Invoke(newMultiswitchData, Me.ReadData, Me.HIDControl, Me.HIDDeviceNumber))
                 ' ReadLock is cleared only when the script returns normally. Any exception is
                 ' swallowed by the empty Catch, and ReadData.ReadLock then keeps its current
                 ' value.
@@ -131,8 +130,7 @@ Partial Public Class frm_multiswitch_Rev141
 
         Public Function GetThread() As Threading.Thread
 
-            Dim NewThread As New Threading.Thread(New Threading.ThreadStart(AddressOf Me.ScriptFunction))
-            Return NewThread
+            Return New Threading.Thread(New Threading.ThreadStart(AddressOf Me.ScriptFunction))
 
         End Function
 
@@ -281,7 +279,7 @@ Partial Public Class frm_multiswitch_Rev141
 #Region " Software Settings loading and saving"
 
     Private Sub MultiswitchSaveSoftwareSettings()
-        Dim profilLoad As New DataBaseAccessDeclerations.myMultiswitchSoftwareData
+        Dim profil As New DataBaseAccessDeclerations.myMultiswitchSoftwareData
         Dim Sr As StreamWriter
         Dim sroStream As MemoryStream
 
@@ -351,11 +349,11 @@ Partial Public Class frm_multiswitch_Rev141
 
         Sr.Close()
 
-        profilLoad.XmlSettings = sroString
+        profil.XmlSettings = sroString
         ' The raw device data string is stored in the same profile record, keyed by DeviceID.
-        profilLoad.ReadData = Me.MultiswitchReadString
+        profil.ReadData = Me.MultiswitchReadString
 
-        frm_Main.DataBaseIntern.MultiswitchUpdateProfil(Cd_Devicedata.DeviceID, profilLoad)
+        frm_Main.DataBaseIntern.MultiswitchUpdateProfil(Cd_Devicedata.DeviceID, profil)
 
 
     End Sub
@@ -368,13 +366,10 @@ Partial Public Class frm_multiswitch_Rev141
         Dim CMultiswitchSoftwareSettings As New MivoTix.SoftwareSettings.CMultiswitchSoftwareSettings
         Dim mySerializer As System.Xml.Serialization.XmlSerializer
         Dim myStroream As MemoryStream
-        Dim myString As String
         Dim Sr As StreamReader
 
 
-        myString = profilLoad.XmlSettings
-
-        myStroream = xml.StringToMemoryStream(myString)
+        myStroream = xml.StringToMemoryStream(profilLoad.XmlSettings)
 
         mySerializer = New System.Xml.Serialization.XmlSerializer(GetType(MivoTix.SoftwareSettings.CMultiswitchSoftwareSettings))
         Sr = New StreamReader(myStroream, System.Text.Encoding.UTF8)
@@ -463,7 +458,7 @@ Partial Public Class frm_multiswitch_Rev141
     ''' default values.
     ''' </summary>
     Private Sub LoadGlobalSettings()
-        Dim com1 As New Microsoft.VisualBasic.Collection()
+        Dim controlList As New Microsoft.VisualBasic.Collection()
         Dim mySerializer As New System.Xml.Serialization.XmlSerializer(GetType(MivoTix.SoftwareSettings.CGlobalSkinSettings))
         Dim PATH, PATH1 As String
         Dim xsrStream As StreamReader
@@ -492,11 +487,11 @@ Partial Public Class frm_multiswitch_Rev141
         mySerializer1.Serialize(xswStream, CGlobalSkinSettings)
         xswStream.Close()
 
-        FillObjectList(com1, Me.Controls)
+        FillObjectList(controlList, Me.Controls)
 
         Dim myControl As System.Windows.Forms.Control
         ' Types are matched exactly, so subclasses of these controls are left unskinned.
-        For Each myControl In com1
+        For Each myControl In controlList
 
             If GetType(MivoTix.TextBox) Is myControl.GetType Then
                 Dim tb As MivoTix.TextBox = myControl
@@ -508,8 +503,8 @@ Partial Public Class frm_multiswitch_Rev141
             End If
 
             If GetType(System.Windows.Forms.Button) Is myControl.GetType Then
-                Dim tb As Button = myControl
-                tb.BackColor = Color.FromArgb(CGlobalSkinSettings.ButtonBackColor(0), CGlobalSkinSettings.ButtonBackColor(1), CGlobalSkinSettings.ButtonBackColor(2))
+                Dim btn As Button = myControl
+                btn.BackColor = Color.FromArgb(CGlobalSkinSettings.ButtonBackColor(0), CGlobalSkinSettings.ButtonBackColor(1), CGlobalSkinSettings.ButtonBackColor(2))
 
             End If
 
