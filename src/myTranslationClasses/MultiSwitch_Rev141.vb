@@ -181,12 +181,10 @@ Public Class multiswitch_Rev141
         End Function
 
         Private Sub ConvertAqauatreamData(ByVal RawData() As Byte)
-            Dim Result As Boolean
             Dim Voltage As Integer
             Dim Current As Integer
             Dim Reference As Integer
-            Result = TestChecksum(RawData)
-            If Result Then
+            If TestChecksum(RawData) Then
                 m_ReadCounter = 0
                 m_AquastreamConnected = True
                 ' Byte 1 in hundredths: 123 gives 1.23.
@@ -197,15 +195,15 @@ Public Class multiswitch_Rev141
                 Voltage = (CInt(RawData(5)) * 255) + CInt(RawData(4))
                 Voltage = Voltage * 10 * Reference
                 Voltage = Voltage / 40860
-                m_Voltage = CInt(Voltage) / 10
+                m_Voltage = Voltage / 10
                 ' With byte 3 = 1, byte 2 = 0 and the same reference: 255 * 7 * 512 / 6810 =
                 ' 134.2, rounded to 134.
                 Current = (CInt(RawData(3)) * 255) + CInt(RawData(2))
                 Current = Current * 7 * Reference
                 Current = Current / 6810
-                m_Current = CInt(Current)
+                m_Current = Current
                 ' Current / 1000 * Voltage: 134 and 12.8 give 1.7152.
-                m_Power = m_Current / 1000 * CDbl(m_Voltage)
+                m_Power = m_Current / 1000 * m_Voltage
                 m_FrequenceNow = GetFrequence(RawData(6))
                 m_Status = RawData(0)
 
@@ -464,7 +462,7 @@ Public Class multiswitch_Rev141
         For Counter = 0 To 31
             m_RwBuffer(Counter) = TranslationFunctions.GetByte(RawData, PositionCounter)
         Next
-        m_I2CStatus = CType(CType(TranslationFunctions.GetByte(RawData, PositionCounter), Byte), I2CStatusRegister)
+        m_I2CStatus = CType(TranslationFunctions.GetByte(RawData, PositionCounter), I2CStatusRegister)
         m_KeyPressed = TranslationFunctions.GetByte(RawData, PositionCounter)
         m_KeyChange = TranslationFunctions.GetByte(RawData, PositionCounter)
         m_JumperSettings = CType(TranslationFunctions.GetByte(RawData, PositionCounter), JumperSettingsRegister)
@@ -502,7 +500,7 @@ Public Class multiswitch_Rev141
         ' Outgoing order matches incoming bytes 0..63: 1 + 8 + 8 + 2 + 3 + 2 + 8 + 1 + 32 = 65.
         ' The I2C block below sends the identical layout.
         If TransferType = TransferTypeRegister.OUTPUT Or TransferType = TransferTypeRegister.SAVEEEPROM Or TransferType = TransferTypeRegister.BUTTON_ACK Or TransferType = TransferTypeRegister.RESET Then
-            TranslationFunctions.AddByte(CType(TransferType, Byte), CreateStringFromStructure)
+            TranslationFunctions.AddByte(TransferType, CreateStringFromStructure)
             For Counter = 1 To 8
                 TranslationFunctions.AddByte(m_LedPwm(Counter), CreateStringFromStructure)
             Next
@@ -531,7 +529,7 @@ Public Class multiswitch_Rev141
 
         End If
         If TransferType = TransferTypeRegister.I2C_READ Or TransferType = TransferTypeRegister.I2C_WRITE Then
-            TranslationFunctions.AddByte(CType(TransferType, Byte), CreateStringFromStructure)
+            TranslationFunctions.AddByte(TransferType, CreateStringFromStructure)
             For Counter = 1 To 8
                 TranslationFunctions.AddByte(m_LedPwm(Counter), CreateStringFromStructure)
             Next
@@ -558,7 +556,7 @@ Public Class multiswitch_Rev141
 
         End If
         If TransferType = TransferTypeRegister.LEDOUT Then
-            TranslationFunctions.AddByte(CType(TransferType, Byte), CreateStringFromStructure)
+            TranslationFunctions.AddByte(TransferType, CreateStringFromStructure)
             For Counter = 1 To 8
                 ' LEDOUT sends 26 for all eight channels regardless of m_LedPwm, then 56 bytes of
                 ' 255; AMPOUT does the same with 15.
@@ -569,7 +567,7 @@ Public Class multiswitch_Rev141
             Next
         End If
         If TransferType = TransferTypeRegister.AMPOUT Then
-            TranslationFunctions.AddByte(CType(TransferType, Byte), CreateStringFromStructure)
+            TranslationFunctions.AddByte(TransferType, CreateStringFromStructure)
             For Counter = 1 To 8
                 TranslationFunctions.AddByte(15, CreateStringFromStructure)
             Next
@@ -578,7 +576,7 @@ Public Class multiswitch_Rev141
             Next
         End If
         If TransferType = TransferTypeRegister.FLASH Then
-            TranslationFunctions.AddByte(CType(TransferType, Byte), CreateStringFromStructure)
+            TranslationFunctions.AddByte(TransferType, CreateStringFromStructure)
             ' 64 characters of flash data, padded with Chr(0); Nothing gives 64 zeros.
             TranslationFunctions.AddString(m_Flash_Data, 64, CreateStringFromStructure)
         End If
