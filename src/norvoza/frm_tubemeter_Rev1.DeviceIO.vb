@@ -28,8 +28,6 @@ Partial Public Class frm_tubemeter_Rev1
         ' the data the same way.
         AddHandler Network.NetworkRequestDeviceData, AddressOf Cd_HIDControl_myDeviceDataReceived
         If Cd_Devicedata.DeviceConnection = "USB" Then
-            Dim myDeviceStruct_Renamed As myDeviceStruct
-
             Me.Controls.Add(Cd_HIDControl)
 
             Cd_HIDControl.PIDArray.Add(ACPID.AquaPID)
@@ -40,8 +38,7 @@ Partial Public Class frm_tubemeter_Rev1
             ' Compares each enumerated device path with the stored connection string. If several
             ' match, the last index wins; if none match, a message is shown and loading continues.
             For i As Integer = 0 To Cd_HIDControl.DeviceArray.Count - 1
-                myDeviceStruct_Renamed = Cd_HIDControl.DeviceArray.Item(i)
-                If myDeviceStruct_Renamed.DevicePathName = Cd_Devicedata.DeviceConnectionString Then
+                If Cd_HIDControl.DeviceArray.Item(i).DevicePathName = Cd_Devicedata.DeviceConnectionString Then
                     Cd_HIDDeviceIndex = i
                     Cd_HIDConnected = True
                 End If
@@ -535,18 +532,18 @@ Partial Public Class frm_tubemeter_Rev1
                 If Dsets Is Nothing = False Then
 
                     Dim XArray(Dsets.Length - 1) As Date
-                    Dim Array1(Dsets.Length - 1) As Integer
-                    Dim Array2(Dsets.Length - 1) As Integer
-                    Dim Array3(Dsets.Length - 1) As Integer
-                    Dim Array4(Dsets.Length - 1) As Integer
-                    Dim Array5(Dsets.Length - 1) As Integer
+                    Dim LevelValues(Dsets.Length - 1) As Integer
+                    Dim LevelAvgValues(Dsets.Length - 1) As Integer
+                    Dim LevelMmValues(Dsets.Length - 1) As Integer
+                    Dim LevelWaveValues(Dsets.Length - 1) As Integer
+                    Dim RawLevelValues(Dsets.Length - 1) As Integer
                     For i = 0 To Dsets.Length - 1
                         XArray(i) = Dsets(i).Zeit
-                        Array1(i) = Dsets(i).Level
-                        Array2(i) = Dsets(i).LevelAvg
-                        Array3(i) = Dsets(i).LevelMm
-                        Array4(i) = Dsets(i).LevelWave
-                        Array5(i) = Dsets(i).RawLevel
+                        LevelValues(i) = Dsets(i).Level
+                        LevelAvgValues(i) = Dsets(i).LevelAvg
+                        LevelMmValues(i) = Dsets(i).LevelMm
+                        LevelWaveValues(i) = Dsets(i).LevelWave
+                        RawLevelValues(i) = Dsets(i).RawLevel
                     Next
                     trace_FoundDataSets.Text = Texts.TraceFoundDatasets + ": " + Dsets.Length.ToString
 
@@ -555,9 +552,9 @@ Partial Public Class frm_tubemeter_Rev1
                     trace_Chart1.ChartGroups.Group0.ChartData.SeriesList(1).X.CopyDataIn(XArray)
                     trace_Chart1.ChartGroups.Group0.ChartData.SeriesList(2).X.CopyDataIn(XArray)
 
-                    trace_Chart1.ChartGroups.Group0.ChartData.SeriesList(0).Y.CopyDataIn(Array2)
-                    trace_Chart1.ChartGroups.Group0.ChartData.SeriesList(1).Y.CopyDataIn(Array1)
-                    trace_Chart1.ChartGroups.Group0.ChartData.SeriesList(2).Y.CopyDataIn(Array4)
+                    trace_Chart1.ChartGroups.Group0.ChartData.SeriesList(0).Y.CopyDataIn(LevelAvgValues)
+                    trace_Chart1.ChartGroups.Group0.ChartData.SeriesList(1).Y.CopyDataIn(LevelValues)
+                    trace_Chart1.ChartGroups.Group0.ChartData.SeriesList(2).Y.CopyDataIn(LevelWaveValues)
 
                 End If
 
@@ -692,10 +689,10 @@ Partial Public Class frm_tubemeter_Rev1
 
     End Sub
     Private Sub tubemeter_LedBlink_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tubemeter_LedBlink.Click
-        Dim i As Byte
-        i = Cd_TubemeterData.Config
-        SetBit(i, TubemeterRev1LedBlink, tubemeter_LedBlink.Checked)
-        Cd_TubemeterData.Config = i
+        Dim Config As Byte
+        Config = Cd_TubemeterData.Config
+        SetBit(Config, TubemeterRev1LedBlink, tubemeter_LedBlink.Checked)
+        Cd_TubemeterData.Config = Config
         ' The complete register is written to the device, and then the settings are saved.
         WriteToDevice(Cd_TubemeterData)
         SaveSoftwareSettingsToDatabase()
@@ -755,7 +752,7 @@ Partial Public Class frm_tubemeter_Rev1
         OpenFdg.RestoreDirectory = True
         If OpenFdg.ShowDialog = Windows.Forms.DialogResult.OK Then
             If Not OpenFdg.FileName Is Nothing Then
-                alarm_SoundPath.Text = OpenFdg.FileName.ToString
+                alarm_SoundPath.Text = OpenFdg.FileName
             End If
         End If
     End Sub

@@ -130,8 +130,7 @@ Partial Public Class frm_tubemeter_Rev1
 
         Dim MyXml As New MivoTix.Xml
         Dim Setting As New SoftwareSettings.CTubemeterSoftwareSettings
-        Dim XmlString As String = SettingData.XmlSettings
-        Dim msObject As MemoryStream = MyXml.StringToMemoryStream(XmlString)
+        Dim msObject As MemoryStream = MyXml.StringToMemoryStream(SettingData.XmlSettings)
 
         ' Deserialisieren
         Dim xmldObject As New System.Xml.Serialization.XmlSerializer(GetType(SoftwareSettings.CTubemeterSoftwareSettings))
@@ -179,7 +178,7 @@ Partial Public Class frm_tubemeter_Rev1
         Dim ReadOk As Boolean
         Cd_TubemeterData.CreateStructureFromString(Cd_HIDControl.DirectReadFromDevice(Cd_HIDDeviceIndex, ReadOk))
         Dim Config As Byte = Cd_TubemeterData.Config
-        SetBit(Config, 4, tubemeter_LedBlink.Checked)
+        SetBit(Config, TubemeterRev1LedBlink, tubemeter_LedBlink.Checked)
         Cd_TubemeterData.Config = Config
         ' Gerät neu konfigurieren
         WriteToDevice(Cd_TubemeterData)
@@ -310,9 +309,7 @@ Partial Public Class frm_tubemeter_Rev1
     End Sub
     Private Function getINT16(ByVal Buffer() As Byte, ByVal index As Integer) As Integer
         ' Calculate integer from buffer array
-        Dim i16 As Integer
-        i16 = (256 * Buffer(index)) + Buffer(index + 1)
-        Return i16
+        Return (256 * Buffer(index)) + Buffer(index + 1)
     End Function
 
     Private Function Flash(ByRef AFDFilename As String, ByRef LanguageID As Integer, ByRef Data As myTranslationClasses.tubemeter_Rev1) As Boolean
@@ -585,8 +582,7 @@ Partial Public Class frm_tubemeter_Rev1
                         MessageBoxDefaultButton.Button1)
 
         ' Ereignis auslösen
-        Dim edea As New EventArgs
-        RaiseEvent FlashenBeendet(New Object, edea)
+        RaiseEvent FlashenBeendet(New Object, New EventArgs)
 
     End Function
 

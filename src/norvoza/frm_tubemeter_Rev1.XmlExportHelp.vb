@@ -46,12 +46,10 @@ Partial Public Class frm_tubemeter_Rev1
     Private Sub xml_Export_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles xml_Export.Click
         ' The range comes from the xml date pickers and time boxes. "/" in the format becomes
         ' the current culture's date separator, so Parse reads it back in that same culture.
-        Dim DateTimeStartII As DateTime = DateTime.Parse(xml_EndDateSelect.Value.ToString("dd/MM/yyyy ") & xml_EndTimeSelect.Text)
-        Dim DateTimeEndII As DateTime = DateTime.Parse(xml_StartDateSelect.Value.ToString("dd/MM/yyyy ") & xml_StartTimeSelect.Text)
-        ' DateTimeEndII holds the start pickers' value and is passed first, while DateTimeStartII
-        ' holds the end pickers' value and is passed last. The returned count is shown as the
-        ' number of records found.
-        Dim FoundDataSets As Integer = frm_Main.DataBase.TubemeterGetLogdataBySerialXml(Cd_Devicedata.DeviceID, DateTimeEndII, DateTimeStartII, xml_SelectExportFilePath.Text)
+        Dim EndTime As DateTime = DateTime.Parse(xml_EndDateSelect.Value.ToString("dd/MM/yyyy ") & xml_EndTimeSelect.Text)
+        Dim StartTime As DateTime = DateTime.Parse(xml_StartDateSelect.Value.ToString("dd/MM/yyyy ") & xml_StartTimeSelect.Text)
+        ' The returned count is shown as the number of records found.
+        Dim FoundDataSets As Integer = frm_Main.DataBase.TubemeterGetLogdataBySerialXml(Cd_Devicedata.DeviceID, StartTime, EndTime, xml_SelectExportFilePath.Text)
         xml_FoundDataSets.Text = Texts.TraceFoundDatasets & ": " & FoundDataSets.ToString
     End Sub
 
