@@ -12,22 +12,22 @@ Public Class frm_StartLogo
     End Sub
 
     Private Sub Startzeit_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Startzeit.Tick
-        LoadMainForm()
+        CloseStartLogo()
     End Sub
 
     Private Sub StartLogo_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Enter
-        LoadMainForm()
+        CloseStartLogo()
     End Sub
 
     Private Sub StartLogo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
-        LoadMainForm()
+        CloseStartLogo()
     End Sub
 
     ''' <summary>
     ''' The timer tick after 6000 ms, focus entering the form and a mouse press all land here, and
     ''' closing is the only action taken.
     ''' </summary>
-    Public Sub LoadMainForm()
+    Public Sub CloseStartLogo()
         Me.Close() ' den SplitScreen abschalten
     End Sub
 

@@ -177,10 +177,10 @@ Partial Public Class frm_add_netdevice
         Dim IP As String
         ' In VB a string compared with Nothing is compared with the empty string, so an empty host
         ' name falls back to the IP text in the first column.
-        If Serv_ServerList.SelectedItems(0).SubItems(1).Text.ToString <> Nothing Then
-            IP = Serv_ServerList.SelectedItems(0).SubItems(1).Text.ToString
+        If Serv_ServerList.SelectedItems(0).SubItems(1).Text <> Nothing Then
+            IP = Serv_ServerList.SelectedItems(0).SubItems(1).Text
         Else
-            IP = Serv_ServerList.SelectedItems(0).Text.ToString
+            IP = Serv_ServerList.SelectedItems(0).Text
         End If
 
         ' Deselecting raises SelectedIndexChanged again with no selected items; the early exit
@@ -277,7 +277,7 @@ Partial Public Class frm_add_netdevice
                     'Keine Daten Vorhanden
                     '-------------------------------------------------------------------------
                     'DevicceInfo
-                    outputData.DeviceName = hdata.DeviceName.ToString.Trim
+                    outputData.DeviceName = hdata.DeviceName.Trim
                     ' The network device list marks "Network" as Yes. The connection string can
                     ' later be edited on that page.
                     outputData.DeviceConnection = "Network"
@@ -308,7 +308,7 @@ Partial Public Class frm_add_netdevice
                     'Daten eintragen bzw.updaten
                     '-------------------------------------------------------------------------
                     'DevicceInfo
-                    outputData.DeviceName = hdata.DeviceName.ToString.Trim
+                    outputData.DeviceName = hdata.DeviceName.Trim
                     outputData.DeviceConnection = "Network"
                     outputData.DeviceConnectionString = hdata.ServerName
 
@@ -336,7 +336,7 @@ Partial Public Class frm_add_netdevice
                     'Keine Daten Vorhanden
                     '-------------------------------------------------------------------------
                     'DevicceInfo
-                    outputData.DeviceName = hdata.DeviceName.ToString.Trim
+                    outputData.DeviceName = hdata.DeviceName.Trim
                     outputData.DeviceConnection = "Network"
                     outputData.DeviceConnectionString = hdata.ServerName
 
@@ -364,7 +364,7 @@ Partial Public Class frm_add_netdevice
                     '-------------------------------------------------------------------------
                     'DevicceInfo
 
-                    outputData.DeviceName = hdata.DeviceName.ToString.Trim
+                    outputData.DeviceName = hdata.DeviceName.Trim
                     outputData.DeviceConnection = "Network"
                     outputData.DeviceConnectionString = hdata.ServerName
 
@@ -391,7 +391,7 @@ Partial Public Class frm_add_netdevice
                     '-------------------------------------------------------------------------
                     'DevicceInfo
 
-                    outputData.DeviceName = hdata.DeviceName.ToString.Trim
+                    outputData.DeviceName = hdata.DeviceName.Trim
                     outputData.DeviceConnection = "Network"
                     outputData.DeviceConnectionString = hdata.ServerName
 
@@ -420,7 +420,7 @@ Partial Public Class frm_add_netdevice
                     '-------------------------------------------------------------------------
                     'DevicceInfo
 
-                    outputData.DeviceName = hdata.DeviceName.ToString.Trim
+                    outputData.DeviceName = hdata.DeviceName.Trim
                     outputData.DeviceConnection = "Network"
                     outputData.DeviceConnectionString = hdata.ServerName
 
@@ -450,15 +450,15 @@ Partial Public Class frm_add_netdevice
     'Check Ip------------------------------------------------------------------------------
     Private Function CheckIp(ByRef Ip As String) As Boolean
         Dim ip2 As IPAddress
-        Dim bool As Boolean = False
+        Dim Valid As Boolean = False
         Try
             ip2 = System.Net.IPAddress.Parse(Ip)
             Ip = ip2.ToString
-            bool = True
+            Valid = True
         Catch ex As Exception
-            bool = False
+            Valid = False
         End Try
-        Return bool
+        Return Valid
 
     End Function
 
@@ -615,7 +615,7 @@ Partial Public Class frm_add_netdevice
     End Sub
 
     Private Sub Dev_DeviceList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Dev_DeviceList.SelectedIndexChanged
-        Dim D As Integer
+        Dim Serial As Integer
         Dim DatabaseOk As Boolean = False
         Dim outPutData As DataBaseAccessDeclerations.myDeviceDataStruct
         Dim SelectedIndizies As ListView.SelectedIndexCollection = Dev_DeviceList.SelectedIndices
@@ -623,8 +623,8 @@ Partial Public Class frm_add_netdevice
         If SelectedIndizies.Count = 1 Then
             ' The first column holds the serial, and it is the lookup key. It must stay first and
             ' numeric, because CInt throws on any other text.
-            D = CInt(Dev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
-            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(D, outPutData)
+            Serial = CInt(Dev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
+            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(Serial, outPutData)
         End If
 
 
@@ -653,16 +653,16 @@ Partial Public Class frm_add_netdevice
     End Sub
 
     Private Sub Dev_AcceptChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Dev_AcceptChanges.Click
-        Dim D As Integer
+        Dim Serial As Integer
         Dim DatabaseOk As Boolean = False
         Dim outPutData As DataBaseAccessDeclerations.myDeviceDataStruct
         Dim SelectedIndizies As ListView.SelectedIndexCollection = Dev_DeviceList.SelectedIndices
 
         If SelectedIndizies.Count = 1 Then
-            D = CInt(Dev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
+            Serial = CInt(Dev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
             ' Read, modify, write: the full record is loaded first and only the network fields are
             ' replaced, so all other stored values are kept.
-            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(D, outPutData)
+            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(Serial, outPutData)
         End If
 
         If DatabaseOk Then
@@ -725,14 +725,14 @@ Partial Public Class frm_add_netdevice
     End Sub
 
     Private Sub NetDev_DeviceList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NetDev_DeviceList.SelectedIndexChanged
-        Dim D As Integer
+        Dim Serial As Integer
         Dim DatabaseOk As Boolean = False
         Dim outPutData As DataBaseAccessDeclerations.myDeviceDataStruct
         Dim SelectedIndizies As ListView.SelectedIndexCollection = NetDev_DeviceList.SelectedIndices
 
         If SelectedIndizies.Count = 1 Then
-            D = CInt(NetDev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
-            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(D, outPutData)
+            Serial = CInt(NetDev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
+            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(Serial, outPutData)
         End If
 
 
@@ -754,14 +754,14 @@ Partial Public Class frm_add_netdevice
     End Sub
 
     Private Sub NetDev_AcceptChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NetDev_AcceptChanges.Click
-        Dim D As Integer
+        Dim Serial As Integer
         Dim DatabaseOk As Boolean = False
         Dim outPutData As DataBaseAccessDeclerations.myDeviceDataStruct
         Dim SelectedIndizies As ListView.SelectedIndexCollection = NetDev_DeviceList.SelectedIndices
 
         If SelectedIndizies.Count = 1 Then
-            D = CInt(NetDev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
-            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(D, outPutData)
+            Serial = CInt(NetDev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
+            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(Serial, outPutData)
         End If
 
         If DatabaseOk Then
@@ -778,14 +778,14 @@ Partial Public Class frm_add_netdevice
     End Sub
 
     Private Sub NetDev_DeviceDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NetDev_DeviceDelete.Click
-        Dim D As Integer
+        Dim Serial As Integer
         Dim DatabaseOk As Boolean = False
         Dim outPutData As DataBaseAccessDeclerations.myDeviceDataStruct
         Dim SelectedIndizies As ListView.SelectedIndexCollection = NetDev_DeviceList.SelectedIndices
 
         If SelectedIndizies.Count = 1 Then
-            D = CInt(NetDev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
-            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(D, outPutData)
+            Serial = CInt(NetDev_DeviceList.Items(SelectedIndizies(0)).SubItems(0).Text)
+            DatabaseOk = frm_Main.DataBaseIntern.GetDeviceInformation_BySerial(Serial, outPutData)
         End If
         Dim windata As DataBaseAccessDeclerations.myWindowParameterStruct
         If DatabaseOk Then
