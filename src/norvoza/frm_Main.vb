@@ -150,8 +150,7 @@ Public Class frm_Main
 
             If Data(i).Load Then
                 ' The icon marks the active language in the menu; ChangeLanguage moves it.
-                Dim myIcon As Drawing.Icon = New System.Drawing.Icon(AppPath & "picture\acicon.ico")
-                i_mnu_Language.Icon = CType(myIcon, System.Drawing.Icon)
+                i_mnu_Language.Icon = New System.Drawing.Icon(AppPath & "picture\acicon.ico")
             End If
 
         Next i
@@ -170,8 +169,7 @@ Public Class frm_Main
             Dim resetLangItem As TD.SandBar.MenuButtonItem = mnu_Language.Items(i)
             resetLangItem.Icon = Nothing
         Next i
-        Dim myIcon As Drawing.Icon = New System.Drawing.Icon(AppPath & "picture\acicon.ico")
-        set_mnu_Language.Icon = CType(myIcon, System.Drawing.Icon)
+        set_mnu_Language.Icon = New System.Drawing.Icon(AppPath & "picture\acicon.ico")
         LanguageReplaceDynamicTexts(Language)
     End Sub
 
@@ -583,14 +581,14 @@ Public Class frm_Main
                 If ActiveDeleteWindow Is Nothing Then
                     ' open window
 
-                    Dim iDeviceList As DataBaseAccessDeclerations.myDeviceDataStruct = CType(MdiDeviceInformations(i), DataBaseAccessDeclerations.myDeviceDataStruct)
+                    Dim DeviceInfo As DataBaseAccessDeclerations.myDeviceDataStruct = CType(MdiDeviceInformations(i), DataBaseAccessDeclerations.myDeviceDataStruct)
                     Dim iMDIwindow As New frm_aquaero_Rev4
                     iMDIwindow.MdiParent = Me
-                    iMDIwindow.DeviceData = iDeviceList
+                    iMDIwindow.DeviceData = DeviceInfo
                     iMDIwindow.Show()
 
                     Dim WindowParameter As DataBaseAccessDeclerations.myWindowParameterStruct
-                    WindowParameter.DeviceID = iDeviceList.DeviceID
+                    WindowParameter.DeviceID = DeviceInfo.DeviceID
                     DataBaseIntern.LoadWindowParameter(WindowParameter, iMDIwindow)
                     iMDIwindow.WindowParameter = WindowParameter
                     ' The new window reuses slot i in both lists, so the button keeps pointing at
@@ -618,14 +616,14 @@ Public Class frm_Main
                 ' Same steps as the aquaero branch above, for the multiswitch window type.
                 If ActiveDeleteWindow Is Nothing Then
                     ' open window
-                    Dim iDeviceList As DataBaseAccessDeclerations.myDeviceDataStruct = CType(MdiDeviceInformations(i), DataBaseAccessDeclerations.myDeviceDataStruct)
+                    Dim DeviceInfo As DataBaseAccessDeclerations.myDeviceDataStruct = CType(MdiDeviceInformations(i), DataBaseAccessDeclerations.myDeviceDataStruct)
                     Dim iMDIwindow As New frm_multiswitch_Rev141
                     iMDIwindow.MdiParent = Me
-                    iMDIwindow.DeviceData = iDeviceList
+                    iMDIwindow.DeviceData = DeviceInfo
                     iMDIwindow.Show()
 
                     Dim WindowParameter As DataBaseAccessDeclerations.myWindowParameterStruct
-                    WindowParameter.DeviceID = iDeviceList.DeviceID
+                    WindowParameter.DeviceID = DeviceInfo.DeviceID
                     DataBaseIntern.LoadWindowParameter(WindowParameter, iMDIwindow)
                     iMDIwindow.WindowParameter = WindowParameter
                     iMDIwindow.WindowArrayId = i
@@ -648,14 +646,14 @@ Public Class frm_Main
 
                 If ActiveDeleteWindow Is Nothing Then
                     ' open window
-                    Dim iDeviceList As DataBaseAccessDeclerations.myDeviceDataStruct = CType(MdiDeviceInformations(i), DataBaseAccessDeclerations.myDeviceDataStruct)
+                    Dim DeviceInfo As DataBaseAccessDeclerations.myDeviceDataStruct = CType(MdiDeviceInformations(i), DataBaseAccessDeclerations.myDeviceDataStruct)
                     Dim iMDIwindow As New frm_tubemeter_Rev1
                     iMDIwindow.MdiParent = Me
-                    iMDIwindow.DeviceData = iDeviceList
+                    iMDIwindow.DeviceData = DeviceInfo
                     iMDIwindow.Show()
 
                     Dim WindowParameter As DataBaseAccessDeclerations.myWindowParameterStruct
-                    WindowParameter.DeviceID = iDeviceList.DeviceID
+                    WindowParameter.DeviceID = DeviceInfo.DeviceID
                     DataBaseIntern.LoadWindowParameter(WindowParameter, iMDIwindow)
                     iMDIwindow.WindowParameter = WindowParameter
                     iMDIwindow.WindowArrayId = i
@@ -678,14 +676,14 @@ Public Class frm_Main
 
                 If ActiveDeleteWindow Is Nothing Then
                     ' open window
-                    Dim iDeviceList As DataBaseAccessDeclerations.myDeviceDataStruct = CType(MdiDeviceInformations(i), DataBaseAccessDeclerations.myDeviceDataStruct)
+                    Dim DeviceInfo As DataBaseAccessDeclerations.myDeviceDataStruct = CType(MdiDeviceInformations(i), DataBaseAccessDeclerations.myDeviceDataStruct)
                     Dim iMDIwindow As New frm_turboplex_Rev1
                     iMDIwindow.MdiParent = Me
-                    iMDIwindow.DeviceData = iDeviceList
+                    iMDIwindow.DeviceData = DeviceInfo
                     iMDIwindow.Show()
 
                     Dim WindowParameter As DataBaseAccessDeclerations.myWindowParameterStruct
-                    WindowParameter.DeviceID = iDeviceList.DeviceID
+                    WindowParameter.DeviceID = DeviceInfo.DeviceID
                     DataBaseIntern.LoadWindowParameter(WindowParameter, iMDIwindow)
                     iMDIwindow.WindowParameter = WindowParameter
                     iMDIwindow.WindowArrayId = i
@@ -715,20 +713,16 @@ Public Class frm_Main
         ' pointing at a closed form.
         For i = 0 To MdiWindowLinks.Count - 1
             If MdiWindowLinks(i).GetType Is GetType(frm_aquaero_Rev4) Then
-                Dim inData As frm_aquaero_Rev4 = CType(MdiWindowLinks(i), frm_aquaero_Rev4)
-                inData.Close()
+                CType(MdiWindowLinks(i), frm_aquaero_Rev4).Close()
             End If
             If MdiWindowLinks(i).GetType Is GetType(frm_multiswitch_Rev141) Then
-                Dim inData As frm_multiswitch_Rev141 = CType(MdiWindowLinks(i), frm_multiswitch_Rev141)
-                inData.Close()
+                CType(MdiWindowLinks(i), frm_multiswitch_Rev141).Close()
             End If
             If MdiWindowLinks(i).GetType Is GetType(frm_tubemeter_Rev1) Then
-                Dim inData As frm_tubemeter_Rev1 = CType(MdiWindowLinks(i), frm_tubemeter_Rev1)
-                inData.Close()
+                CType(MdiWindowLinks(i), frm_tubemeter_Rev1).Close()
             End If
             If MdiWindowLinks(i).GetType Is GetType(frm_turboplex_Rev1) Then
-                Dim inData As frm_turboplex_Rev1 = CType(MdiWindowLinks(i), frm_turboplex_Rev1)
-                inData.Close()
+                CType(MdiWindowLinks(i), frm_turboplex_Rev1).Close()
             End If
         Next
         MdiWindowLinks.Clear()
@@ -889,7 +883,7 @@ Public Class frm_Main
     ''' Wired to MouseMove, so the tooltip text is set each time the pointer moves over the tray
     ''' icon.
     ''' </summary>
-    Private Sub TrayIcon_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrayIcon.MouseMove
+    Private Sub TrayIcon_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrayIcon.MouseMove
         TrayIcon.Text = "norvoza " & Application.ProductVersion
     End Sub
 

@@ -153,7 +153,7 @@ Public Class MainWindowTests
         main.mnu_TrayShow.PerformClick()
         Assert.Equal({FormWindowState.Normal, True}, {main.WindowState, main.Visible})
 
-        Handle(main, "TrayIcon_MouseUp", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0))
+        Handle(main, "TrayIcon_MouseMove", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0))
         Assert.Equal("norvoza " & Application.ProductVersion, main.TrayIcon.Text)
         Assert.Equal({"norvoza Beenden", "norvoza Anzeigen", "norvoza Hilfe", "USB Geräte suchen", "Netzwerkgeräte suchen"},
                      main.TrayMenue.MenuItems.Cast(Of MenuItem).Select(Function(m) m.Text.TrimStart("&"c)).ToArray())
