@@ -51,7 +51,7 @@ Public Class DatabaseAccess
     ''' in this or another process, or the move fails.
     ''' </summary>
     Public Function compactAccessDB(ByVal DbFilname As String, Optional ByVal savePfad As String = "") As String
-        Dim ID As String = System.Windows.Forms.Application.StartupPath & "\"
+        Dim AppPath As String = System.Windows.Forms.Application.StartupPath & "\"
         Dim returnString As String
         Dim DbFile As String = DbFilname
         Dim connStrOLD As String
@@ -59,7 +59,7 @@ Public Class DatabaseAccess
         Try
             ' savePfad is concatenated directly, so it must end with a path separator. The
             ' default is the startup path with "\" appended.
-            If savePfad.Equals("") Then savePfad = ID
+            If savePfad.Equals("") Then savePfad = AppPath
             newDbFile = savePfad & "tmp.mdb"
             ' The file is moved away first because CompactDatabase writes into a new file and
             ' fails if the target exists. Compacting from the temporary name back to the
@@ -82,7 +82,7 @@ Public Class DatabaseAccess
             ' so the caller keeps the database it had.
             If File.Exists(newDbFile) Then File.Move(newDbFile, DbFilname)
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
             If File.Exists(newDbFile) Then File.Move(newDbFile, DbFilname)
             Throw ex
         End Try
@@ -130,8 +130,7 @@ Public Class DatabaseAccess
     ''' program folder.
     ''' </summary>
     Public Function GetStartUpPath() As DirectoryInfo
-        Dim ExeProcess As Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly()
-        Return New DirectoryInfo(Path.GetDirectoryName(ExeProcess.Location))
+        Return New DirectoryInfo(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location))
     End Function
     ''' <summary>
     ''' Returns "" for a database null and the field converted to String otherwise. A column
@@ -259,9 +258,9 @@ Public Class DatabaseAccess
         ' OLE DB binds ? markers by position and ignores the names, so the parameters must be
         ' added in the order the markers appear. Both values are trimmed, so stored values
         ' with surrounding spaces do not match. Nothing in either argument throws
-        ' NullReferenceException on ToString.
-        Command.Parameters.AddWithValue("@ProductName", ProductName.ToString.Trim)
-        Command.Parameters.AddWithValue("@DeviceSerial", DeviceSerial.ToString.Trim)
+        ' NullReferenceException on Trim.
+        Command.Parameters.AddWithValue("@ProductName", ProductName.Trim)
+        Command.Parameters.AddWithValue("@DeviceSerial", DeviceSerial.Trim)
         Command.Connection = myConnection
 
         myAdapter = New OleDb.OleDbDataAdapter
@@ -850,11 +849,11 @@ Public Class DatabaseAccess
         ' Inverse of SetWindowState; keep the numbers of both in step. Any value outside 1 to
         ' 3 opens the window Normal.
         Select Case State
-            Case 1
+            Case Window_Normal
                 Return FormWindowState.Normal
-            Case 2
+            Case Window_Minimized
                 Return FormWindowState.Minimized
-            Case 3
+            Case Window_Maximized
                 Return FormWindowState.Maximized
             Case Else
                 Return FormWindowState.Normal
@@ -868,13 +867,13 @@ Public Class DatabaseAccess
         ' GetWindowState.
         Select Case Window.WindowState
             Case FormWindowState.Normal
-                Return 1
+                Return Window_Normal
             Case FormWindowState.Minimized
-                Return 2
+                Return Window_Minimized
             Case FormWindowState.Maximized
-                Return 3
+                Return Window_Maximized
             Case Else
-                Return 1
+                Return Window_Normal
         End Select
     End Function
     '****************************************************************************************************
@@ -1350,8 +1349,6 @@ Public Class DatabaseAccess
         Dim dbBuilder As OleDb.OleDbCommandBuilder
         ' LogDataList must hold only aquaero_Rev4 items. Each element is converted to that
         ' type in the loop, and any other type throws InvalidCastException to the caller.
-        Dim RevData As aquaero_Rev4
-        Dim aquaero As aquaero_Rev4
         Dim Row As DataRow
         Dim DataSet As System.Data.DataSet
 
@@ -1371,13 +1368,10 @@ Public Class DatabaseAccess
         dbBuilder.QuoteSuffix = "]"
 
         ' Aquaero Daten eintragen ...
-        For Each RevData In LogDataList
+        For Each aquaero As aquaero_Rev4 In LogDataList
 
             ' Daten überprüfen ...
-            If RevData.TranslationError = True Then Return False
-
-            ' Zeiger erstellen ...
-            aquaero = RevData
+            If aquaero.TranslationError = True Then Return False
 
             Row = dbTable.NewRow
             ' Every row gets the clock time when it is built, not a time carried by the
@@ -1420,7 +1414,7 @@ Public Class DatabaseAccess
             Row("Alarm Status") = aquaero.Alarm_Status
             dbTable.Rows.Add(Row)
 
-        Next RevData
+        Next aquaero
 
         Try
             ' Update sends one INSERT per added row without a transaction. If one fails, the
