@@ -173,6 +173,7 @@ Partial Public Class frm_add_netdevice
         Dim sPort As Integer = Serv_SendPort.ValueInt
 
         If Serv_ServerList.SelectedItems.Count = 0 Then Exit Sub
+        If Serv_ServerList.SelectedItems(0).SubItems.Count < 2 Then Exit Sub
 
         Dim IP As String
         ' In VB a string compared with Nothing is compared with the empty string, so an empty host
