@@ -107,12 +107,14 @@ Partial Public Class frm_multiswitch_Rev141
                 ' The script receives a fresh structure parsed from ReadString, the live ReadData,
                 ' the HID control and the device number, in that order.
                 scriptResult = CStr(Me.compiledScript.Invoke(newMultiswitchData, Me.ReadData, Me.HIDControl, Me.HIDDeviceNumber))
-                ' ReadLock is cleared only when the script returns normally. Any exception is
-                ' swallowed by the empty Catch, and ReadData.ReadLock then keeps its current
-                ' value.
+                ' ReadLock is cleared when the script returns normally. If the script throws,
+                ' ReadLock is cleared as well and the error is shown; a script stopped by the
+                ' user is no error, and the stop clears the locks itself.
                 ReadData.ReadLock = False
-            Catch
-
+            Catch ex As Threading.ThreadAbortException
+            Catch ex As Exception
+                ReadData.ReadLock = False
+                MessageBox.Show(ex.GetBaseException().Message)
             End Try
         End Sub
     End Class
@@ -477,6 +479,7 @@ Partial Public Class frm_multiswitch_Rev141
             CGlobalSkinSettings = DirectCast(mySerializer.Deserialize(xsrStream), MivoTix.SoftwareSettings.CGlobalSkinSettings)
             xsrStream.Close()
         Catch ex As Exception
+            If xsrStream IsNot Nothing Then xsrStream.Close()
         End Try
 
         PATH1 = Application.StartupPath & "\skin\GlobalSkinSettings.xml"

@@ -262,6 +262,19 @@ Public Class MultiswitchWindowTests
             Assert.StartsWith("Compilation Errors", Member(Of String)(message, "msgbox_text"))
             message.Invoke(New MethodInvoker(AddressOf message.Close))
 
+            ' A script that fails while it holds the read lock is reported, and reading goes on.
+            box.Text = File.ReadAllText(ScriptFile("fails.cs", "ReadData.ReadLock = true; throw new System.Exception(""fails"");"))
+            message = Nothing
+            Click(Win, "scr_StartScript")
+            Assert.True(PumpUntil(Function()
+                                      message = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                      Return message IsNot Nothing
+                                  End Function, 20))
+            Assert.Equal("fails", Member(Of String)(message, "msgbox_text"))
+            message.Invoke(New MethodInvoker(AddressOf message.Close))
+            SetReportByte(0, 5)
+            Assert.True(PumpUntil(Function() Win.MultiswitchReadString(0) = ChrW(5)))
+
             AnswerFileDialog(ScriptFile("relay.cs", Relay))
             Click(Win, "scr_LoadScript")
             Click(Win, "scr_AutostartScipt")
