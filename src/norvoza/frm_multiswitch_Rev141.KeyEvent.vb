@@ -30,6 +30,7 @@ Partial Public Class frm_multiswitch_Rev141
             Set(ByVal Value As Boolean)
                 ' Every assignment of True raises Tastendruck, even repeated ones; assigning False
                 ' raises nothing.
+                Me.mEventOn = Value
                 If Value Then
                     RaiseEvent Tastendruck()
                 End If
