@@ -263,8 +263,10 @@ Partial Public Class frm_multiswitch_Rev141
 
             If Not Me.Cd_HIDControl.ControlBusy Then
                 Me.Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Me.MultiswitchWriteString)
+                Me.MultiswitchWriteFlag = True
+            Else
+                MessageBox.Show("Gerät beschäftigt, Daten wurden nicht geschrieben !")
             End If
-            Me.MultiswitchWriteFlag = True
             ReadTimer.Enabled = Polling
         End If
 
@@ -504,7 +506,7 @@ Partial Public Class frm_multiswitch_Rev141
             BitSource = Temp
         Else
             'Löschen
-            t2 = Long.MaxValue Xor (BitNumber)
+            t2 = Not (BitNumber)
             Temp = t2 And Temp
             'Daten zurückschreiben
             BitSource = Temp
@@ -522,7 +524,7 @@ Partial Public Class frm_multiswitch_Rev141
             BitSource = Temp
         Else
             'Löschen
-            t2 = Integer.MaxValue Xor (BitNumber)
+            t2 = Not (BitNumber)
             Temp = t2 And Temp
             'Daten zurückschreiben
             BitSource = Temp
