@@ -417,14 +417,14 @@ Partial Public Class frm_multiswitch_Rev141
         Script.Data = Me.Cd_MultiswitchData
         Script.MacroData = MakroStruct
         Script.AckKeys = AckKeys
-        ' A new macro thread starts only when none exists or the stored one isn't in the Running
-        ' state. Otherwise the request is dropped with no message, and the MacroRunClass built
+        ' A new macro thread starts only when none exists or the stored one has ended.
+        ' Otherwise the request is dropped with no message, and the MacroRunClass built
         ' above is discarded.
         If Me.mak_MakroThread Is Nothing Then
             Me.mak_MakroThread = Script.GetThread
             Me.mak_MakroThread.Start()
         Else
-            If Me.mak_MakroThread.ThreadState <> System.Threading.ThreadState.Running Then
+            If Not Me.mak_MakroThread.IsAlive Then
                 Me.mak_MakroThread = Script.GetThread
                 Me.mak_MakroThread.Start()
             End If
@@ -492,6 +492,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Return Item.MakroName
             End If
         End If
+        Return String.Empty
     End Function
 
 #End Region
@@ -561,7 +562,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.tas_RunScript(Me.key_Button1ScriptPath.Text, 1)
             End If
             Me.key_Button1.BackColor = Color.LimeGreen
-        Else
+        ElseIf Not Me.GetBit(Data.KeyPressed, &H80) Then
             Tasten(1) = False
             Me.key_Button1.BackColor = Color.Silver
         End If
@@ -575,7 +576,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.tas_RunScript(Me.key_Button2ScriptPath.Text, 2)
             End If
             Me.key_Button2.BackColor = Color.LimeGreen
-        Else
+        ElseIf Not Me.GetBit(Data.KeyPressed, &H40) Then
             Tasten(2) = False
             Me.key_Button2.BackColor = Color.Silver
         End If
@@ -589,7 +590,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.tas_RunScript(Me.key_Button3ScriptPath.Text, 3)
             End If
             Me.key_Button3.BackColor = Color.LimeGreen
-        Else
+        ElseIf Not Me.GetBit(Data.KeyPressed, &H20) Then
             Tasten(3) = False
             Me.key_Button3.BackColor = Color.Silver
         End If
@@ -603,7 +604,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.tas_RunScript(Me.key_Button4ScriptPath.Text, 4)
             End If
             Me.key_Button4.BackColor = Color.LimeGreen
-        Else
+        ElseIf Not Me.GetBit(Data.KeyPressed, &H10) Then
             Tasten(4) = False
             Me.key_Button4.BackColor = Color.Silver
         End If
@@ -617,7 +618,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.tas_RunScript(Me.key_Button5ScriptPath.Text, 5)
             End If
             Me.key_Button5.BackColor = Color.LimeGreen
-        Else
+        ElseIf Not Me.GetBit(Data.KeyPressed, &H8) Then
             Tasten(5) = False
             Me.key_Button5.BackColor = Color.Silver
         End If
@@ -631,7 +632,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.tas_RunScript(Me.key_Button6ScriptPath.Text, 6)
             End If
             Me.key_Button6.BackColor = Color.LimeGreen
-        Else
+        ElseIf Not Me.GetBit(Data.KeyPressed, &H4) Then
             Tasten(6) = False
             Me.key_Button6.BackColor = Color.Silver
         End If
@@ -645,7 +646,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.tas_RunScript(Me.key_Button7ScriptPath.Text, 7)
             End If
             Me.key_Button7.BackColor = Color.LimeGreen
-        Else
+        ElseIf Not Me.GetBit(Data.KeyPressed, &H2) Then
             Tasten(7) = False
             Me.key_Button7.BackColor = Color.Silver
         End If
@@ -659,7 +660,7 @@ Partial Public Class frm_multiswitch_Rev141
                 Me.tas_RunScript(Me.key_Button8ScriptPath.Text, 8)
             End If
             Me.key_Button8.BackColor = Color.LimeGreen
-        Else
+        ElseIf Not Me.GetBit(Data.KeyPressed, &H1) Then
             Tasten(8) = False
             Me.key_Button8.BackColor = Color.Silver
         End If
@@ -743,35 +744,43 @@ Partial Public Class frm_multiswitch_Rev141
     End Sub
 
     Private Sub key_Button1ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button1ScriptSel.Click
-        Me.key_Button1ScriptPath.Text = Me.tas_OpenScriptFile()
+        Dim FileName As String = Me.tas_OpenScriptFile()
+        If FileName.Length > 0 Then Me.key_Button1ScriptPath.Text = FileName
     End Sub
 
     Private Sub key_Button2ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button2ScriptSel.Click
-        Me.key_Button2ScriptPath.Text = Me.tas_OpenScriptFile()
+        Dim FileName As String = Me.tas_OpenScriptFile()
+        If FileName.Length > 0 Then Me.key_Button2ScriptPath.Text = FileName
     End Sub
 
     Private Sub key_Button3ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button3ScriptSel.Click
-        Me.key_Button3ScriptPath.Text = Me.tas_OpenScriptFile()
+        Dim FileName As String = Me.tas_OpenScriptFile()
+        If FileName.Length > 0 Then Me.key_Button3ScriptPath.Text = FileName
     End Sub
 
     Private Sub key_Button4ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button4ScriptSel.Click
-        Me.key_Button4ScriptPath.Text = Me.tas_OpenScriptFile()
+        Dim FileName As String = Me.tas_OpenScriptFile()
+        If FileName.Length > 0 Then Me.key_Button4ScriptPath.Text = FileName
     End Sub
 
     Private Sub key_Button5ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button5ScriptSel.Click
-        Me.key_Button5ScriptPath.Text = Me.tas_OpenScriptFile()
+        Dim FileName As String = Me.tas_OpenScriptFile()
+        If FileName.Length > 0 Then Me.key_Button5ScriptPath.Text = FileName
     End Sub
 
     Private Sub key_Button6ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button6ScriptSel.Click
-        Me.key_Button6ScriptPath.Text = Me.tas_OpenScriptFile()
+        Dim FileName As String = Me.tas_OpenScriptFile()
+        If FileName.Length > 0 Then Me.key_Button6ScriptPath.Text = FileName
     End Sub
 
     Private Sub key_Button7ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button7ScriptSel.Click
-        Me.key_Button7ScriptPath.Text = Me.tas_OpenScriptFile()
+        Dim FileName As String = Me.tas_OpenScriptFile()
+        If FileName.Length > 0 Then Me.key_Button7ScriptPath.Text = FileName
     End Sub
 
     Private Sub key_Button8ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button8ScriptSel.Click
-        Me.key_Button8ScriptPath.Text = Me.tas_OpenScriptFile()
+        Dim FileName As String = Me.tas_OpenScriptFile()
+        If FileName.Length > 0 Then Me.key_Button8ScriptPath.Text = FileName
     End Sub
 
     Private Sub key_Button1ScriptEnable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button1ScriptEnable.Click

@@ -134,6 +134,7 @@ Public Class MultiswitchWindowTests
         Try
             Tab(Win, "dc_Macro")
             Find(Of MivoTix.TextBox)(Win, "mac_MacroName").Text = "blink"
+            Find(Of MivoTix.TextBox)(Win, "mac_PlayTime").ValueInt = 5
             Click(Win, "mac_SaveMacro")
             ' The sample device does not take the written outputs into its report, so a later read
             ' would undo them: step 2 is recorded right after the click.
@@ -151,7 +152,11 @@ Public Class MultiswitchWindowTests
             Member(Of Timer)(Win, "ReadTimer").Stop()
             Dim before As Integer = Frames().Length
             Click(Win, "mac_PlayMacro")
-            Assert.True(PumpUntil(Function() Frames().Length = before + 2))
+            ' Play again while the macro waits out its first step: the running macro is not doubled.
+            Assert.True(PumpUntil(Function() Frames().Length = before + 1))
+            Click(Win, "mac_PlayMacro")
+            PumpUntil(Function() False, 2)
+            Assert.Equal(before + 2, Frames().Length)
             ' The steps in order: the device's state (status 03h), then LED 5 on (PWM 1Ah, status 13h).
             Assert.Equal({"67 1A 1A 10 00 00", "67 1A 1A 10 00 1A"}, Frames().Skip(before).Select(Function(f) f.Substring(0, 17)))
             Assert.Equal({&H3, &H13}, Frames().Skip(before).Select(Function(f) Convert.ToInt32(f.Substring(19 * 3, 2), 16)))
