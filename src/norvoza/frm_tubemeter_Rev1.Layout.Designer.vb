@@ -437,7 +437,7 @@ Partial Public Class frm_tubemeter_Rev1
         Me.trace_LogInterval.Location = New System.Drawing.Point(488, 24)
         Me.trace_LogInterval.LockEnable = True
         Me.trace_LogInterval.Max = 300
-        Me.trace_LogInterval.MaxLength = 2
+        Me.trace_LogInterval.MaxLength = 3
         Me.trace_LogInterval.Min = 1
         Me.trace_LogInterval.Name = "trace_LogInterval"
         Me.trace_LogInterval.Size = New System.Drawing.Size(64, 20)
@@ -1093,7 +1093,7 @@ Partial Public Class frm_tubemeter_Rev1
         Me.alarm_AlarmLevel.Location = New System.Drawing.Point(312, 24)
         Me.alarm_AlarmLevel.LockEnable = True
         Me.alarm_AlarmLevel.Max = 100
-        Me.alarm_AlarmLevel.MaxLength = 2
+        Me.alarm_AlarmLevel.MaxLength = 3
         Me.alarm_AlarmLevel.Min = 1
         Me.alarm_AlarmLevel.Name = "alarm_AlarmLevel"
         Me.alarm_AlarmLevel.Size = New System.Drawing.Size(80, 20)
@@ -1183,7 +1183,7 @@ Partial Public Class frm_tubemeter_Rev1
         Me.alarm_DownDeactivate.Location = New System.Drawing.Point(312, 176)
         Me.alarm_DownDeactivate.LockEnable = True
         Me.alarm_DownDeactivate.Max = 300
-        Me.alarm_DownDeactivate.MaxLength = 2
+        Me.alarm_DownDeactivate.MaxLength = 3
         Me.alarm_DownDeactivate.Min = 1
         Me.alarm_DownDeactivate.Name = "alarm_DownDeactivate"
         Me.alarm_DownDeactivate.Size = New System.Drawing.Size(72, 20)
@@ -1216,7 +1216,7 @@ Partial Public Class frm_tubemeter_Rev1
         Me.alarm_PcDownTime.Location = New System.Drawing.Point(296, 24)
         Me.alarm_PcDownTime.LockEnable = True
         Me.alarm_PcDownTime.Max = 300
-        Me.alarm_PcDownTime.MaxLength = 2
+        Me.alarm_PcDownTime.MaxLength = 3
         Me.alarm_PcDownTime.Min = 1
         Me.alarm_PcDownTime.Name = "alarm_PcDownTime"
         Me.alarm_PcDownTime.Size = New System.Drawing.Size(88, 20)
