@@ -209,6 +209,7 @@ Public Class tubemeter_Rev1
         m_RoBuffer = TranslationFunctions.GetString(RawData, myIndex, 8)
         ' The final byte of the layout is kept in Dummy and no property exposes it.
         Dummy = TranslationFunctions.GetByte(RawData, myIndex)
+        Return True
 
     End Function
 
