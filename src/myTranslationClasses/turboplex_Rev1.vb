@@ -532,7 +532,7 @@ Public Class turboplex_Rev1
         m_ProductionMonth = TranslationFunctions.GetByte(RawData, myIndex)
         m_ProductionYear = TranslationFunctions.GetByte(RawData, myIndex)
         m_Flow = TranslationFunctions.GetLong(RawData, myIndex)
-
+        Return True
     End Function
 
     ''' <summary>
