@@ -372,9 +372,7 @@ Public Const Bit0 As Double = 1
         If BitValue Then
             MyValue = MyValue Or BitNumber
         Else
-            ' Long.MaxValue Xor mask has the sign bit at zero, so clearing any bit also clears
-            ' bit 63; the Integer overload does the same with bit 31.
-            MyValue = (Long.MaxValue Xor BitNumber) And MyValue
+            MyValue = (Not BitNumber) And MyValue
         End If
         BitSource = MyValue
     End Sub
@@ -383,8 +381,7 @@ Public Const Bit0 As Double = 1
         If BitValue Then
             MyValue = MyValue Or BitNumber
         Else
-            Dim MaxValue As Integer = (2 ^ 31) - 1
-            Dim TempValue As Integer = MaxValue Xor BitNumber
+            Dim TempValue As Integer = Not BitNumber
             MyValue = TempValue And MyValue
         End If
         BitSource = MyValue

@@ -576,7 +576,7 @@ Partial Public Class frm_tubemeter_Rev1
         If BitValue = True Then
             i = i Or BitNumber
         Else
-            BitMask = BitNumber Xor &H7FFFFFFFFFFFFFFF
+            BitMask = Not BitNumber
             i = BitMask And i
         End If
         BitSource = i
@@ -587,7 +587,7 @@ Partial Public Class frm_tubemeter_Rev1
         If BitValue = True Then
             i = i Or BitNumber
         Else
-            BitMask = BitNumber Xor &H7FFFFFFF
+            BitMask = Not BitNumber
             i = BitMask And i
         End If
         BitSource = i
