@@ -244,10 +244,10 @@ Partial Public Class frm_tubemeter_Rev1
 
         If Cd_HIDControl.ControlBusy = False Then
             ret = Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, TubeWriteString)
+            TubeWriteFlag = True
+        Else
+            MessageBox.Show("Gerät beschäftigt, Daten wurden nicht geschrieben !")
         End If
-        ' The flag is set regardless of ControlBusy, so the next successful report skips the
-        ' parser either way.
-        TubeWriteFlag = True
         ReadTimer.Enabled = True
     End Sub
 
