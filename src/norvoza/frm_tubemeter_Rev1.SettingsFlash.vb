@@ -200,6 +200,7 @@ Partial Public Class frm_tubemeter_Rev1
             GlobalSkinSettings = SerialisierungGlobalSkinSettings.Deserialize(Reader)
             Reader.Close()
         Catch ex As Exception
+            If Reader IsNot Nothing Then Reader.Close()
         End Try
         'save back history
         Dim Writer As StreamWriter
