@@ -27,10 +27,13 @@ Public Class MultiswitchWindowTests
         Assert.True(PumpUntil(Function() If(Win.MultiswitchReadString, "").Length > 60))
     End Sub
 
-    ''' <summary>The frames the device received, as hex lines.</summary>
+    ''' <summary>The frames the device received, as hex lines; read so that a macro or script thread's write meanwhile goes through.</summary>
     Private Function Frames() As String()
         Dim out As String = Path.Combine(Devices, "multiswitch.out")
-        Return If(File.Exists(out), File.ReadAllLines(out), New String() {})
+        If Not File.Exists(out) Then Return New String() {}
+        Using reader As New StreamReader(New FileStream(out, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Return reader.ReadToEnd().Split(New Char() {ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
     End Function
 
     ''' <summary>Changes one byte of the report the device returns from now on.</summary>
