@@ -381,8 +381,7 @@ Public Const Bit0 As Double = 1
         If BitValue Then
             MyValue = MyValue Or BitNumber
         Else
-            Dim TempValue As Integer = Not BitNumber
-            MyValue = TempValue And MyValue
+            MyValue = (Not BitNumber) And MyValue
         End If
         BitSource = MyValue
     End Sub

@@ -498,7 +498,6 @@ Partial Public Class frm_multiswitch_Rev141
     Private Sub SetBit(ByRef BitSource As Long, ByVal BitNumber As Long, ByVal BitValue As Boolean)
         Dim Temp As Long
         Temp = BitSource
-        Dim t2 As Long
         If BitValue = True Then
             'Setzen
             Temp = Temp Or BitNumber
@@ -506,8 +505,7 @@ Partial Public Class frm_multiswitch_Rev141
             BitSource = Temp
         Else
             'Löschen
-            t2 = Not (BitNumber)
-            Temp = t2 And Temp
+            Temp = (Not BitNumber) And Temp
             'Daten zurückschreiben
             BitSource = Temp
         End If
@@ -516,7 +514,6 @@ Partial Public Class frm_multiswitch_Rev141
     Private Sub SetBit(ByRef BitSource As Integer, ByVal BitNumber As Integer, ByVal BitValue As Boolean)
         Dim Temp As Integer
         Temp = BitSource
-        Dim t2 As Integer
         If BitValue = True Then
             'Setzen
             Temp = Temp Or BitNumber
@@ -524,8 +521,7 @@ Partial Public Class frm_multiswitch_Rev141
             BitSource = Temp
         Else
             'Löschen
-            t2 = Not (BitNumber)
-            Temp = t2 And Temp
+            Temp = (Not BitNumber) And Temp
             'Daten zurückschreiben
             BitSource = Temp
         End If

@@ -571,24 +571,22 @@ Partial Public Class frm_tubemeter_Rev1
     ''' uses And with the inverted mask.
     ''' </summary>
     Private Sub SetBit(ByRef BitSource As Int64, ByVal BitNumber As Int64, ByVal BitValue As Boolean)
-        Dim i, BitMask As Int64
+        Dim i As Int64
         i = BitSource
         If BitValue = True Then
             i = i Or BitNumber
         Else
-            BitMask = Not BitNumber
-            i = BitMask And i
+            i = (Not BitNumber) And i
         End If
         BitSource = i
     End Sub
     Private Sub SetBit(ByRef BitSource As Int32, ByVal BitNumber As Int32, ByVal BitValue As Boolean)
-        Dim i, BitMask As Int32
+        Dim i As Int32
         i = BitSource
         If BitValue = True Then
             i = i Or BitNumber
         Else
-            BitMask = Not BitNumber
-            i = BitMask And i
+            i = (Not BitNumber) And i
         End If
         BitSource = i
 
