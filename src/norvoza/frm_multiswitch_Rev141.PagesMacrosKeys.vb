@@ -272,8 +272,8 @@ Partial Public Class frm_multiswitch_Rev141
         OpenFileDialog.InitialDirectory = Application.StartupPath & "\script"
         If (OpenFileDialog.ShowDialog() = DialogResult.OK) Then
             If Not OpenFileDialog.FileName Is Nothing Then
-                Me.scr_ScriptPath.Text = OpenFileDialog.FileName.ToString()
-                Me.scr_ScriptBox.Text = Me.GetFileContent(OpenFileDialog.FileName.ToString())
+                Me.scr_ScriptPath.Text = OpenFileDialog.FileName
+                Me.scr_ScriptBox.Text = Me.GetFileContent(OpenFileDialog.FileName)
             End If
         End If
     End Sub
@@ -287,7 +287,7 @@ Partial Public Class frm_multiswitch_Rev141
         If SaveFileDialog.ShowDialog() = DialogResult.OK Then
             ' The second argument False overwrites an existing file instead of appending. The text
             ' is saved untrimmed.
-            FileWriter = New System.IO.StreamWriter(SaveFileDialog.FileName.ToString(), False)
+            FileWriter = New System.IO.StreamWriter(SaveFileDialog.FileName, False)
             FileWriter.Write(Me.scr_ScriptBox.Text)
             FileWriter.Close()
         End If
@@ -728,11 +728,11 @@ Partial Public Class frm_multiswitch_Rev141
         If (OpenFileDialog.ShowDialog() = DialogResult.OK) Then
             If Not OpenFileDialog.FileName Is Nothing Then
                 Dim FileName As String
-                FileName = OpenFileDialog.FileName.ToString()
+                FileName = OpenFileDialog.FileName
 
             End If
         End If
-        Return OpenFileDialog.FileName.ToString()
+        Return OpenFileDialog.FileName
     End Function
 
     Private Sub tas_ProcessCheckBoxes(ByRef BoxClicked As MivoTix.BitButton, ByRef Box As MivoTix.BitButton)
