@@ -218,15 +218,13 @@ Partial Public Class frm_tubemeter_Rev1
         MessageBox.Show("Verbindung zum Server verloren: Server:" + Servername + " Port:" + Port)
     End Sub
     Private Sub WriteRawDataToDevice(ByVal RawData As String)
-        Dim ret As Boolean
         If Cd_HIDControl.ControlBusy = False Then
-            ret = Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, RawData)
+            Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, RawData)
         End If
 
     End Sub
     Private Sub WriteToDevice(ByVal Data As tubemeter_Rev1)
         Dim DataStr As String
-        Dim ret As Boolean
         If Cd_Devicedata.DeviceConnection = "Network" Then
             ' Disabling and re-enabling ReadTimer restarts its countdown, so the next read comes a
             ' full interval after the write.
@@ -243,7 +241,7 @@ Partial Public Class frm_tubemeter_Rev1
         TubeWriteString = DataStr
 
         If Cd_HIDControl.ControlBusy = False Then
-            ret = Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, TubeWriteString)
+            Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, TubeWriteString)
             TubeWriteFlag = True
         Else
             MessageBox.Show("Gerät beschäftigt, Daten wurden nicht geschrieben !")
@@ -416,11 +414,10 @@ Partial Public Class frm_tubemeter_Rev1
 
 #Region "Logging"
     Private Sub LogTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LogTimer.Tick
-        Dim ret As Boolean
         ' Logs whatever Cd_TubemeterData holds at that moment, whether or not a new report has
         ' arrived since the previous entry.
         If (Cd_Devicedata.DeviceConnection <> "no connection") And Cd_Devicedata.DeviceLogging = True Then
-            ret = frm_Main.DataBase.TubemeterAddLogdata(Cd_Devicedata.DeviceID, Cd_TubemeterData)
+            frm_Main.DataBase.TubemeterAddLogdata(Cd_Devicedata.DeviceID, Cd_TubemeterData)
         End If
     End Sub
 #End Region
