@@ -720,19 +720,19 @@ Partial Public Class frm_multiswitch_Rev141
 
 #Region " Events "
 
-    Private Function tas_OpenScriptFile() As String
+    Private Function tas_OpenScriptFile(ByVal ScriptPath As String) As String
         Dim OpenFileDialog As New OpenFileDialog
         OpenFileDialog.Filter = "Script Datei C-Sharp (*.cs)|*.cs| Script Datei Visual Basic (*.vb)|*.vb"
         OpenFileDialog.FilterIndex = 1
         OpenFileDialog.InitialDirectory = Application.StartupPath & "\script"
         If (OpenFileDialog.ShowDialog() = DialogResult.OK) Then
             If Not OpenFileDialog.FileName Is Nothing Then
-                Dim FileName As String
-                FileName = OpenFileDialog.FileName
+                ScriptPath = OpenFileDialog.FileName
 
             End If
         End If
-        Return OpenFileDialog.FileName
+        ' A cancelled dialog keeps the key's script path.
+        Return ScriptPath
     End Function
 
     Private Sub tas_ProcessCheckBoxes(ByRef BoxClicked As MivoTix.BitButton, ByRef Box As MivoTix.BitButton)
@@ -744,43 +744,35 @@ Partial Public Class frm_multiswitch_Rev141
     End Sub
 
     Private Sub key_Button1ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button1ScriptSel.Click
-        Dim FileName As String = Me.tas_OpenScriptFile()
-        If FileName.Length > 0 Then Me.key_Button1ScriptPath.Text = FileName
+        Me.key_Button1ScriptPath.Text = Me.tas_OpenScriptFile(Me.key_Button1ScriptPath.Text)
     End Sub
 
     Private Sub key_Button2ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button2ScriptSel.Click
-        Dim FileName As String = Me.tas_OpenScriptFile()
-        If FileName.Length > 0 Then Me.key_Button2ScriptPath.Text = FileName
+        Me.key_Button2ScriptPath.Text = Me.tas_OpenScriptFile(Me.key_Button2ScriptPath.Text)
     End Sub
 
     Private Sub key_Button3ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button3ScriptSel.Click
-        Dim FileName As String = Me.tas_OpenScriptFile()
-        If FileName.Length > 0 Then Me.key_Button3ScriptPath.Text = FileName
+        Me.key_Button3ScriptPath.Text = Me.tas_OpenScriptFile(Me.key_Button3ScriptPath.Text)
     End Sub
 
     Private Sub key_Button4ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button4ScriptSel.Click
-        Dim FileName As String = Me.tas_OpenScriptFile()
-        If FileName.Length > 0 Then Me.key_Button4ScriptPath.Text = FileName
+        Me.key_Button4ScriptPath.Text = Me.tas_OpenScriptFile(Me.key_Button4ScriptPath.Text)
     End Sub
 
     Private Sub key_Button5ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button5ScriptSel.Click
-        Dim FileName As String = Me.tas_OpenScriptFile()
-        If FileName.Length > 0 Then Me.key_Button5ScriptPath.Text = FileName
+        Me.key_Button5ScriptPath.Text = Me.tas_OpenScriptFile(Me.key_Button5ScriptPath.Text)
     End Sub
 
     Private Sub key_Button6ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button6ScriptSel.Click
-        Dim FileName As String = Me.tas_OpenScriptFile()
-        If FileName.Length > 0 Then Me.key_Button6ScriptPath.Text = FileName
+        Me.key_Button6ScriptPath.Text = Me.tas_OpenScriptFile(Me.key_Button6ScriptPath.Text)
     End Sub
 
     Private Sub key_Button7ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button7ScriptSel.Click
-        Dim FileName As String = Me.tas_OpenScriptFile()
-        If FileName.Length > 0 Then Me.key_Button7ScriptPath.Text = FileName
+        Me.key_Button7ScriptPath.Text = Me.tas_OpenScriptFile(Me.key_Button7ScriptPath.Text)
     End Sub
 
     Private Sub key_Button8ScriptSel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button8ScriptSel.Click
-        Dim FileName As String = Me.tas_OpenScriptFile()
-        If FileName.Length > 0 Then Me.key_Button8ScriptPath.Text = FileName
+        Me.key_Button8ScriptPath.Text = Me.tas_OpenScriptFile(Me.key_Button8ScriptPath.Text)
     End Sub
 
     Private Sub key_Button1ScriptEnable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles key_Button1ScriptEnable.Click
