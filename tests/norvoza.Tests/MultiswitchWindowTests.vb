@@ -235,6 +235,18 @@ Public Class MultiswitchWindowTests
         End Try
     End Sub
 
+    ''' <summary>Waits for the message box a script thread shows, closes it and gives its text.</summary>
+    Private Function ClosedMessageText() As String
+        Dim message As Form = Nothing
+        Assert.True(PumpUntil(Function()
+                                  message = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                  Return message IsNot Nothing
+                              End Function, 20))
+        Dim text As String = Member(Of String)(message, "msgbox_text")
+        message.Invoke(New MethodInvoker(AddressOf message.Close))
+        Return text
+    End Function
+
     <Fact>
     Public Sub LoadsSavesRunsAndStopsScriptsAndRunsTheAutostartScript()
         Open()
@@ -262,24 +274,12 @@ Public Class MultiswitchWindowTests
             ' Mono has no VB compiler (vbnc): a VB script ends in the window's compilation message.
             box.Text = "''[VB]" & vbLf & "Public Function StartScript() As String" & vbLf & "End Function"
             Click(Win, "scr_StartScript")
-            Dim message As Form = Nothing
-            Assert.True(PumpUntil(Function()
-                                      message = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                                      Return message IsNot Nothing
-                                  End Function, 20))
-            Assert.StartsWith("Compilation Errors", Member(Of String)(message, "msgbox_text"))
-            message.Invoke(New MethodInvoker(AddressOf message.Close))
+            Assert.StartsWith("Compilation Errors", ClosedMessageText())
 
             ' A script that fails while it holds the read lock is reported, and reading goes on.
             box.Text = File.ReadAllText(ScriptFile("fails.cs", "ReadData.ReadLock = true; throw new System.Exception(""fails"");"))
-            message = Nothing
             Click(Win, "scr_StartScript")
-            Assert.True(PumpUntil(Function()
-                                      message = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                                      Return message IsNot Nothing
-                                  End Function, 20))
-            Assert.Equal("fails", Member(Of String)(message, "msgbox_text"))
-            message.Invoke(New MethodInvoker(AddressOf message.Close))
+            Assert.Equal("fails", ClosedMessageText())
             SetReportByte(0, 5)
             Assert.True(PumpUntil(Function() Win.MultiswitchReadString(0) = ChrW(5)))
 
