@@ -373,7 +373,7 @@ Public Class DatabaseAccess
         Dim Command As OleDb.OleDbCommand = New OleDb.OleDbCommand
         ' Alle Geräte auslesen ...
         Command.CommandText = "SELECT * FROM [tblDevicelist] WHERE " & _
-                              "[Device ID]=" & Chr(34) & Key.ToString & Chr(34)
+                              "[Device ID]=" & Key.ToString
         Command.Connection = myConnection
 
         myAdapter = New OleDb.OleDbDataAdapter
