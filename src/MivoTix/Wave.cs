@@ -141,7 +141,7 @@ namespace MivoTix
         case SystemSound.SystemQuestion:  myThread = waveThread.ThreadPlaySound ("SystemQuestion", 0, SND_ALIAS|SND_ASYNC|SND_NODEFAULT    );break;
         case SystemSound.SystemHand:      myThread = waveThread.ThreadPlaySound ("SystemHand",0,SND_ALIAS|SND_ASYNC|SND_NODEFAULT    );break;
         case SystemSound.SystemExit:      myThread = waveThread.ThreadPlaySound ("SystemExit",0,SND_ALIAS|SND_ASYNC|SND_NODEFAULT    );break;
-        case SystemSound.SystemExclaimation:     myThread = waveThread.ThreadPlaySound ("SystemExclaimation",0,SND_ALIAS|SND_ASYNC|SND_NODEFAULT    );break;
+        case SystemSound.SystemExclaimation:     myThread = waveThread.ThreadPlaySound ("SystemExclamation",0,SND_ALIAS|SND_ASYNC|SND_NODEFAULT    );break;
         case SystemSound.SystemAsterisk   :      myThread = waveThread.ThreadPlaySound ("SystemAsterisk",0,SND_ALIAS|SND_ASYNC|SND_NODEFAULT    );break;
         case SystemSound.RestoreUp  :     myThread = waveThread.ThreadPlaySound ("RestoreUp",0,SND_ALIAS|SND_ASYNC|SND_NODEFAULT    );break;
         case SystemSound.RestoreDown  :   myThread = waveThread.ThreadPlaySound ("RestoreDown",0,SND_ALIAS|SND_ASYNC|SND_NODEFAULT    );break;
