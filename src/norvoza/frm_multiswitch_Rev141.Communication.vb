@@ -212,10 +212,10 @@ Partial Public Class frm_multiswitch_Rev141
             ' Daten lesen wenn Network
             Network.RequestDeviceData(Cd_Devicedata.DeviceConnectionString, Cd_Devicedata.NetworkReadPassword)
         Else
-            ' Data from a network client is written on the next tick, before the read. Only the
-            ' latest RawData is kept, because a second call before the tick overwrites
-            ' NetworkWriteData.
-            If Me.NetworkWriteFlag Then
+            ' Data from a network client is written on the next tick with an idle HID control,
+            ' before the read. Only the latest RawData is kept, because a second call before the
+            ' tick overwrites NetworkWriteData.
+            If Me.NetworkWriteFlag And Not Me.Cd_HIDControl.ControlBusy Then
                 Me.NetworkWriteFlag = False
                 Me.WriteRawDataToDevice(NetworkWriteData)
             End If

@@ -188,8 +188,8 @@ Partial Public Class frm_tubemeter_Rev1
 
 
         ' Network writes reach the USB device only in USB mode, because the network branch above
-        ' returns first.
-        If NetworkWriteFlag = True Then
+        ' returns first. While the HID control is busy, the write waits for a later tick.
+        If NetworkWriteFlag = True And Cd_HIDControl.ControlBusy = False Then
             NetworkWriteFlag = False
             WriteRawDataToDevice(NetworkWriteData)
         End If
@@ -207,8 +207,8 @@ Partial Public Class frm_tubemeter_Rev1
 
     End Sub
     ''' <summary>
-    ''' This only stores the data. The USB write happens on the next ReadTimer tick, so if several
-    ''' writes arrive within one interval, only the last is sent.
+    ''' This only stores the data. The USB write happens on the next ReadTimer tick that finds the
+    ''' HID control free, so if several writes arrive within one interval, only the last is sent.
     ''' </summary>
     Private Sub Network_NetworkWriteToDevice(ByVal RawData As String) Handles Network.NetworkWriteToDevice
         NetworkWriteFlag = True
