@@ -196,6 +196,8 @@ Partial Public Class frm_multiswitch_Rev141
 
     If Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData)) = False Then
       MessageBox.Show("Flash Fehler beim schreiben !")
+      FlashPic.Close()
+      Return False
     End If
 
     Threading.Thread.Sleep(1000)
@@ -228,7 +230,10 @@ Partial Public Class frm_multiswitch_Rev141
 
       If Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData)) = False Then
         MessageBox.Show("Write error!")
-        Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData))
+        If Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.multiswitch_Rev141.TransferTypeRegister.ProductionData)) = False Then
+          FlashPic.Close()
+          Return False
+        End If
       End If
 
     Next FileOffset

@@ -556,7 +556,10 @@ Partial Public Class frm_tubemeter_Rev1
             ' Flash- Befehl an Gerät
             If (Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.tubemeter_Rev1.TransferTypeRegister.FlashBoot)) = False) Then
                 MsgBox("Flash Fehler beim schreiben !")
-                Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.tubemeter_Rev1.TransferTypeRegister.FlashBoot))
+                If Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, Data.CreateStringFromStructure(myTranslationClasses.tubemeter_Rev1.TransferTypeRegister.FlashBoot)) = False Then
+                    Fortschrittsfenster.Close()
+                    Exit Function
+                End If
             End If
 
         Next

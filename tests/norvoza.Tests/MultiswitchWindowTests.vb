@@ -347,9 +347,16 @@ Public Class MultiswitchWindowTests
             Array.Copy(New Byte() {0, 100, 0, 200, 0, 100, 0, 200, 0, 100, 0, 100, 0, 142, CByte(AscW("M"c)), &HC, &H70, &H10, &H2}, image, 19)
             Dim afd4 As String = Path.Combine(Devices, "update.afd4")
             ProgramFiles.WriteFirmware(image, afd4)
+            Dim flashes As Action = Sub()
+                                        AnswerFileDialog(afd4)
+                                        Handle(Win, "mnu_flash_Activate")
+                                    End Sub
+            ' A failed unlock, or a block that fails again on its retry, stops the flash.
+            Dim out As String = Path.Combine(Devices, "multiswitch.out")
+            Assert.Equal(1, ProgramFiles.WritesOfAFailingFlash(Win, out, 0, flashes))
+            Assert.Equal(3, ProgramFiles.WritesOfAFailingFlash(Win, out, 1, flashes))
             Dim before As Integer = Frames().Length
-            AnswerFileDialog(afd4)
-            ProgramFiles.AnswerOk(Sub() Handle(Win, "mnu_flash_Activate"))
+            ProgramFiles.AnswerOk(flashes)
             ' The unlock frame, 56 blocks of 64 bytes from DC00h, then the reset.
             Dim sent() As String = Frames().Skip(before).ToArray()
             Assert.Equal(57, sent.Count(Function(f) f.StartsWith("64 ")))

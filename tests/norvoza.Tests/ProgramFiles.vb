@@ -99,6 +99,31 @@ Public Module ProgramFiles
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Flashes as AnswerOk does, while every write to the device from number GOOD + 1 on fails (a
+    ''' folder takes the place of its .out file), and counts the writes the flash tried.
+    ''' </summary>
+    Public Function WritesOfAFailingFlash(ByVal win As Form, ByVal out As String, ByVal good As Integer, ByVal flash As Action) As Integer
+        Dim hid As MyUSB.HidControl = Member(Of MyUSB.HidControl)(win, "Cd_HIDControl")
+        Dim writes As Integer = 0
+        Dim failing As MyUSB.DeviceSendEventHandler = Sub()
+                                                          If writes = good Then
+                                                              File.Delete(out)
+                                                              Directory.CreateDirectory(out)
+                                                          End If
+                                                          writes += 1
+                                                      End Sub
+        AddHandler hid.DeviceSendBeginn, failing
+        Try
+            AnswerOk(flash)
+        Finally
+            RemoveHandler hid.DeviceSendBeginn, failing
+            Directory.Delete(out)
+            File.WriteAllText(out, "")
+        End Try
+        Return writes
+    End Function
+
     ''' <summary>Runs the action and answers every message box it shows with OK.</summary>
     Public Sub AnswerOk(ByVal opens As Action)
         Dim answer As New Timer With {.Interval = 100, .Enabled = True}

@@ -249,9 +249,12 @@ Public Class TubemeterWindowTests
         Dim file As String = Path.Combine(Application.StartupPath, "firmwareupdates", "tubemeter.afd4")
         ProgramFiles.WriteFirmware(image, file)
         Dim out As String = Path.Combine(Devices, "tubemeter.out")
-        Dim before As Integer = IO.File.ReadAllLines(out).Length
         Dim flash As MethodInfo = GetType(frm_tubemeter_Rev1).GetMethod("Flash", BindingFlags.NonPublic Or BindingFlags.Instance)
-        ProgramFiles.AnswerOk(Sub() flash.Invoke(Win, {file, 0, Member(Of Object)(Win, "Cd_TubemeterData")}))
+        Dim flashes As Action = Sub() flash.Invoke(Win, {file, 0, Member(Of Object)(Win, "Cd_TubemeterData")})
+        ' A block that fails again on its retry stops the flash: the unlock, the block and its retry.
+        Assert.Equal(3, ProgramFiles.WritesOfAFailingFlash(Win, out, 1, flashes))
+        Dim before As Integer = IO.File.ReadAllLines(out).Length
+        ProgramFiles.AnswerOk(flashes)
 
         ' The unlock frame, 288 blocks of 16 bytes (XOR 5Ah) from DC00h to EDFFh, then the reset
         ' (the rebuilt window writes its register after it).
