@@ -56,7 +56,7 @@ Partial Public Class frm_multiswitch_Rev141
     HashCodeEntschluesselteDatei.ComputeHash(DLN_Firmware)
     HashCodeFile = HashCodeEntschluesselteDatei.Hash
 
-    Dim HashCodeOK As Boolean = True
+    Dim HashCodeOK As Boolean = (HashCodeVerschluesselt.Length = HashCodeFile.Length)
     For Counter = 0 To HashCodeVerschluesselt.Length - 1
       If HashCodeVerschluesselt(Counter) <> HashCodeFile(Counter) Then
         HashCodeOK = False

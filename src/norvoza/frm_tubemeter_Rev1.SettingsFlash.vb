@@ -378,7 +378,7 @@ Partial Public Class frm_tubemeter_Rev1
         ' Prüfen ob Signatur korrekt ist, error bei unterschiedlichen byte-strings
 
         Dim Signatur As Boolean
-        Signatur = True
+        Signatur = (Signature.Length = Hash.Length)
 
 
         For i As Integer = 0 To Signature.Length - 1

@@ -351,11 +351,18 @@ Public Class MultiswitchWindowTests
                                         AnswerFileDialog(afd4)
                                         Handle(Win, "mnu_flash_Activate")
                                     End Sub
+            ' A file cut before its hash is refused, and nothing is written.
+            Dim signed() As Byte = File.ReadAllBytes(afd4)
+            File.WriteAllBytes(afd4, signed.Take(signed.Length - 64).ToArray())
+            Dim before As Integer = Frames().Length
+            ProgramFiles.AnswerOk(flashes)
+            Assert.Equal(before, Frames().Length)
+            File.WriteAllBytes(afd4, signed)
             ' A failed unlock, or a block that fails again on its retry, stops the flash.
             Dim out As String = Path.Combine(Devices, "multiswitch.out")
             Assert.Equal(1, ProgramFiles.WritesOfAFailingFlash(Win, out, 0, flashes))
             Assert.Equal(3, ProgramFiles.WritesOfAFailingFlash(Win, out, 1, flashes))
-            Dim before As Integer = Frames().Length
+            before = Frames().Length
             ProgramFiles.AnswerOk(flashes)
             ' The unlock frame, 56 blocks of 64 bytes from DC00h, then the reset.
             Dim sent() As String = Frames().Skip(before).ToArray()

@@ -251,9 +251,16 @@ Public Class TubemeterWindowTests
         Dim out As String = Path.Combine(Devices, "tubemeter.out")
         Dim flash As MethodInfo = GetType(frm_tubemeter_Rev1).GetMethod("Flash", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim flashes As Action = Sub() flash.Invoke(Win, {file, 0, Member(Of Object)(Win, "Cd_TubemeterData")})
+        ' A file cut before its hash is refused, and nothing is written.
+        Dim signed() As Byte = IO.File.ReadAllBytes(file)
+        IO.File.WriteAllBytes(file, signed.Take(signed.Length - 64).ToArray())
+        Dim before As Integer = IO.File.ReadAllLines(out).Length
+        ProgramFiles.AnswerOk(flashes)
+        Assert.Equal(before, IO.File.ReadAllLines(out).Length)
+        IO.File.WriteAllBytes(file, signed)
         ' A block that fails again on its retry stops the flash: the unlock, the block and its retry.
         Assert.Equal(3, ProgramFiles.WritesOfAFailingFlash(Win, out, 1, flashes))
-        Dim before As Integer = IO.File.ReadAllLines(out).Length
+        before = IO.File.ReadAllLines(out).Length
         ProgramFiles.AnswerOk(flashes)
 
         ' The unlock frame, 288 blocks of 16 bytes (XOR 5Ah) from DC00h to EDFFh, then the reset
