@@ -215,8 +215,7 @@ Partial Public Class frm_multiswitch_Rev141
             ' Data from a network client is written on the next tick with an idle HID control,
             ' before the read. Only the latest RawData is kept, because a second call before the
             ' tick overwrites NetworkWriteData.
-            If Me.NetworkWriteFlag And Not Me.Cd_HIDControl.ControlBusy Then
-                Me.NetworkWriteFlag = False
+            If Me.NetworkWriteFlag Then
                 Me.WriteRawDataToDevice(NetworkWriteData)
             End If
 
@@ -241,6 +240,7 @@ Partial Public Class frm_multiswitch_Rev141
     End Sub
     Private Sub WriteRawDataToDevice(ByVal RawData As String)
         If Not Me.Cd_HIDControl.ControlBusy Then
+            Me.NetworkWriteFlag = False
             Me.Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, RawData)
 
         End If

@@ -189,8 +189,7 @@ Partial Public Class frm_tubemeter_Rev1
 
         ' Network writes reach the USB device only in USB mode, because the network branch above
         ' returns first. While the HID control is busy, the write waits for a later tick.
-        If NetworkWriteFlag = True And Cd_HIDControl.ControlBusy = False Then
-            NetworkWriteFlag = False
+        If NetworkWriteFlag = True Then
             WriteRawDataToDevice(NetworkWriteData)
         End If
 
@@ -219,6 +218,7 @@ Partial Public Class frm_tubemeter_Rev1
     End Sub
     Private Sub WriteRawDataToDevice(ByVal RawData As String)
         If Cd_HIDControl.ControlBusy = False Then
+            NetworkWriteFlag = False
             Cd_HIDControl.WriteToDevice(Cd_HIDDeviceIndex, RawData)
         End If
 
